@@ -1,0 +1,220 @@
+Imports SimpleUSB
+
+Partial Public Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    'Save data to print
+    Private Function Save_Print_File_ExpModel() As Boolean
+        ' Any runtime error jumps to Errorhandler, which shows a message box and returns False.
+        ' This includes a negative count passed to Space when a label is 37 characters or longer.
+        On Error GoTo Errorhandler
+        Dim FILE_NAME9 As String, RecordCount As String
+
+        Dim FileNum As Integer
+        ' FreeFile returns a file number not already in use by this program.
+        FileNum = FreeFile()
+
+        MyFileName = "Print.txt" ' Assign name to currently opened file.
+
+        ' Output mode replaces any existing print.txt in the application folder.
+        FileOpen(FileNum, AppPath & "\print.txt", OpenMode.Output)
+
+
+        RecordCount = Space(62 - lblModel.Text.Length)
+        'Note This order must match what MFM does
+        PrintLine(FileNum, "RALREDOR RADIO MODEL:" & ModelName & Space(23) & Today & "  " & TimeOfDay & vbCrLf)
+        ' Mid takes characters 6 to 10 of the serial. A shorter serial yields fewer characters, or
+        ' an empty string.
+        PrintLine(FileNum, "CASE SERIAL NUMBER:" & Space(36 - Len("CASE SERIAL NUMBER:")) & Mid(RadioData.ReadOnlys.SERIALN, 6, 5))
+        ' Two decimal places, so 3.1 prints as "3.10".
+        PrintLine(FileNum, "FIRMWARE VERSION:" & Space(36 - Len("FIRMWARE VERSION:")) & FormatNumber(fwrev, 2))
+        ' PrintLine already ends the line, so the extra line break leaves a blank line after it.
+        PrintLine(FileNum, "CUSTOMER ID:" & Space(36 - Len("CUSTOMER ID:")) & RadioData.UserPrefs.EECust & vbLf)
+        ' Label, colon and padding fill exactly 36 characters, so every value starts in column 37.
+        ' This line and the message delay line take their labels from control text, so longer
+        ' captions raise an error here.
+        PrintLine(FileNum, UCase(chkLBFAFB_2.Text) & ":" & Space(36 - chkLBFAFB_2.Text.Length - 1) & IIf(chkLBFAFB_2.Checked, "Yes", "No"))
+
+
+        'set message delay timer
+        PrintLine(FileNum, UCase(lblMsgDlyTX_2.Text) & ":" & Space(36 - lblMsgDlyTX_2.Text.Length - 1) & rtbMsgDlyTX_2.Text & " SEC" & vbCrLf)
+
+        ' "None" means no table entry is chosen, so the typed MHz value is printed. The wideband
+        ' choice is reported only when CAN or BC is set. Otherwise the line always says narrow
+        ' band.
+        If cmbTxFrqTable1_2.Text = "None" Then
+            If CAN Or BC Then
+                RecordCount = UCase("Frequency MHz:") & Space(36 - Len("Frequency MHz:")) & rtbTxFreq1_2.Text & IIf(chkWidebandINPUT_2.Checked = True, " WIDEBAND", " NARROW BAND")
+            Else
+                RecordCount = UCase("Frequency MHz:") & Space(36 - Len("Frequency MHz:")) & rtbTxFreq1_2.Text & " NARROW BAND"
+            End If
+        Else
+            RecordCount = UCase("Frequency:") & Space(36 - Len("Frequency:")) & cmbTxFrqTable1_2.Text
+        End If
+        PrintLine(FileNum, RecordCount)
+
+        RecordCount = "QC/DQC:" & Space(36 - Len("QC/DQC:")) & cmbTxScc1_2.Text
+        PrintLine(FileNum, RecordCount)
+
+        RecordCount = "DQC INVERT:" & Space(36 - Len("DQC INVERT:")) & IIf(chkQCEncodePol1_2.Checked, "Yes", "No")
+        PrintLine(FileNum, RecordCount)
+
+        ' Only None and DTMF are tested. Any other state, including neither button checked, prints
+        ' the selcall ID.
+        If rbANINone1_2.Checked Then
+            RecordCount = UCase("ANI:") & Space(36 - Len("ANI:")) & "None"
+        ElseIf rbDTMF1_2.Checked Then
+            RecordCount = UCase("ANI DTMF:") & Space(36 - Len("ANI DTMF:")) & rtbDTMF_1cl_2.Text
+        Else
+            RecordCount = UCase("ANI SELCALL:") & Space(36 - Len("ANI SELCALL:")) & rtbSelcall_1cl_2.Text
+        End If
+        PrintLine(FileNum, RecordCount)
+
+        'TX Alert tone
+        If chkTXAlertTone1_2.Checked Then
+            If rbAlertToneHigh_2.Checked Then
+                RecordCount = UCase("TX Alert Tone:") & Space(36 - Len("TX Alert Tone:")) & "High"
+            Else
+                RecordCount = UCase("TX Alert Tone:") & Space(36 - Len("TX Alert Tone:")) & "Low"
+            End If
+        Else
+            RecordCount = UCase("TX Alert Tone:") & Space(36 - Len("TX Alert Tone:")) & "None"
+        End If
+        PrintLine(FileNum, RecordCount)
+
+        'Press and hold on reset button
+        RecordCount = UCase("Press and Hold Reset:") & Space(36 - Len("Press and Hold Reset:")) & IIf(chkPressNHoldRes_2.Checked, "Yes", "No")
+        PrintLine(FileNum, RecordCount)
+
+
+        ' These labels have no colon. The padding still puts the value in column 37.
+        RecordCount = UCase("Number of Assist transmissions") & Space(36 - Len("Number of Assist transmissions")) & cmbRepeatMsgCL1_2.Text & " Times"
+        PrintLine(FileNum, RecordCount)
+
+        RecordCount = UCase("Assist Time between transmissions") & Space(36 - Len("Assist Time between transmissions")) & cmbTimeBetweenMsgCL1_2.Text
+        PrintLine(FileNum, RecordCount)
+
+        RecordCount = UCase("Play Message On Each Assist Message") & Space(36 - Len("Play Message On Each Assist Message")) & cmbRepeatPhraseCL1_2.Text & " Times"
+        PrintLine(FileNum, RecordCount)
+
+        RecordCount = UCase("Play Message On Each Reset Message") & Space(36 - Len("Play Message On Each Reset Message")) & cmbRepeatPhraseOP1_2.Text & " Times"
+        PrintLine(FileNum, RecordCount)
+
+        RecordCount = UCase("Field Programming Enable") & Space(36 - Len("Field Programming Enable")) & IIf(chkPTTProgEn.Checked, "Yes", "No")
+        PrintLine(FileNum, RecordCount)
+
+        RecordCount = UCase("Escalate message") & Space(36 - Len("Escalate message")) & cmbEscMsgOn.Text
+        PrintLine(FileNum, RecordCount)
+
+        ' Writing a line break through PrintLine produces blank lines between sections.
+        PrintLine(FileNum, vbCrLf)
+
+        ' The second escalation channel section appears only when EscalatePlus is set.
+        If EscalatePlus Then
+            'now that escalate channel is radio based, print out these things
+            'too
+            PrintLine(FileNum, "2nd Escalate Channel:" & vbLf)
+
+            If cmbTxFrqTable1_3.Text = "None" Then
+                If CAN Or BC Then
+                    RecordCount = UCase("Frequency MHz:") & Space(36 - Len("Frequency MHz:")) & rtbTxFreq1_3.Text & IIf(chkWidebandINPUT_3.Checked = True, " WIDEBAND", " NARROW BAND")
+                Else
+                    RecordCount = UCase("Frequency MHz:") & Space(36 - Len("Frequency MHz:")) & rtbTxFreq1_3.Text & " NARROW BAND"
+                End If
+            Else
+                RecordCount = UCase("Frequency:") & Space(36 - Len("Frequency:")) & cmbTxFrqTable1_3.Text
+            End If
+            PrintLine(FileNum, RecordCount)
+
+            RecordCount = "QC/DQC:" & Space(36 - Len("QC/DQC:")) & cmbTxScc1_3.Text
+            PrintLine(FileNum, RecordCount)
+
+            RecordCount = "DQC INVERT:" & Space(36 - Len("DQC INVERT:")) & IIf(chkQCEncodePol1_3.Checked, "Yes", "No")
+            PrintLine(FileNum, RecordCount)
+
+            If rbANINoneESC.Checked Then
+                RecordCount = UCase("ANI:") & Space(36 - Len("ANI:")) & "None"
+            ElseIf rbDTMF_ESC.Checked Then
+                RecordCount = UCase("ANI DTMF:") & Space(36 - Len("ANI DTMF:")) & rtbDTMF_ESC.Text
+            Else
+                RecordCount = UCase("ANI SELCALL:") & Space(36 - Len("ANI SELCALL:")) & rtbSelcall_ESC.Text
+            End If
+            PrintLine(FileNum, RecordCount)
+
+
+            ' This label is already 36 characters long, so Space(0) adds nothing and the value
+            ' follows the colon directly.
+            RecordCount = UCase("Time between Escalate transmissions:") & Space(36 - Len("Time between Escalate transmissions:")) & cmbTimeBetweenMsgESC.Text
+            PrintLine(FileNum, RecordCount)
+            PrintLine(FileNum, vbCrLf)
+        End If
+
+
+        ' The tone table pads to 23 columns, narrower than the 36 used above, so its values start
+        ' in column 24.
+        RecordCount = "SELCALL ID" & Space(23 - Len("SELCALL ID")) & "FREQUENCY"
+        PrintLine(FileNum, RecordCount)
+
+        PrintLine(FileNum, StrDup(32, "-"))
+        RecordCount = "0:" & Space(23 - Len("0:")) & RadioData.IDCodeTable.IDCODE(0) & " Hz"
+        PrintLine(FileNum, RecordCount)
+
+        RecordCount = "1:" & Space(23 - Len("1:")) & RadioData.IDCodeTable.IDCODE(1) & " Hz"
+        PrintLine(FileNum, RecordCount)
+
+        RecordCount = "2:" & Space(23 - Len("2:")) & RadioData.IDCodeTable.IDCODE(2) & " Hz"
+        PrintLine(FileNum, RecordCount)
+
+        RecordCount = "3:" & Space(23 - Len("3:")) & RadioData.IDCodeTable.IDCODE(3) & " Hz"
+        PrintLine(FileNum, RecordCount)
+
+        RecordCount = "4:" & Space(23 - Len("4:")) & RadioData.IDCodeTable.IDCODE(4) & " Hz"
+        PrintLine(FileNum, RecordCount)
+
+        RecordCount = "5:" & Space(23 - Len("5:")) & RadioData.IDCodeTable.IDCODE(5) & " Hz"
+        PrintLine(FileNum, RecordCount)
+
+        RecordCount = "6:" & Space(23 - Len("6:")) & RadioData.IDCodeTable.IDCODE(6) & " Hz"
+        PrintLine(FileNum, RecordCount)
+
+        RecordCount = "7:" & Space(23 - Len("7:")) & RadioData.IDCodeTable.IDCODE(7) & " Hz"
+        PrintLine(FileNum, RecordCount)
+
+        RecordCount = "8:" & Space(23 - Len("8:")) & RadioData.IDCodeTable.IDCODE(8) & " Hz"
+        PrintLine(FileNum, RecordCount)
+
+        RecordCount = "9:" & Space(23 - Len("9:")) & RadioData.IDCodeTable.IDCODE(9) & " Hz"
+        PrintLine(FileNum, RecordCount)
+
+        'repeat
+        RecordCount = "REPEAT:" & Space(23 - Len("REPEAT:")) & RadioData.IDCodeTable.IDCODE(14) & " Hz"
+        PrintLine(FileNum, RecordCount)
+
+        If RadioData.IDCodeTable.IDDelay = 255 Then
+            RecordCount = UCase("Selcall start delay:") & Space(23 - Len("Selcall start delay:")) & "8000" & " ms"
+        Else
+            ' IDDelay counts 1/32 s steps, truncated to whole ms: 16 gives 500 ms, 254 gives
+            ' Int(7937.5) = 7937 ms. The value 255 is printed as 8000 ms, not the 7968 ms the
+            ' formula would give.
+            RecordCount = UCase("Selcall start delay:") & Space(23 - Len("Selcall start delay:")) & Int((RadioData.IDCodeTable.IDDelay / 32) * 1000) & " ms"
+        End If
+        PrintLine(FileNum, RecordCount)
+
+        If RadioData.IDCodeTable.IDDuration = 255 Then
+            RecordCount = UCase("Selcall on time:") & Space(23 - Len("Selcall on time:")) & "8000" & " ms"
+        Else
+            ' Same 1/32 s scale as the start delay: 8 gives 250 ms. 255 prints as 8000 ms.
+            RecordCount = UCase("Selcall on time:") & Space(23 - Len("Selcall on time:")) & Int((RadioData.IDCodeTable.IDDuration / 32) * 1000) & " ms"
+        End If
+        PrintLine(FileNum, RecordCount)
+
+        ' Print, unlike PrintLine, adds no line break after "END".
+        Print(FileNum, "END")
+        FileClose(FileNum)
+
+        Return True
+Errorhandler:
+        MsgBox("Error saving printing data.", , "Saving Print Data Error")
+        Return False
+    End Function
+End Class

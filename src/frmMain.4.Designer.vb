@@ -1,0 +1,53 @@
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents rtbSelcall_1op As System.Windows.Forms.RichTextBox
+    Friend WithEvents rtbMsgDlyTX As System.Windows.Forms.RichTextBox
+    Friend WithEvents rtbFinger As System.Windows.Forms.RichTextBox
+    Friend WithEvents rtbIDCodeE As System.Windows.Forms.RichTextBox
+    Friend WithEvents rtbIDCode9 As System.Windows.Forms.RichTextBox
+    Friend WithEvents rtbIDCode8 As System.Windows.Forms.RichTextBox
+    Friend WithEvents rtbIDCode7 As System.Windows.Forms.RichTextBox
+    Friend WithEvents rtbIDCode6 As System.Windows.Forms.RichTextBox
+    Friend WithEvents rtbIDCode5 As System.Windows.Forms.RichTextBox
+    Friend WithEvents rtbIDCode4 As System.Windows.Forms.RichTextBox
+    Friend WithEvents rtbIDCode3 As System.Windows.Forms.RichTextBox
+    Friend WithEvents rtbIDCode2 As System.Windows.Forms.RichTextBox
+    Friend WithEvents rtbIDCode1 As System.Windows.Forms.RichTextBox
+    Friend WithEvents rtbIDCode0 As System.Windows.Forms.RichTextBox
+    Friend WithEvents rtbGrpMsgLen As System.Windows.Forms.RichTextBox
+    Friend WithEvents gbAlertTone As System.Windows.Forms.GroupBox
+    Friend WithEvents pnlAlertTone As System.Windows.Forms.Panel
+    Friend WithEvents rbAlertToneLow As System.Windows.Forms.RadioButton
+    Friend WithEvents rbAlertToneHigh As System.Windows.Forms.RadioButton
+    Friend WithEvents gbAlertTonePwr As System.Windows.Forms.GroupBox
+    Friend WithEvents pnlAlertTonePwr As System.Windows.Forms.Panel
+    Friend WithEvents rbAlertToneLowPwr As System.Windows.Forms.RadioButton
+    Friend WithEvents rbAlertToneHighPwr As System.Windows.Forms.RadioButton
+    Friend WithEvents DebugToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FlowLayoutPanel1 As System.Windows.Forms.FlowLayoutPanel
+    Friend WithEvents gbDebug As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents gbMain_2 As System.Windows.Forms.GroupBox
+    Friend WithEvents gbFreq_2 As System.Windows.Forms.GroupBox
+    Friend WithEvents chkWidebandINPUT_2 As System.Windows.Forms.CheckBox
+    Friend WithEvents lblTblFreq_2 As System.Windows.Forms.Label
+    Friend WithEvents lblTX_Freq_2 As System.Windows.Forms.Label
+    Friend WithEvents lblQC_2 As System.Windows.Forms.Label
+    Friend WithEvents cmbTxFrqTable1_2 As System.Windows.Forms.ComboBox
+    Friend WithEvents cmbTxScc1_2 As System.Windows.Forms.ComboBox
+    Friend WithEvents chkQCEncodePol1_2 As System.Windows.Forms.CheckBox
+    Friend WithEvents lblHz_2 As System.Windows.Forms.Label
+    Friend WithEvents rtbTxFreq1_2 As System.Windows.Forms.RichTextBox
+    Friend WithEvents pnlAlertTone_2 As System.Windows.Forms.Panel
+    Friend WithEvents rbAlertToneLow_2 As System.Windows.Forms.RadioButton
+    Friend WithEvents rbAlertToneHigh_2 As System.Windows.Forms.RadioButton
+    Friend WithEvents chkTXAlertTone1_2 As System.Windows.Forms.CheckBox
+    Friend WithEvents cmdPlayClosed1_2 As System.Windows.Forms.Button
+    Friend WithEvents cmdRecordClosed1_2 As System.Windows.Forms.Button
+    Friend WithEvents gbMessageRepeat_2 As System.Windows.Forms.GroupBox
+    Friend WithEvents pnlMsgRepOpen_2 As System.Windows.Forms.Panel
+    Friend WithEvents cmbRepeatPhraseOP1_2 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblMsgRepReset_2 As System.Windows.Forms.Label
+End Class
