@@ -487,6 +487,7 @@ Partial Public Class frmMain
 		End If
 	End Sub
 	Sub EnterFreq(ByRef e As System.Windows.Forms.KeyPressEventArgs, ByRef sender As System.Windows.Forms.RichTextBox)
+		Dim j As Integer
 		Select Case e.KeyChar
 			Case Chr(Windows.Forms.Keys.Back)
 			Case Chr(Windows.Forms.Keys.Enter)
@@ -505,7 +506,7 @@ Partial Public Class frmMain
 				' there and the caret moves past it. Typing "4501" therefore gives "450.1". This
 				' runs before the digit test, so any key at that position adds the dot.
 				If j = 3 And InStr(1, sender.Text, ".", CompareMethod.Text) = 0 Then
-					sender.Text = Left(sender.Text, j) & "." & Right(sender.Text, Len(sender.Text) - j)
+					sender.Text = Strings.Left(sender.Text, j) & "." & Strings.Right(sender.Text, Len(sender.Text) - j)
 					sender.SelectionAlignment = HorizontalAlignment.Center
 					j = 4
 					sender.SelectionStart = j

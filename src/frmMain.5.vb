@@ -9,7 +9,6 @@ Partial Public Class frmMain
     Private WithEvents printButton As Button
     Private WithEvents DialogsPrintDocument As PrintDocument
 
-    Private Const WM_DEVICECHANGED As Integer = &H219
     ''' <summary>
     ''' Any device-change message except wParam 7 drops and reopens the USB connection. The
     ''' one-second sleep blocks this thread before reopening.
