@@ -8,7 +8,7 @@ Module SendReceive
     Public outBuf(1023) As Byte
     Public AlignBuf(1023) As Byte
     ' Terminal state: the EEPROM address in use (&HFFFFFFFF = none yet) and the text shown.
-    Public address As Integer
+    Public address As Integer = &HFFFFFFFF
     Public EEString As String = ""
     ' Next outBuf address ProgramRadio writes.
     Public outBufCtr As Integer
