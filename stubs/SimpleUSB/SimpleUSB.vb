@@ -197,8 +197,8 @@ Namespace SimpleUSB
             ' Input channels, 13 bytes each: frequency word, flags, QC (BCD table index or DQC
             ' &H80 + octal), phrase/time nibbles, repeat counts, hold-off, analog set points.
             Dim chan(,) As Byte = {
-                {0, 0, &H0, &H1, &H13, &H13, 1, 1, 0, 0, 204, 51, 10},
-                {0, 0, &H0, &H12, &H23, &H12, 2, 2, 1, 1, 204, 51, 10},
+                {0, 0, &H0, &H1, &H13, &H10, 1, 1, 0, 0, 204, 51, 10},
+                {0, 0, &H0, &H12, &H23, &H10, 2, 2, 1, 1, 204, 51, 10},
                 {0, 0, &H80, &H13, &H12, &H11, 1, 1, 0, 0, 204, 51, 10},
                 {0, 0, &H2, &H0, &H13, &H13, 1, 1, 0, 0, 178, 76, 10}}
             For i = 0 To 51
