@@ -1,5 +1,8 @@
 Imports System.Reflection
 
+' The tests share one program and one stand-in radio, so they run one at a time.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' Drives the program as a user does: its main form is the default instance that Comm.vb talks
 ''' to, the radio is the SimpleUSB stand-in, and the dialogs the program opens are answered from
