@@ -428,6 +428,131 @@ SaveErr:
         Return False
     End Function '---------End ComitExpandData---------
 
+    ''' <summary>
+    ''' The inverse of ComitExpandData: fills gbMain_2 from channel row 0 and, when EscalatePlus is
+    ''' set, the 2nd escalate channel from row 1. RadioData itself is not changed.
+    ''' </summary>
+    Sub Load_Expanded_Data()
+        Dim C2, Index As Integer
+
+        ' Set while the combos change, so the frequency combo handlers leave the frequency text and
+        ' the wideband box as they are loaded here.
+        Loading = True
+
+        C2 = 0
+        Index = FreqTableIndex(cmbTxFrqTable1_2, C2)
+        cmbTxFrqTable1_2.SelectedIndex = Index
+        If Index <> 0 Then
+            ' A table entry: the text and the wideband box as the combo's own handler sets them.
+            rtbTxFreq1_2.Text = FormatFreq(RadioData.FreqTable(Index - 1))
+            chkWidebandINPUT_2.Checked = IIf(RadioData.BWTable(Index - 1) = 0, True, False)
+            chkWidebandINPUT_2.Enabled = False
+        Else
+            ' The frequency word is bytes 0 and 1 without the wideband bit &H80 of byte 0.
+            rtbTxFreq1_2.Text = freqToStr((RadioData.ChanStruct(C2, 0) And &H7F) * 256 + RadioData.ChanStruct(C2, 1))
+            chkWidebandINPUT_2.Checked = (RadioData.ChanStruct(C2, 0) And &H80) <> 0
+        End If
+        rtbTxFreq1_2.SelectionAlignment = HorizontalAlignment.Center
+
+        cmbTxScc1_2.SelectedIndex = SccIndex(cmbTxScc1_2, C2)
+        chkQCEncodePol1_2.Checked = (RadioData.ChanStruct(C2, 2) And &H40) <> 0
+        chkTXAlertTone1_2.Checked = (RadioData.ChanStruct(C2, 2) And &H20) <> 0
+        If (RadioData.ChanStruct(C2, 2) And &H8) <> 0 Then
+            rbAlertToneLow_2.Checked = True
+        Else
+            rbAlertToneHigh_2.Checked = True
+        End If
+        ' Setting Checked raises no Click, so the alert tone panel is set up by calling the handler.
+        ' The handler can clear the short alert tone, so that box is loaded after it.
+        chkTXAlertTone1_2_Click(chkTXAlertTone1_2, EventArgs.Empty)
+        ' On this model bit &H10 is the short alert tone.
+        chkShortAlertTone1_2.Checked = (RadioData.ChanStruct(C2, 2) And &H10) <> 0
+
+        chkLBFAFB_2.Checked = RadioData.UserPrefs.LBFAFB <> 0
+        chkPressNHoldRes_2.Checked = RadioData.MessageRepeatData.PressNHoldRes(C2, 8) <> 0
+        ' The decoder and ComitExpandData both store this flag inverted, so it reads straight.
+        chkPTTProgEn.Checked = RadioData.UserPrefs.PTTProgEn <> 0
+        ' This screen always counts the delay in quarter seconds.
+        rtbMsgDlyTX_2.Text = RadioData.UserPrefs.DelBeforeBeep / 4
+        rtbMsgDlyTX_2.SelectionAlignment = HorizontalAlignment.Center
+
+        ' Input 1 has only its closed (assist) code: DTMF from slot 11, Selcall from slot 8.
+        rtbDTMF_1cl_2.Text = DTMFCodeText(C2, 11, RadioData.DTMFCodeTable.DTMFLen(C2, 1))
+        rtbDTMF_1cl_2.SelectionAlignment = HorizontalAlignment.Center
+        rtbSelcall_1cl_2.Text = SelcallCodeText(C2, 8, RadioData.IDCodeTable.IDCodeLen(C2, 1))
+        rtbSelcall_1cl_2.SelectionAlignment = HorizontalAlignment.Center
+        ' The DTMF and Selcall option handlers also move the focus, so the panels are switched here
+        ' the way they switch them.
+        If RadioData.DTMFCodeTable.DTMFLen(C2, 1) > 0 Then
+            rbDTMF1_2.Checked = True
+            pnlANINone1_2.Visible = False : pnllSelcall_1cl_2.Visible = False
+            pnlDTMF_1cl_2.Visible = True
+        ElseIf RadioData.IDCodeTable.IDCodeLen(C2, 1) > 0 Then
+            rbSelcall1_2.Checked = True
+            pnlANINone1_2.Visible = False : pnllSelcall_1cl_2.Visible = True
+            pnlDTMF_1cl_2.Visible = False
+        Else
+            rbANINone1_2.Checked = True
+            rbANINone1_2_Click(rbANINone1_2, EventArgs.Empty)
+        End If
+
+        cmbRepeatMsgCL1_2.SelectedIndex = RadioData.MessageRepeatData.RepeatMsg(C2, 0)
+        ' Stored one above the list index, so a stored 0 selects nothing (-1) and is stored back as 0.
+        cmbTimeBetweenMsgCL1_2.SelectedIndex = RadioData.MessageRepeatData.TimeBetweenMsg(C2, 0) - 1
+        cmbRepeatPhraseCL1_2.SelectedIndex = RadioData.MessageRepeatData.RepeatPhrase(C2, 0)
+        cmbRepeatPhraseOP1_2.SelectedIndex = RadioData.MessageRepeatData.RepeatPhrase(C2, 1)
+        ' cmbEscMsgOn_SelectedIndexChanged unchecks chkEscalateEn for index 0, so that box is loaded
+        ' after the combo.
+        cmbEscMsgOn.SelectedIndex = RadioData.MessageRepeatData.EscMsgOn(C2)
+
+        If EscalatePlus = True Then
+            chkEscalateEn.Checked = RadioData.UserPrefs.EnEscalateChan <> 0
+
+            C2 = 1
+            Index = FreqTableIndex(cmbTxFrqTable1_3, C2)
+            cmbTxFrqTable1_3.SelectedIndex = Index
+            If Index <> 0 Then
+                rtbTxFreq1_3.Text = FormatFreq(RadioData.FreqTable(Index - 1))
+                chkWidebandINPUT_3.Checked = IIf(RadioData.BWTable(Index - 1) = 0, True, False)
+                chkWidebandINPUT_3.Enabled = False
+            Else
+                rtbTxFreq1_3.Text = freqToStr((RadioData.ChanStruct(C2, 0) And &H7F) * 256 + RadioData.ChanStruct(C2, 1))
+                chkWidebandINPUT_3.Checked = (RadioData.ChanStruct(C2, 0) And &H80) <> 0
+            End If
+            rtbTxFreq1_3.SelectionAlignment = HorizontalAlignment.Center
+
+            cmbTxScc1_3.SelectedIndex = SccIndex(cmbTxScc1_3, C2)
+            chkQCEncodePol1_3.Checked = (RadioData.ChanStruct(C2, 2) And &H40) <> 0
+
+            ' Stored one above the list index, except 0.
+            If RadioData.MessageRepeatData.TimeBetweenMsg(C2, 0) = 0 Then
+                cmbTimeBetweenMsgESC.SelectedIndex = 0
+            Else
+                cmbTimeBetweenMsgESC.SelectedIndex = RadioData.MessageRepeatData.TimeBetweenMsg(C2, 0) - 1
+            End If
+
+            ' The escalate channel has one code each, from slot 1.
+            rtbDTMF_ESC.Text = DTMFCodeText(C2, 1, RadioData.DTMFCodeTable.DTMFLen(C2, 0))
+            rtbDTMF_ESC.SelectionAlignment = HorizontalAlignment.Center
+            rtbSelcall_ESC.Text = SelcallCodeText(C2, 1, RadioData.IDCodeTable.IDCodeLen(C2, 0))
+            rtbSelcall_ESC.SelectionAlignment = HorizontalAlignment.Center
+            If RadioData.DTMFCodeTable.DTMFLen(C2, 0) > 0 Then
+                rbDTMF_ESC.Checked = True
+                pnlANINoneESC.Visible = False : pnllSelcall_ESC.Visible = False
+                pnlDTMF_ESC.Visible = True
+            ElseIf RadioData.IDCodeTable.IDCodeLen(C2, 0) > 0 Then
+                rbSelcall_ESC.Checked = True
+                pnlANINoneESC.Visible = False : pnllSelcall_ESC.Visible = True
+                pnlDTMF_ESC.Visible = False
+            Else
+                rbANINoneESC.Checked = True
+                rbANINoneESC_Click(rbANINoneESC, EventArgs.Empty)
+            End If
+        End If
+
+        Loading = False
+    End Sub '---------End Load_Expanded_Data---------
+
 
     ''' <summary>
     ''' Command &amp;H91 keys the transmitter with argument 1 and un-keys it with 0. The caption

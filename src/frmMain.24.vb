@@ -22,14 +22,7 @@ Partial Public Class frmMain
 
         RecordCount = Space(62 - lblModel.Text.Length)
         'Note This order must match what MFM does
-        PrintLine(FileNum, "RALREDOR RADIO MODEL:" & ModelName & Space(23) & Today & "  " & TimeOfDay & vbCrLf)
-        ' Mid takes characters 6 to 10 of the serial. A shorter serial yields fewer characters, or
-        ' an empty string.
-        PrintLine(FileNum, "CASE SERIAL NUMBER:" & Space(36 - Len("CASE SERIAL NUMBER:")) & Mid(RadioData.ReadOnlys.SERIALN, 6, 5))
-        ' Two decimal places, so 3.1 prints as "3.10".
-        PrintLine(FileNum, "FIRMWARE VERSION:" & Space(36 - Len("FIRMWARE VERSION:")) & FormatNumber(fwrev, 2))
-        ' PrintLine already ends the line, so the extra line break leaves a blank line after it.
-        PrintLine(FileNum, "CUSTOMER ID:" & Space(36 - Len("CUSTOMER ID:")) & RadioData.UserPrefs.EECust & vbLf)
+        Print_Header(FileNum)
         ' Label, colon and padding fill exactly 36 characters, so every value starts in column 37.
         ' This line and the message delay line take their labels from control text, so longer
         ' captions raise an error here.
@@ -150,6 +143,168 @@ Partial Public Class frmMain
         End If
 
 
+        Print_Selcall_Table(FileNum)
+
+        ' Print, unlike PrintLine, adds no line break after "END".
+        Print(FileNum, "END")
+        FileClose(FileNum)
+
+        Return True
+Errorhandler:
+        ' The file is closed here too, or the next print could not open it again.
+        FileClose(FileNum)
+        MsgBox("Error saving printing data.", , "Saving Print Data Error")
+        Return False
+    End Function
+
+    ''' <summary>
+    ''' Writes print.txt for a standard RQA model, as Save_Print_File_ExpModel does for the expanded
+    ''' screen: the header, the radio options an RQA screen shows, input 1 and the power options as
+    ''' the grid shows them, with Reset and Assist for Open and Closed, then the Selcall table and
+    ''' "END".
+    ''' </summary>
+    Private Function Save_Print_File_RQA() As Boolean
+        On Error GoTo Errorhandler
+        Dim FileNum As Integer
+
+        FileNum = FreeFile()
+        MyFileName = "Print.txt" ' Assign name to currently opened file.
+        FileOpen(FileNum, AppPath & "\print.txt", OpenMode.Output)
+
+        Print_Header(FileNum)
+        ' An RQA screen hides the message configuration, the input check rate, the external power
+        ' fail alarm and the message suppression (LoadRadioOpt, DisplayLbls).
+        Print_Item(FileNum, chkLBFAFB.Text, IIf(chkLBFAFB.Checked, "Yes", "No"))
+        Print_Item(FileNum, lblMsgDlyTX.Text, rtbMsgDlyTX.Text & " SEC")
+        Print_Item(FileNum, cmbAppPwrBattMsg.Text, IIf(cmbAppPwrBattMsg.Checked, "Yes", "No"))
+        Print_Item(FileNum, chkEnLocMsg.Text, IIf(chkEnLocMsg.Checked, "Yes", "No"))
+        PrintLine(FileNum, vbCrLf)
+
+        ' SetupGrid shows input 1 alone.
+        Print_Grid_Column(FileNum, 0)
+        Print_Grid_Column(FileNum, 4)
+        Print_Selcall_Table(FileNum)
+
+        Print(FileNum, "END")
+        FileClose(FileNum)
+
+        Return True
+Errorhandler:
+        FileClose(FileNum)
+        MsgBox("Error saving printing data.", , "Saving Print Data Error")
+        Return False
+    End Function
+
+    ''' <summary>
+    ''' Writes print.txt for a standard RENVERA model, as Save_Print_File_ExpModel does for the
+    ''' expanded screen: the header, the radio options of gbMain, each input in use and the power
+    ''' options as the grid shows them, then the Selcall table and "END".
+    ''' </summary>
+    Private Function Save_Print_File_RENVERA() As Boolean
+        On Error GoTo Errorhandler
+        Dim FileNum As Integer
+        Dim Col As Integer
+
+        FileNum = FreeFile()
+        MyFileName = "Print.txt" ' Assign name to currently opened file.
+        FileOpen(FileNum, AppPath & "\print.txt", OpenMode.Output)
+
+        Print_Header(FileNum)
+        If POSmodel Then
+            Print_Item(FileNum, "Number of messages per Group", cmbNumInp.Text)
+            If rbGroupAB.Checked Then
+                Print_Item(FileNum, "Message Group", rbGroupAB.Text)
+            ElseIf rbGroupB.Checked Then
+                Print_Item(FileNum, "Message Group", rbGroupB.Text)
+            ElseIf rbGroupA.Checked Then
+                Print_Item(FileNum, "Message Group", rbGroupA.Text)
+            End If
+        Else
+            Print_Item(FileNum, "Number of inputs", cmbNumInp.Text)
+            Print_Item(FileNum, "Play Single Message Input 1", IIf(chkSing_Both_1.Checked, "Yes", "No"))
+            If cmbNumInp.SelectedIndex >= 1 Then Print_Item(FileNum, "Play Single Message Input 2", IIf(chkSing_Both_2.Checked, "Yes", "No"))
+            If cmbNumInp.SelectedIndex >= 2 Then Print_Item(FileNum, "Play Single Message Input 3", IIf(chkSing_Both_3.Checked, "Yes", "No"))
+            If cmbNumInp.SelectedIndex >= 3 Then Print_Item(FileNum, "Play Single Message Input 4", IIf(chkSing_Both_4.Checked, "Yes", "No"))
+        End If
+        Print_Item(FileNum, gbPowerStrobe.Text, IIf(rbPS1s.Checked, rbPS1s.Text, rbPS250ms.Text))
+        Print_Item(FileNum, lblMsgDlyTX.Text, rtbMsgDlyTX.Text & " SEC")
+        Print_Item(FileNum, chkSupressMsg.Text, IIf(chkSupressMsg.Checked, "Yes", "No"))
+        Print_Item(FileNum, cmbAppPwrBattMsg.Text, IIf(cmbAppPwrBattMsg.Checked, "Yes", "No"))
+        Print_Item(FileNum, chkEnLocMsg.Text, IIf(chkEnLocMsg.Checked, "Yes", "No"))
+        Print_Item(FileNum, chkEPFAFB.Text, IIf(chkEPFAFB.Checked, "Yes", "No"))
+        Print_Item(FileNum, chkLBFAFB.Text, IIf(chkLBFAFB.Checked, "Yes", "No"))
+        PrintLine(FileNum, vbCrLf)
+
+        ' The input columns in use (cmbNumInp index + 1 of them), then the power options.
+        For Col = 0 To cmbNumInp.SelectedIndex
+            Print_Grid_Column(FileNum, Col)
+        Next
+        Print_Grid_Column(FileNum, 4)
+        Print_Selcall_Table(FileNum)
+
+        Print(FileNum, "END")
+        FileClose(FileNum)
+
+        Return True
+Errorhandler:
+        FileClose(FileNum)
+        MsgBox("Error saving printing data.", , "Saving Print Data Error")
+        Return False
+    End Function
+
+    ''' <summary>
+    ''' Writes the lines every printout starts with: model, date and time, case serial number,
+    ''' firmware version and customer ID.
+    ''' </summary>
+    Private Sub Print_Header(ByVal FileNum As Integer)
+        PrintLine(FileNum, "RALREDOR RADIO MODEL:" & ModelName & Space(23) & Today & "  " & TimeOfDay & vbCrLf)
+        ' Mid takes characters 6 to 10 of the serial. A shorter serial yields fewer characters, or
+        ' an empty string.
+        PrintLine(FileNum, "CASE SERIAL NUMBER:" & Space(36 - Len("CASE SERIAL NUMBER:")) & Mid(RadioData.ReadOnlys.SERIALN, 6, 5))
+        ' Two decimal places, so 3.1 prints as "3.10".
+        PrintLine(FileNum, "FIRMWARE VERSION:" & Space(36 - Len("FIRMWARE VERSION:")) & FormatNumber(fwrev, 2))
+        ' PrintLine already ends the line, so the extra line break leaves a blank line after it.
+        PrintLine(FileNum, "CUSTOMER ID:" & Space(36 - Len("CUSTOMER ID:")) & RadioData.UserPrefs.EECust & vbLf)
+    End Sub
+
+    ''' <summary>
+    ''' Writes one grid column as DataGridView1 shows it: the column header, then each visible row
+    ''' that UpdateGrid gave a value. On an RQA model the Open and Closed of the input rows read
+    ''' Reset and Assist, the names the RQA screens give them.
+    ''' </summary>
+    Private Sub Print_Grid_Column(ByVal FileNum As Integer, ByVal Col As Integer)
+        Dim Row As Integer
+        Dim Caption As String
+
+        PrintLine(FileNum, DataGridView1.Columns(Col).HeaderText & ":" & vbLf)
+        For Row = 0 To DataGridView1.RowCount - 1
+            If DataGridView1.Rows(Row).Visible And Not IsNothing(DataGridView1.Rows(Row).Cells(Col).Value) Then
+                Caption = DataGridView1.Rows(Row).HeaderCell.Value
+                If RQAmodel And Col < 4 Then
+                    Caption = Replace(Replace(Caption, "Open", "Reset"), "Closed", "Assist")
+                End If
+                Print_Item(FileNum, Caption, DataGridView1.Rows(Row).Cells(Col).Value)
+            End If
+        Next
+        PrintLine(FileNum, vbCrLf)
+    End Sub
+
+    ''' <summary>
+    ''' Writes one "LABEL:" line with its value from column 37, like the lines of
+    ''' Save_Print_File_ExpModel. A label too long for that gets one space before the value.
+    ''' </summary>
+    Private Sub Print_Item(ByVal FileNum As Integer, ByVal Caption As String, ByVal Value As String)
+        Caption = UCase(Caption) & ":"
+        PrintLine(FileNum, Caption & Space(Math.Max(36 - Len(Caption), 1)) & Value)
+    End Sub
+
+    ''' <summary>
+    ''' Writes the Selcall tone table with its start delay and on time, the last block of every
+    ''' printout before "END".
+    ''' </summary>
+    Private Sub Print_Selcall_Table(ByVal FileNum As Integer)
+        Dim RecordCount As String
+
         ' The tone table pads to 23 columns, narrower than the 36 used above, so its values start
         ' in column 24.
         RecordCount = "SELCALL ID" & Space(23 - Len("SELCALL ID")) & "FREQUENCY"
@@ -207,14 +362,5 @@ Partial Public Class frmMain
             RecordCount = UCase("Selcall on time:") & Space(23 - Len("Selcall on time:")) & Int((RadioData.IDCodeTable.IDDuration / 32) * 1000) & " ms"
         End If
         PrintLine(FileNum, RecordCount)
-
-        ' Print, unlike PrintLine, adds no line break after "END".
-        Print(FileNum, "END")
-        FileClose(FileNum)
-
-        Return True
-Errorhandler:
-        MsgBox("Error saving printing data.", , "Saving Print Data Error")
-        Return False
-    End Function
+    End Sub
 End Class
