@@ -100,12 +100,12 @@ Partial Class frmMain
         Me.chkEnLocMsg = New System.Windows.Forms.CheckBox()
         Me.gbMain_2 = New System.Windows.Forms.GroupBox()
         Me.gbFreq_2 = New System.Windows.Forms.GroupBox()
+        Me.lblTblFreq_2 = New System.Windows.Forms.Label()
+        Me.cmbTxFrqTable1_2 = New System.Windows.Forms.ComboBox()
         Me.lblTX_Freq_2 = New System.Windows.Forms.Label()
         Me.rtbTxFreq1_2 = New System.Windows.Forms.RichTextBox()
         Me.lblHz_2 = New System.Windows.Forms.Label()
         Me.chkWidebandINPUT_2 = New System.Windows.Forms.CheckBox()
-        Me.lblTblFreq_2 = New System.Windows.Forms.Label()
-        Me.cmbTxFrqTable1_2 = New System.Windows.Forms.ComboBox()
         Me.lblQC_2 = New System.Windows.Forms.Label()
         Me.cmbTxScc1_2 = New System.Windows.Forms.ComboBox()
         Me.chkQCEncodePol1_2 = New System.Windows.Forms.CheckBox()
@@ -170,12 +170,12 @@ Partial Class frmMain
         Me.cmbTimeBetweenMsgESC = New System.Windows.Forms.ComboBox()
         Me.chkEscalateEn = New System.Windows.Forms.CheckBox()
         Me.gbEscalateChannel = New System.Windows.Forms.GroupBox()
+        Me.Label30 = New System.Windows.Forms.Label()
+        Me.cmbTxFrqTable1_3 = New System.Windows.Forms.ComboBox()
         Me.Label31 = New System.Windows.Forms.Label()
         Me.rtbTxFreq1_3 = New System.Windows.Forms.RichTextBox()
         Me.Label33 = New System.Windows.Forms.Label()
         Me.chkWidebandINPUT_3 = New System.Windows.Forms.CheckBox()
-        Me.Label30 = New System.Windows.Forms.Label()
-        Me.cmbTxFrqTable1_3 = New System.Windows.Forms.ComboBox()
         Me.Label32 = New System.Windows.Forms.Label()
         Me.cmbTxScc1_3 = New System.Windows.Forms.ComboBox()
         Me.chkQCEncodePol1_3 = New System.Windows.Forms.CheckBox()
@@ -200,11 +200,11 @@ Partial Class frmMain
         Me.gbInput1 = New System.Windows.Forms.GroupBox()
         Me.lblInputNum = New System.Windows.Forms.Label()
         Me.gbFreq = New System.Windows.Forms.GroupBox()
+        Me.lblTblFreq = New System.Windows.Forms.Label()
+        Me.cmbTxFrqTable1 = New System.Windows.Forms.ComboBox()
         Me.lblTX_Freq = New System.Windows.Forms.Label()
         Me.rtbTxFreq1 = New System.Windows.Forms.RichTextBox()
         Me.lblMHz = New System.Windows.Forms.Label()
-        Me.lblTblFreq = New System.Windows.Forms.Label()
-        Me.cmbTxFrqTable1 = New System.Windows.Forms.ComboBox()
         Me.lblQC = New System.Windows.Forms.Label()
         Me.cmbTxScc1 = New System.Windows.Forms.ComboBox()
         Me.lblHz = New System.Windows.Forms.Label()
@@ -307,11 +307,11 @@ Partial Class frmMain
         Me.cmdPlayClosed1 = New System.Windows.Forms.Button()
         Me.gbPower = New System.Windows.Forms.GroupBox()
         Me.lblPowOptions = New System.Windows.Forms.Label()
+        Me.Label81 = New System.Windows.Forms.Label()
+        Me.cmbTxFrqTablePwr = New System.Windows.Forms.ComboBox()
         Me.Label21 = New System.Windows.Forms.Label()
         Me.rtbTxFreqPwr = New System.Windows.Forms.RichTextBox()
         Me.Label41 = New System.Windows.Forms.Label()
-        Me.Label81 = New System.Windows.Forms.Label()
-        Me.cmbTxFrqTablePwr = New System.Windows.Forms.ComboBox()
         Me.Label79 = New System.Windows.Forms.Label()
         Me.cmbTxSccPwr = New System.Windows.Forms.ComboBox()
         Me.Label80 = New System.Windows.Forms.Label()
@@ -725,6 +725,7 @@ Partial Class frmMain
         Me.RQAToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.Input1ToolStripMenuItem, Me.Input2ToolStripMenuItem, Me.Input3ToolStripMenuItem, Me.Input4ToolStripMenuItem, Me.MessagesToolStripMenuItem})
         Me.RQAToolStripMenuItem.Name = "RQAToolStripMenuItem"
         Me.RQAToolStripMenuItem.Text = "RQA"
+        Me.RQAToolStripMenuItem.Visible = False
         Me.Input1ToolStripMenuItem.Name = "Input1ToolStripMenuItem"
         Me.Input1ToolStripMenuItem.Text = "Input 1"
         Me.Input2ToolStripMenuItem.Name = "Input2ToolStripMenuItem"
@@ -774,7 +775,7 @@ Partial Class frmMain
         Me.gbMain.Controls.Add(Me.chkEnLocMsg)
         Me.gbMain.Location = New System.Drawing.Point(2, 54)
         Me.gbMain.Name = "gbMain"
-        Me.gbMain.Size = New System.Drawing.Size(996, 600)
+        Me.gbMain.Size = New System.Drawing.Size(996, 596)
         Me.gbMain.Visible = False
         Me.lblModel.AutoSize = True
         Me.lblModel.Location = New System.Drawing.Point(12, 20)
@@ -1006,14 +1007,14 @@ Partial Class frmMain
         Me.gbMain_2.Controls.Add(Me.Label35)
         Me.gbMain_2.Location = New System.Drawing.Point(2, 54)
         Me.gbMain_2.Name = "gbMain_2"
-        Me.gbMain_2.Size = New System.Drawing.Size(996, 600)
+        Me.gbMain_2.Size = New System.Drawing.Size(996, 596)
         Me.gbMain_2.Visible = False
+        Me.gbFreq_2.Controls.Add(Me.lblTblFreq_2)
+        Me.gbFreq_2.Controls.Add(Me.cmbTxFrqTable1_2)
         Me.gbFreq_2.Controls.Add(Me.lblTX_Freq_2)
         Me.gbFreq_2.Controls.Add(Me.rtbTxFreq1_2)
         Me.gbFreq_2.Controls.Add(Me.lblHz_2)
         Me.gbFreq_2.Controls.Add(Me.chkWidebandINPUT_2)
-        Me.gbFreq_2.Controls.Add(Me.lblTblFreq_2)
-        Me.gbFreq_2.Controls.Add(Me.cmbTxFrqTable1_2)
         Me.gbFreq_2.Controls.Add(Me.lblQC_2)
         Me.gbFreq_2.Controls.Add(Me.cmbTxScc1_2)
         Me.gbFreq_2.Controls.Add(Me.chkQCEncodePol1_2)
@@ -1024,36 +1025,36 @@ Partial Class frmMain
         Me.gbFreq_2.Name = "gbFreq_2"
         Me.gbFreq_2.Size = New System.Drawing.Size(484, 150)
         Me.gbFreq_2.Text = "Radio Operation"
+        Me.lblTblFreq_2.AutoSize = True
+        Me.lblTblFreq_2.Location = New System.Drawing.Point(10, 25)
+        Me.lblTblFreq_2.Name = "lblTblFreq_2"
+        Me.lblTblFreq_2.Size = New System.Drawing.Size(106, 17)
+        Me.lblTblFreq_2.Text = "Table Frequencies"
+        Me.cmbTxFrqTable1_2.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cmbTxFrqTable1_2.Location = New System.Drawing.Point(126, 21)
+        Me.cmbTxFrqTable1_2.Name = "cmbTxFrqTable1_2"
+        Me.cmbTxFrqTable1_2.Size = New System.Drawing.Size(200, 21)
         Me.lblTX_Freq_2.AutoSize = True
-        Me.lblTX_Freq_2.Location = New System.Drawing.Point(10, 25)
+        Me.lblTX_Freq_2.Location = New System.Drawing.Point(10, 52)
         Me.lblTX_Freq_2.Name = "lblTX_Freq_2"
         Me.lblTX_Freq_2.Size = New System.Drawing.Size(76, 17)
         Me.lblTX_Freq_2.Text = "TX Frequency"
-        Me.rtbTxFreq1_2.Location = New System.Drawing.Point(126, 22)
+        Me.rtbTxFreq1_2.Location = New System.Drawing.Point(126, 49)
         Me.rtbTxFreq1_2.MaxLength = 10
         Me.rtbTxFreq1_2.Multiline = False
         Me.rtbTxFreq1_2.Name = "rtbTxFreq1_2"
         Me.rtbTxFreq1_2.Size = New System.Drawing.Size(90, 20)
         Me.lblHz_2.AutoSize = True
-        Me.lblHz_2.Location = New System.Drawing.Point(222, 25)
+        Me.lblHz_2.Location = New System.Drawing.Point(222, 52)
         Me.lblHz_2.Name = "lblHz_2"
         Me.lblHz_2.Size = New System.Drawing.Size(22, 17)
         Me.lblHz_2.Text = "MHz"
         Me.chkWidebandINPUT_2.AutoSize = True
         Me.chkWidebandINPUT_2.Enabled = False
-        Me.chkWidebandINPUT_2.Location = New System.Drawing.Point(300, 24)
+        Me.chkWidebandINPUT_2.Location = New System.Drawing.Point(300, 51)
         Me.chkWidebandINPUT_2.Name = "chkWidebandINPUT_2"
         Me.chkWidebandINPUT_2.Size = New System.Drawing.Size(72, 17)
         Me.chkWidebandINPUT_2.Text = "Wideband"
-        Me.lblTblFreq_2.AutoSize = True
-        Me.lblTblFreq_2.Location = New System.Drawing.Point(10, 52)
-        Me.lblTblFreq_2.Name = "lblTblFreq_2"
-        Me.lblTblFreq_2.Size = New System.Drawing.Size(106, 17)
-        Me.lblTblFreq_2.Text = "Table Frequencies"
-        Me.cmbTxFrqTable1_2.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cmbTxFrqTable1_2.Location = New System.Drawing.Point(126, 48)
-        Me.cmbTxFrqTable1_2.Name = "cmbTxFrqTable1_2"
-        Me.cmbTxFrqTable1_2.Size = New System.Drawing.Size(200, 21)
         Me.lblQC_2.AutoSize = True
         Me.lblQC_2.Location = New System.Drawing.Point(10, 79)
         Me.lblQC_2.Name = "lblQC_2"
@@ -1422,12 +1423,12 @@ Partial Class frmMain
         Me.chkEscalateEn.Name = "chkEscalateEn"
         Me.chkEscalateEn.Size = New System.Drawing.Size(186, 17)
         Me.chkEscalateEn.Text = "Enable 2nd Escalate Channel"
+        Me.gbEscalateChannel.Controls.Add(Me.Label30)
+        Me.gbEscalateChannel.Controls.Add(Me.cmbTxFrqTable1_3)
         Me.gbEscalateChannel.Controls.Add(Me.Label31)
         Me.gbEscalateChannel.Controls.Add(Me.rtbTxFreq1_3)
         Me.gbEscalateChannel.Controls.Add(Me.Label33)
         Me.gbEscalateChannel.Controls.Add(Me.chkWidebandINPUT_3)
-        Me.gbEscalateChannel.Controls.Add(Me.Label30)
-        Me.gbEscalateChannel.Controls.Add(Me.cmbTxFrqTable1_3)
         Me.gbEscalateChannel.Controls.Add(Me.Label32)
         Me.gbEscalateChannel.Controls.Add(Me.cmbTxScc1_3)
         Me.gbEscalateChannel.Controls.Add(Me.chkQCEncodePol1_3)
@@ -1436,36 +1437,36 @@ Partial Class frmMain
         Me.gbEscalateChannel.Name = "gbEscalateChannel"
         Me.gbEscalateChannel.Size = New System.Drawing.Size(484, 118)
         Me.gbEscalateChannel.Text = "2nd Escalate Channel"
+        Me.Label30.AutoSize = True
+        Me.Label30.Location = New System.Drawing.Point(10, 25)
+        Me.Label30.Name = "Label30"
+        Me.Label30.Size = New System.Drawing.Size(106, 17)
+        Me.Label30.Text = "Table Frequencies"
+        Me.cmbTxFrqTable1_3.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cmbTxFrqTable1_3.Location = New System.Drawing.Point(126, 21)
+        Me.cmbTxFrqTable1_3.Name = "cmbTxFrqTable1_3"
+        Me.cmbTxFrqTable1_3.Size = New System.Drawing.Size(200, 21)
         Me.Label31.AutoSize = True
-        Me.Label31.Location = New System.Drawing.Point(10, 25)
+        Me.Label31.Location = New System.Drawing.Point(10, 52)
         Me.Label31.Name = "Label31"
         Me.Label31.Size = New System.Drawing.Size(76, 17)
         Me.Label31.Text = "TX Frequency"
-        Me.rtbTxFreq1_3.Location = New System.Drawing.Point(126, 22)
+        Me.rtbTxFreq1_3.Location = New System.Drawing.Point(126, 49)
         Me.rtbTxFreq1_3.MaxLength = 10
         Me.rtbTxFreq1_3.Multiline = False
         Me.rtbTxFreq1_3.Name = "rtbTxFreq1_3"
         Me.rtbTxFreq1_3.Size = New System.Drawing.Size(90, 20)
         Me.Label33.AutoSize = True
-        Me.Label33.Location = New System.Drawing.Point(222, 25)
+        Me.Label33.Location = New System.Drawing.Point(222, 52)
         Me.Label33.Name = "Label33"
         Me.Label33.Size = New System.Drawing.Size(22, 17)
         Me.Label33.Text = "MHz"
         Me.chkWidebandINPUT_3.AutoSize = True
         Me.chkWidebandINPUT_3.Enabled = False
-        Me.chkWidebandINPUT_3.Location = New System.Drawing.Point(300, 24)
+        Me.chkWidebandINPUT_3.Location = New System.Drawing.Point(300, 51)
         Me.chkWidebandINPUT_3.Name = "chkWidebandINPUT_3"
         Me.chkWidebandINPUT_3.Size = New System.Drawing.Size(72, 17)
         Me.chkWidebandINPUT_3.Text = "Wideband"
-        Me.Label30.AutoSize = True
-        Me.Label30.Location = New System.Drawing.Point(10, 52)
-        Me.Label30.Name = "Label30"
-        Me.Label30.Size = New System.Drawing.Size(106, 17)
-        Me.Label30.Text = "Table Frequencies"
-        Me.cmbTxFrqTable1_3.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cmbTxFrqTable1_3.Location = New System.Drawing.Point(126, 48)
-        Me.cmbTxFrqTable1_3.Name = "cmbTxFrqTable1_3"
-        Me.cmbTxFrqTable1_3.Size = New System.Drawing.Size(200, 21)
         Me.Label32.AutoSize = True
         Me.Label32.Location = New System.Drawing.Point(10, 79)
         Me.Label32.Name = "Label32"
@@ -1595,7 +1596,7 @@ Partial Class frmMain
         Me.gbInput1.Controls.Add(Me.gbVoiceMessages)
         Me.gbInput1.Location = New System.Drawing.Point(2, 54)
         Me.gbInput1.Name = "gbInput1"
-        Me.gbInput1.Size = New System.Drawing.Size(996, 600)
+        Me.gbInput1.Size = New System.Drawing.Size(996, 596)
         Me.gbInput1.Visible = False
         Me.lblInputNum.AutoSize = True
         Me.lblInputNum.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -1603,11 +1604,11 @@ Partial Class frmMain
         Me.lblInputNum.Name = "lblInputNum"
         Me.lblInputNum.Size = New System.Drawing.Size(60, 16)
         Me.lblInputNum.Text = "Input 1"
+        Me.gbFreq.Controls.Add(Me.lblTblFreq)
+        Me.gbFreq.Controls.Add(Me.cmbTxFrqTable1)
         Me.gbFreq.Controls.Add(Me.lblTX_Freq)
         Me.gbFreq.Controls.Add(Me.rtbTxFreq1)
         Me.gbFreq.Controls.Add(Me.lblMHz)
-        Me.gbFreq.Controls.Add(Me.lblTblFreq)
-        Me.gbFreq.Controls.Add(Me.cmbTxFrqTable1)
         Me.gbFreq.Controls.Add(Me.lblQC)
         Me.gbFreq.Controls.Add(Me.cmbTxScc1)
         Me.gbFreq.Controls.Add(Me.lblHz)
@@ -1620,30 +1621,30 @@ Partial Class frmMain
         Me.gbFreq.Name = "gbFreq"
         Me.gbFreq.Size = New System.Drawing.Size(340, 172)
         Me.gbFreq.Text = "Radio Operation"
+        Me.lblTblFreq.AutoSize = True
+        Me.lblTblFreq.Location = New System.Drawing.Point(10, 25)
+        Me.lblTblFreq.Name = "lblTblFreq"
+        Me.lblTblFreq.Size = New System.Drawing.Size(106, 17)
+        Me.lblTblFreq.Text = "Table Frequencies"
+        Me.cmbTxFrqTable1.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cmbTxFrqTable1.Location = New System.Drawing.Point(126, 21)
+        Me.cmbTxFrqTable1.Name = "cmbTxFrqTable1"
+        Me.cmbTxFrqTable1.Size = New System.Drawing.Size(200, 21)
         Me.lblTX_Freq.AutoSize = True
-        Me.lblTX_Freq.Location = New System.Drawing.Point(10, 25)
+        Me.lblTX_Freq.Location = New System.Drawing.Point(10, 52)
         Me.lblTX_Freq.Name = "lblTX_Freq"
         Me.lblTX_Freq.Size = New System.Drawing.Size(76, 17)
         Me.lblTX_Freq.Text = "TX Frequency"
-        Me.rtbTxFreq1.Location = New System.Drawing.Point(126, 22)
+        Me.rtbTxFreq1.Location = New System.Drawing.Point(126, 49)
         Me.rtbTxFreq1.MaxLength = 10
         Me.rtbTxFreq1.Multiline = False
         Me.rtbTxFreq1.Name = "rtbTxFreq1"
         Me.rtbTxFreq1.Size = New System.Drawing.Size(90, 20)
         Me.lblMHz.AutoSize = True
-        Me.lblMHz.Location = New System.Drawing.Point(222, 25)
+        Me.lblMHz.Location = New System.Drawing.Point(222, 52)
         Me.lblMHz.Name = "lblMHz"
         Me.lblMHz.Size = New System.Drawing.Size(22, 17)
         Me.lblMHz.Text = "MHz"
-        Me.lblTblFreq.AutoSize = True
-        Me.lblTblFreq.Location = New System.Drawing.Point(10, 52)
-        Me.lblTblFreq.Name = "lblTblFreq"
-        Me.lblTblFreq.Size = New System.Drawing.Size(106, 17)
-        Me.lblTblFreq.Text = "Table Frequencies"
-        Me.cmbTxFrqTable1.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cmbTxFrqTable1.Location = New System.Drawing.Point(126, 48)
-        Me.cmbTxFrqTable1.Name = "cmbTxFrqTable1"
-        Me.cmbTxFrqTable1.Size = New System.Drawing.Size(200, 21)
         Me.lblQC.AutoSize = True
         Me.lblQC.Location = New System.Drawing.Point(10, 79)
         Me.lblQC.Name = "lblQC"
@@ -2226,11 +2227,11 @@ Partial Class frmMain
         Me.cmdPlayClosed1.Size = New System.Drawing.Size(85, 23)
         Me.cmdPlayClosed1.Text = "Play"
         Me.gbPower.Controls.Add(Me.lblPowOptions)
+        Me.gbPower.Controls.Add(Me.Label81)
+        Me.gbPower.Controls.Add(Me.cmbTxFrqTablePwr)
         Me.gbPower.Controls.Add(Me.Label21)
         Me.gbPower.Controls.Add(Me.rtbTxFreqPwr)
         Me.gbPower.Controls.Add(Me.Label41)
-        Me.gbPower.Controls.Add(Me.Label81)
-        Me.gbPower.Controls.Add(Me.cmbTxFrqTablePwr)
         Me.gbPower.Controls.Add(Me.Label79)
         Me.gbPower.Controls.Add(Me.cmbTxSccPwr)
         Me.gbPower.Controls.Add(Me.Label80)
@@ -2244,7 +2245,7 @@ Partial Class frmMain
         Me.gbPower.Controls.Add(Me.GroupBox7)
         Me.gbPower.Location = New System.Drawing.Point(2, 54)
         Me.gbPower.Name = "gbPower"
-        Me.gbPower.Size = New System.Drawing.Size(996, 600)
+        Me.gbPower.Size = New System.Drawing.Size(996, 596)
         Me.gbPower.Visible = False
         Me.lblPowOptions.AutoSize = True
         Me.lblPowOptions.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -2252,30 +2253,30 @@ Partial Class frmMain
         Me.lblPowOptions.Name = "lblPowOptions"
         Me.lblPowOptions.Size = New System.Drawing.Size(110, 16)
         Me.lblPowOptions.Text = "Power Options"
+        Me.Label81.AutoSize = True
+        Me.Label81.Location = New System.Drawing.Point(14, 47)
+        Me.Label81.Name = "Label81"
+        Me.Label81.Size = New System.Drawing.Size(106, 17)
+        Me.Label81.Text = "Table Frequencies"
+        Me.cmbTxFrqTablePwr.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cmbTxFrqTablePwr.Location = New System.Drawing.Point(130, 43)
+        Me.cmbTxFrqTablePwr.Name = "cmbTxFrqTablePwr"
+        Me.cmbTxFrqTablePwr.Size = New System.Drawing.Size(200, 21)
         Me.Label21.AutoSize = True
-        Me.Label21.Location = New System.Drawing.Point(14, 47)
+        Me.Label21.Location = New System.Drawing.Point(14, 74)
         Me.Label21.Name = "Label21"
         Me.Label21.Size = New System.Drawing.Size(76, 17)
         Me.Label21.Text = "TX Frequency"
-        Me.rtbTxFreqPwr.Location = New System.Drawing.Point(130, 44)
+        Me.rtbTxFreqPwr.Location = New System.Drawing.Point(130, 71)
         Me.rtbTxFreqPwr.MaxLength = 10
         Me.rtbTxFreqPwr.Multiline = False
         Me.rtbTxFreqPwr.Name = "rtbTxFreqPwr"
         Me.rtbTxFreqPwr.Size = New System.Drawing.Size(90, 20)
         Me.Label41.AutoSize = True
-        Me.Label41.Location = New System.Drawing.Point(226, 47)
+        Me.Label41.Location = New System.Drawing.Point(226, 74)
         Me.Label41.Name = "Label41"
         Me.Label41.Size = New System.Drawing.Size(22, 17)
         Me.Label41.Text = "MHz"
-        Me.Label81.AutoSize = True
-        Me.Label81.Location = New System.Drawing.Point(14, 74)
-        Me.Label81.Name = "Label81"
-        Me.Label81.Size = New System.Drawing.Size(106, 17)
-        Me.Label81.Text = "Table Frequencies"
-        Me.cmbTxFrqTablePwr.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cmbTxFrqTablePwr.Location = New System.Drawing.Point(130, 70)
-        Me.cmbTxFrqTablePwr.Name = "cmbTxFrqTablePwr"
-        Me.cmbTxFrqTablePwr.Size = New System.Drawing.Size(200, 21)
         Me.Label79.AutoSize = True
         Me.Label79.Location = New System.Drawing.Point(14, 101)
         Me.Label79.Name = "Label79"
@@ -2960,7 +2961,7 @@ Partial Class frmMain
         Me.gbterminal.Controls.Add(Me.gbFlash)
         Me.gbterminal.Location = New System.Drawing.Point(2, 54)
         Me.gbterminal.Name = "gbterminal"
-        Me.gbterminal.Size = New System.Drawing.Size(996, 600)
+        Me.gbterminal.Size = New System.Drawing.Size(996, 596)
         Me.gbterminal.Text = "Terminal"
         Me.gbterminal.Visible = False
         Me.rtbTerminal.Location = New System.Drawing.Point(10, 20)
@@ -3104,7 +3105,7 @@ Partial Class frmMain
         Me.gbAlign.Controls.Add(Me.gbAlignSelect)
         Me.gbAlign.Location = New System.Drawing.Point(2, 54)
         Me.gbAlign.Name = "gbAlign"
-        Me.gbAlign.Size = New System.Drawing.Size(996, 600)
+        Me.gbAlign.Size = New System.Drawing.Size(996, 596)
         Me.gbAlign.Text = "Radio Alignment"
         Me.gbAlign.Visible = False
         Me.Label117.AutoSize = True
@@ -3485,7 +3486,7 @@ Partial Class frmMain
         Me.gbSelcall.Controls.Add(Me.Label83)
         Me.gbSelcall.Location = New System.Drawing.Point(2, 54)
         Me.gbSelcall.Name = "gbSelcall"
-        Me.gbSelcall.Size = New System.Drawing.Size(996, 600)
+        Me.gbSelcall.Size = New System.Drawing.Size(996, 596)
         Me.gbSelcall.Text = "Selcall ID Codes"
         Me.gbSelcall.Visible = False
         Me.Label115.AutoSize = True
@@ -3725,7 +3726,7 @@ Partial Class frmMain
         Me.gbProgID.Controls.Add(Me.gbPD)
         Me.gbProgID.Location = New System.Drawing.Point(2, 54)
         Me.gbProgID.Name = "gbProgID"
-        Me.gbProgID.Size = New System.Drawing.Size(996, 600)
+        Me.gbProgID.Size = New System.Drawing.Size(996, 596)
         Me.gbProgID.Text = "Radio Information"
         Me.gbProgID.Visible = False
         Me.gbRadioID.Controls.Add(Me.lblFWRev)
@@ -3810,7 +3811,7 @@ Partial Class frmMain
         Me.gbDebug.Controls.Add(Me.FlowLayoutPanel1)
         Me.gbDebug.Location = New System.Drawing.Point(2, 54)
         Me.gbDebug.Name = "gbDebug"
-        Me.gbDebug.Size = New System.Drawing.Size(996, 600)
+        Me.gbDebug.Size = New System.Drawing.Size(996, 596)
         Me.gbDebug.Text = "Debug"
         Me.gbDebug.Visible = False
         Me.FlowLayoutPanel1.Controls.Add(Me.GroupBox4)
@@ -3845,7 +3846,7 @@ Partial Class frmMain
         Me.tlpOK_Cancel.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 50.0!))
         Me.tlpOK_Cancel.Controls.Add(Me.OK_Button, 0, 0)
         Me.tlpOK_Cancel.Controls.Add(Me.Cancel_Button, 1, 0)
-        Me.tlpOK_Cancel.Location = New System.Drawing.Point(846, 658)
+        Me.tlpOK_Cancel.Location = New System.Drawing.Point(846, 652)
         Me.tlpOK_Cancel.Name = "tlpOK_Cancel"
         Me.tlpOK_Cancel.Size = New System.Drawing.Size(146, 29)
         Me.tlpOK_Cancel.Visible = False
@@ -3864,7 +3865,7 @@ Partial Class frmMain
         Me.Timer1.Interval = 5000
         Me.Timer_Flash.Interval = 10000
         Me.ToolTip1.AutoPopDelay = 20000
-        Me.ClientSize = New System.Drawing.Size(1000, 690)
+        Me.ClientSize = New System.Drawing.Size(1000, 684)
         Me.Controls.Add(Me.MenuStrip1)
         Me.Controls.Add(Me.Label1)
         Me.Controls.Add(Me.gbMain)
