@@ -756,7 +756,7 @@ Partial Class frmMain
         Me.Label1.AutoSize = True
         Me.Label1.Location = New System.Drawing.Point(12, 32)
         Me.Label1.Name = "Label1"
-        Me.Label1.Size = New System.Drawing.Size(76, 17)
+        Me.Label1.Size = New System.Drawing.Size(76, 13)
         Me.Label1.Text = "DisConnected"
         Me.gbMain.Controls.Add(Me.lblModel)
         Me.gbMain.Controls.Add(Me.Label11)
@@ -780,12 +780,12 @@ Partial Class frmMain
         Me.lblModel.AutoSize = True
         Me.lblModel.Location = New System.Drawing.Point(12, 20)
         Me.lblModel.Name = "lblModel"
-        Me.lblModel.Size = New System.Drawing.Size(40, 17)
+        Me.lblModel.Size = New System.Drawing.Size(40, 13)
         Me.lblModel.Text = "Model:"
         Me.Label11.AutoSize = True
         Me.Label11.Location = New System.Drawing.Point(12, 46)
         Me.Label11.Name = "Label11"
-        Me.Label11.Size = New System.Drawing.Size(76, 17)
+        Me.Label11.Size = New System.Drawing.Size(76, 13)
         Me.Label11.Text = "Customer ID:"
         Me.rtbCustID.Enabled = False
         Me.rtbCustID.Location = New System.Drawing.Point(110, 43)
@@ -840,7 +840,7 @@ Partial Class frmMain
         Me.lblNumInp.AutoSize = True
         Me.lblNumInp.Location = New System.Drawing.Point(9, 23)
         Me.lblNumInp.Name = "lblNumInp"
-        Me.lblNumInp.Size = New System.Drawing.Size(100, 17)
+        Me.lblNumInp.Size = New System.Drawing.Size(100, 13)
         Me.lblNumInp.Text = "Number of inputs"
         Me.cmbNumInp.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmbNumInp.Items.AddRange(New Object() {"1", "2", "3", "4"})
@@ -903,7 +903,7 @@ Partial Class frmMain
         Me.lblMsgLength.AutoSize = True
         Me.lblMsgLength.Location = New System.Drawing.Point(150, 10)
         Me.lblMsgLength.Name = "lblMsgLength"
-        Me.lblMsgLength.Size = New System.Drawing.Size(88, 17)
+        Me.lblMsgLength.Size = New System.Drawing.Size(88, 13)
         Me.lblMsgLength.Text = "Message length"
         Me.rtbGrpMsgLen.Location = New System.Drawing.Point(150, 30)
         Me.rtbGrpMsgLen.Multiline = False
@@ -913,7 +913,7 @@ Partial Class frmMain
         Me.lblsec2.AutoSize = True
         Me.lblsec2.Location = New System.Drawing.Point(206, 33)
         Me.lblsec2.Name = "lblsec2"
-        Me.lblsec2.Size = New System.Drawing.Size(22, 17)
+        Me.lblsec2.Size = New System.Drawing.Size(22, 13)
         Me.lblsec2.Text = "SEC"
         Me.gbPowerStrobe.Controls.Add(Me.rbPS250ms)
         Me.gbPowerStrobe.Controls.Add(Me.rbPS1s)
@@ -927,7 +927,6 @@ Partial Class frmMain
         Me.rbPS250ms.Location = New System.Drawing.Point(12, 20)
         Me.rbPS250ms.Name = "rbPS250ms"
         Me.rbPS250ms.Size = New System.Drawing.Size(60, 17)
-        Me.rbPS250ms.TabStop = True
         Me.rbPS250ms.Text = "250 ms"
         Me.rbPS1s.AutoSize = True
         Me.rbPS1s.Location = New System.Drawing.Point(110, 20)
@@ -943,7 +942,7 @@ Partial Class frmMain
         Me.lblMsgDlyTX.AutoSize = True
         Me.lblMsgDlyTX.Location = New System.Drawing.Point(668, 247)
         Me.lblMsgDlyTX.Name = "lblMsgDlyTX"
-        Me.lblMsgDlyTX.Size = New System.Drawing.Size(118, 17)
+        Me.lblMsgDlyTX.Size = New System.Drawing.Size(118, 13)
         Me.lblMsgDlyTX.Text = "Message delay on TX"
         Me.rtbMsgDlyTX.Location = New System.Drawing.Point(820, 244)
         Me.rtbMsgDlyTX.MaxLength = 4
@@ -958,7 +957,7 @@ Partial Class frmMain
         Me.lblsec.AutoSize = True
         Me.lblsec.Location = New System.Drawing.Point(876, 247)
         Me.lblsec.Name = "lblsec"
-        Me.lblsec.Size = New System.Drawing.Size(22, 17)
+        Me.lblsec.Size = New System.Drawing.Size(22, 13)
         Me.lblsec.Text = "SEC"
         Me.chkSupressMsg.AutoSize = True
         Me.chkSupressMsg.Location = New System.Drawing.Point(668, 276)
@@ -1028,7 +1027,7 @@ Partial Class frmMain
         Me.lblTblFreq_2.AutoSize = True
         Me.lblTblFreq_2.Location = New System.Drawing.Point(10, 25)
         Me.lblTblFreq_2.Name = "lblTblFreq_2"
-        Me.lblTblFreq_2.Size = New System.Drawing.Size(106, 17)
+        Me.lblTblFreq_2.Size = New System.Drawing.Size(106, 13)
         Me.lblTblFreq_2.Text = "Table Frequencies"
         Me.cmbTxFrqTable1_2.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmbTxFrqTable1_2.Location = New System.Drawing.Point(126, 21)
@@ -1037,7 +1036,7 @@ Partial Class frmMain
         Me.lblTX_Freq_2.AutoSize = True
         Me.lblTX_Freq_2.Location = New System.Drawing.Point(10, 52)
         Me.lblTX_Freq_2.Name = "lblTX_Freq_2"
-        Me.lblTX_Freq_2.Size = New System.Drawing.Size(76, 17)
+        Me.lblTX_Freq_2.Size = New System.Drawing.Size(76, 13)
         Me.lblTX_Freq_2.Text = "TX Frequency"
         Me.rtbTxFreq1_2.Location = New System.Drawing.Point(126, 49)
         Me.rtbTxFreq1_2.MaxLength = 10
@@ -1047,7 +1046,7 @@ Partial Class frmMain
         Me.lblHz_2.AutoSize = True
         Me.lblHz_2.Location = New System.Drawing.Point(222, 52)
         Me.lblHz_2.Name = "lblHz_2"
-        Me.lblHz_2.Size = New System.Drawing.Size(22, 17)
+        Me.lblHz_2.Size = New System.Drawing.Size(22, 13)
         Me.lblHz_2.Text = "MHz"
         Me.chkWidebandINPUT_2.AutoSize = True
         Me.chkWidebandINPUT_2.Enabled = False
@@ -1058,7 +1057,7 @@ Partial Class frmMain
         Me.lblQC_2.AutoSize = True
         Me.lblQC_2.Location = New System.Drawing.Point(10, 79)
         Me.lblQC_2.Name = "lblQC_2"
-        Me.lblQC_2.Size = New System.Drawing.Size(40, 17)
+        Me.lblQC_2.Size = New System.Drawing.Size(40, 13)
         Me.lblQC_2.Text = "QC/DQC"
         Me.cmbTxScc1_2.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmbTxScc1_2.Items.AddRange(New Object() {"0:      None()", "1:      QC 67", "2:      QC 71.9", "3:      QC 74.4", "4:      QC 77.0", "5:      QC 79.7", "6:      QC 82.5", "7:      QC 85.4", "8:      QC 88.5", "9:      QC 91.5", "10:     QC 94.8", "11:     QC 97.4", "12:     QC 100.0", "13:     QC 103.5", "14:     QC 107.2", "15:     QC 110.9", "16:     QC 114.8", "17:     QC 118.8", "18:     QC 123.0", "19:     QC 127.3", "20:     QC 131.8", "21:     QC 136.5", "22:     QC 141.3", "23:     QC 146.2", "24:     QC 151.4", "25:     QC 156.7", "26:     QC 162.2", "27:     QC 167.9", "28:     QC 173.8", "29:     QC 179.9", "30:     QC 186.2", "31:     QC 192.8", "32:     QC 203.5", "33:     QC 210.7", "34:     QC 218.1", "35:     QC 225.7", "36:     QC 233.6", "37:     QC 241.8", "38:     QC 250.3", "39:     QC 69.4", "40:     QC 159.8", "41:     QC 165.5", "42:     QC 171.3", "43:     QC 177.3", "44:     None()", "45:     QC 183.5", "46:     QC 189.9", "47:     QC 196.6", "48:     QC 199.5", "49:     QC 206.5", "50:     QC 229.1", "51:     QC 254.1", "DQC 23", "DQC 25", "DQC 26", "DQC 31", "DQC 32", "DQC 36", "DQC 43", "DQC 47", "DQC 51", "DQC 53", "DQC 54", "DQC 65", "DQC 71", "DQC 72", "DQC 73", "DQC 74", "DQC 114", "DQC 115", "DQC 116", "DQC 122", "DQC 125", "DQC 131", "DQC 132", "DQC 134", "DQC 143", "DQC 145", "DQC 152", "DQC 155", "DQC 156", "DQC 162", "DQC 165", "DQC 172", "DQC 174", "DQC 205", "DQC 212", "DQC 223", "DQC 225", "DQC 226", "DQC 243", "DQC 244", "DQC 245", "DQC 246", "DQC 251", "DQC 252", "DQC 255", "DQC 261", "DQC 263", "DQC 265", "DQC 266", "DQC 271", "DQC 274", "DQC 306", "DQC 311", "DQC 315", "DQC 325", "DQC 331", "DQC 332", "DQC 343", "DQC 346", "DQC 351", "DQC 356", "DQC 364", "DQC 365", "DQC 371", "DQC 411", "DQC 412", "DQC 413", "DQC 423", "DQC 431", "DQC 432", "DQC 445", "DQC 446", "DQC 452", "DQC 454", "DQC 455", "DQC 462", "DQC 464", "DQC 465", "DQC 466", "DQC 503", "DQC 506", "DQC 516", "DQC 523", "DQC 532", "DQC 546", "DQC 565", "DQC 606", "DQC 612", "DQC 624", "DQC 627", "DQC 631", "DQC 632", "DQC 645", "DQC 654", "DQC 662", "DQC 664", "DQC 703", "DQC 712", "DQC 723", "DQC 731", "DQC 732", "DQC 734", "DQC 743", "DQC 754"})
@@ -1135,7 +1134,7 @@ Partial Class frmMain
         Me.lblDTMF_1cl_2.AutoSize = True
         Me.lblDTMF_1cl_2.Location = New System.Drawing.Point(3, 8)
         Me.lblDTMF_1cl_2.Name = "lblDTMF_1cl_2"
-        Me.lblDTMF_1cl_2.Size = New System.Drawing.Size(58, 17)
+        Me.lblDTMF_1cl_2.Size = New System.Drawing.Size(58, 13)
         Me.lblDTMF_1cl_2.Text = "DTMF code"
         Me.rtbDTMF_1cl_2.Location = New System.Drawing.Point(100, 5)
         Me.rtbDTMF_1cl_2.MaxLength = 9
@@ -1152,7 +1151,7 @@ Partial Class frmMain
         Me.lblSelcall_1cl_2.AutoSize = True
         Me.lblSelcall_1cl_2.Location = New System.Drawing.Point(3, 8)
         Me.lblSelcall_1cl_2.Name = "lblSelcall_1cl_2"
-        Me.lblSelcall_1cl_2.Size = New System.Drawing.Size(64, 17)
+        Me.lblSelcall_1cl_2.Size = New System.Drawing.Size(64, 13)
         Me.lblSelcall_1cl_2.Text = "Selcall ID"
         Me.rtbSelcall_1cl_2.Location = New System.Drawing.Point(100, 5)
         Me.rtbSelcall_1cl_2.MaxLength = 7
@@ -1183,17 +1182,17 @@ Partial Class frmMain
         Me.lblRepMsgOnTx_2.AutoSize = True
         Me.lblRepMsgOnTx_2.Location = New System.Drawing.Point(10, 45)
         Me.lblRepMsgOnTx_2.Name = "lblRepMsgOnTx_2"
-        Me.lblRepMsgOnTx_2.Size = New System.Drawing.Size(202, 17)
+        Me.lblRepMsgOnTx_2.Size = New System.Drawing.Size(202, 13)
         Me.lblRepMsgOnTx_2.Text = "Play message on each transmission"
         Me.lblNumMsgTxs_2.AutoSize = True
         Me.lblNumMsgTxs_2.Location = New System.Drawing.Point(10, 73)
         Me.lblNumMsgTxs_2.Name = "lblNumMsgTxs_2"
-        Me.lblNumMsgTxs_2.Size = New System.Drawing.Size(190, 17)
+        Me.lblNumMsgTxs_2.Size = New System.Drawing.Size(190, 13)
         Me.lblNumMsgTxs_2.Text = "Number of message transmissions"
         Me.lblTimeBetnTxs_2.AutoSize = True
         Me.lblTimeBetnTxs_2.Location = New System.Drawing.Point(10, 101)
         Me.lblTimeBetnTxs_2.Name = "lblTimeBetnTxs_2"
-        Me.lblTimeBetnTxs_2.Size = New System.Drawing.Size(160, 17)
+        Me.lblTimeBetnTxs_2.Size = New System.Drawing.Size(160, 13)
         Me.lblTimeBetnTxs_2.Text = "Time between transmissions"
         Me.pnlMsgRepOpen_2.Controls.Add(Me.lblMsgRepReset_2)
         Me.pnlMsgRepOpen_2.Controls.Add(Me.cmbRepeatPhraseOP1_2)
@@ -1203,7 +1202,7 @@ Partial Class frmMain
         Me.lblMsgRepReset_2.AutoSize = True
         Me.lblMsgRepReset_2.Location = New System.Drawing.Point(3, 5)
         Me.lblMsgRepReset_2.Name = "lblMsgRepReset_2"
-        Me.lblMsgRepReset_2.Size = New System.Drawing.Size(34, 17)
+        Me.lblMsgRepReset_2.Size = New System.Drawing.Size(34, 13)
         Me.lblMsgRepReset_2.Text = "RESET"
         Me.cmbRepeatPhraseOP1_2.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmbRepeatPhraseOP1_2.Items.AddRange(New Object() {"1", "2", "3", "4", "5", "6", "7", "8", "9"})
@@ -1220,7 +1219,7 @@ Partial Class frmMain
         Me.lblMsgRepAssist_2.AutoSize = True
         Me.lblMsgRepAssist_2.Location = New System.Drawing.Point(3, 5)
         Me.lblMsgRepAssist_2.Name = "lblMsgRepAssist_2"
-        Me.lblMsgRepAssist_2.Size = New System.Drawing.Size(40, 17)
+        Me.lblMsgRepAssist_2.Size = New System.Drawing.Size(40, 13)
         Me.lblMsgRepAssist_2.Text = "ASSIST"
         Me.cmbRepeatPhraseCL1_2.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmbRepeatPhraseCL1_2.Items.AddRange(New Object() {"1", "2", "3", "4", "5", "6", "7", "8", "9"})
@@ -1277,13 +1276,13 @@ Partial Class frmMain
         Me.lblVM_MaxRecTime.AutoSize = True
         Me.lblVM_MaxRecTime.Location = New System.Drawing.Point(133, 5)
         Me.lblVM_MaxRecTime.Name = "lblVM_MaxRecTime"
-        Me.lblVM_MaxRecTime.Size = New System.Drawing.Size(100, 17)
+        Me.lblVM_MaxRecTime.Size = New System.Drawing.Size(100, 13)
         Me.lblVM_MaxRecTime.Text = "Max. record time"
         Me.lblVMReset_2.Anchor = System.Windows.Forms.AnchorStyles.Left
         Me.lblVMReset_2.AutoSize = True
         Me.lblVMReset_2.Location = New System.Drawing.Point(3, 28)
         Me.lblVMReset_2.Name = "lblVMReset_2"
-        Me.lblVMReset_2.Size = New System.Drawing.Size(34, 17)
+        Me.lblVMReset_2.Size = New System.Drawing.Size(34, 13)
         Me.lblVMReset_2.Text = "RESET"
         Me.rtbOpen_Time1_2.Location = New System.Drawing.Point(133, 24)
         Me.rtbOpen_Time1_2.Margin = New System.Windows.Forms.Padding(3, 1, 3, 1)
@@ -1305,7 +1304,7 @@ Partial Class frmMain
         Me.lblVMAssist_2.AutoSize = True
         Me.lblVMAssist_2.Location = New System.Drawing.Point(3, 51)
         Me.lblVMAssist_2.Name = "lblVMAssist_2"
-        Me.lblVMAssist_2.Size = New System.Drawing.Size(40, 17)
+        Me.lblVMAssist_2.Size = New System.Drawing.Size(40, 13)
         Me.lblVMAssist_2.Text = "ASSIST"
         Me.rtbClosed_Time1_2.Location = New System.Drawing.Point(133, 47)
         Me.rtbClosed_Time1_2.Margin = New System.Windows.Forms.Padding(3, 1, 3, 1)
@@ -1327,7 +1326,7 @@ Partial Class frmMain
         Me.lbl_LoBat_Time_2.AutoSize = True
         Me.lbl_LoBat_Time_2.Location = New System.Drawing.Point(3, 74)
         Me.lbl_LoBat_Time_2.Name = "lbl_LoBat_Time_2"
-        Me.lbl_LoBat_Time_2.Size = New System.Drawing.Size(70, 17)
+        Me.lbl_LoBat_Time_2.Size = New System.Drawing.Size(70, 13)
         Me.lbl_LoBat_Time_2.Text = "Low Battery"
         Me.rtb_LoBat_Time_2.Location = New System.Drawing.Point(133, 70)
         Me.rtb_LoBat_Time_2.Margin = New System.Windows.Forms.Padding(3, 1, 3, 1)
@@ -1349,7 +1348,7 @@ Partial Class frmMain
         Me.lblPowerFail_2.AutoSize = True
         Me.lblPowerFail_2.Location = New System.Drawing.Point(3, 97)
         Me.lblPowerFail_2.Name = "lblPowerFail_2"
-        Me.lblPowerFail_2.Size = New System.Drawing.Size(52, 17)
+        Me.lblPowerFail_2.Size = New System.Drawing.Size(52, 13)
         Me.lblPowerFail_2.Text = "Escalate"
         Me.rtb_PwrFail_Time_2.Location = New System.Drawing.Point(133, 93)
         Me.rtb_PwrFail_Time_2.Margin = New System.Windows.Forms.Padding(3, 1, 3, 1)
@@ -1385,7 +1384,7 @@ Partial Class frmMain
         Me.lblMsgDlyTX_2.AutoSize = True
         Me.lblMsgDlyTX_2.Location = New System.Drawing.Point(14, 401)
         Me.lblMsgDlyTX_2.Name = "lblMsgDlyTX_2"
-        Me.lblMsgDlyTX_2.Size = New System.Drawing.Size(118, 17)
+        Me.lblMsgDlyTX_2.Size = New System.Drawing.Size(118, 13)
         Me.lblMsgDlyTX_2.Text = "Message delay on TX"
         Me.rtbMsgDlyTX_2.Location = New System.Drawing.Point(160, 398)
         Me.rtbMsgDlyTX_2.MaxLength = 4
@@ -1396,12 +1395,12 @@ Partial Class frmMain
         Me.lblsec_2.AutoSize = True
         Me.lblsec_2.Location = New System.Drawing.Point(216, 401)
         Me.lblsec_2.Name = "lblsec_2"
-        Me.lblsec_2.Size = New System.Drawing.Size(22, 17)
+        Me.lblsec_2.Size = New System.Drawing.Size(22, 13)
         Me.lblsec_2.Text = "SEC"
         Me.lblEscMsgOn.AutoSize = True
         Me.lblEscMsgOn.Location = New System.Drawing.Point(504, 323)
         Me.lblEscMsgOn.Name = "lblEscMsgOn"
-        Me.lblEscMsgOn.Size = New System.Drawing.Size(100, 17)
+        Me.lblEscMsgOn.Size = New System.Drawing.Size(100, 13)
         Me.lblEscMsgOn.Text = "Escalate message"
         Me.cmbEscMsgOn.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmbEscMsgOn.Items.AddRange(New Object() {"Off", "Transmission 1", "Transmission 2", "Transmission 3", "Transmission 4", "Transmission 5", "Transmission 6", "Transmission 7", "Transmission 8", "Transmission 9", "Transmission 10", "Transmission 11", "Transmission 12", "Transmission 13", "Transmission 14", "Transmission 15"})
@@ -1411,7 +1410,7 @@ Partial Class frmMain
         Me.lblTimeBetweenMsgESC.AutoSize = True
         Me.lblTimeBetweenMsgESC.Location = New System.Drawing.Point(504, 351)
         Me.lblTimeBetweenMsgESC.Name = "lblTimeBetweenMsgESC"
-        Me.lblTimeBetweenMsgESC.Size = New System.Drawing.Size(214, 17)
+        Me.lblTimeBetweenMsgESC.Size = New System.Drawing.Size(214, 13)
         Me.lblTimeBetweenMsgESC.Text = "Time between Escalate transmissions"
         Me.cmbTimeBetweenMsgESC.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmbTimeBetweenMsgESC.Items.AddRange(New Object() {"No Message", "30 Seconds", "45 Seconds", "1 Minute", "2 Minutes", "3 Minutes", "4 Minutes", "5 Minutes", "10 Minutes", "15 Minutes", "20 Minutes", "30 Minutes", "45 Minutes", "1 Hour", "2 Hours"})
@@ -1440,7 +1439,7 @@ Partial Class frmMain
         Me.Label30.AutoSize = True
         Me.Label30.Location = New System.Drawing.Point(10, 25)
         Me.Label30.Name = "Label30"
-        Me.Label30.Size = New System.Drawing.Size(106, 17)
+        Me.Label30.Size = New System.Drawing.Size(106, 13)
         Me.Label30.Text = "Table Frequencies"
         Me.cmbTxFrqTable1_3.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmbTxFrqTable1_3.Location = New System.Drawing.Point(126, 21)
@@ -1449,7 +1448,7 @@ Partial Class frmMain
         Me.Label31.AutoSize = True
         Me.Label31.Location = New System.Drawing.Point(10, 52)
         Me.Label31.Name = "Label31"
-        Me.Label31.Size = New System.Drawing.Size(76, 17)
+        Me.Label31.Size = New System.Drawing.Size(76, 13)
         Me.Label31.Text = "TX Frequency"
         Me.rtbTxFreq1_3.Location = New System.Drawing.Point(126, 49)
         Me.rtbTxFreq1_3.MaxLength = 10
@@ -1459,7 +1458,7 @@ Partial Class frmMain
         Me.Label33.AutoSize = True
         Me.Label33.Location = New System.Drawing.Point(222, 52)
         Me.Label33.Name = "Label33"
-        Me.Label33.Size = New System.Drawing.Size(22, 17)
+        Me.Label33.Size = New System.Drawing.Size(22, 13)
         Me.Label33.Text = "MHz"
         Me.chkWidebandINPUT_3.AutoSize = True
         Me.chkWidebandINPUT_3.Enabled = False
@@ -1470,7 +1469,7 @@ Partial Class frmMain
         Me.Label32.AutoSize = True
         Me.Label32.Location = New System.Drawing.Point(10, 79)
         Me.Label32.Name = "Label32"
-        Me.Label32.Size = New System.Drawing.Size(40, 17)
+        Me.Label32.Size = New System.Drawing.Size(40, 13)
         Me.Label32.Text = "QC/DQC"
         Me.cmbTxScc1_3.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmbTxScc1_3.Items.AddRange(New Object() {"0:      None()", "1:      QC 67", "2:      QC 71.9", "3:      QC 74.4", "4:      QC 77.0", "5:      QC 79.7", "6:      QC 82.5", "7:      QC 85.4", "8:      QC 88.5", "9:      QC 91.5", "10:     QC 94.8", "11:     QC 97.4", "12:     QC 100.0", "13:     QC 103.5", "14:     QC 107.2", "15:     QC 110.9", "16:     QC 114.8", "17:     QC 118.8", "18:     QC 123.0", "19:     QC 127.3", "20:     QC 131.8", "21:     QC 136.5", "22:     QC 141.3", "23:     QC 146.2", "24:     QC 151.4", "25:     QC 156.7", "26:     QC 162.2", "27:     QC 167.9", "28:     QC 173.8", "29:     QC 179.9", "30:     QC 186.2", "31:     QC 192.8", "32:     QC 203.5", "33:     QC 210.7", "34:     QC 218.1", "35:     QC 225.7", "36:     QC 233.6", "37:     QC 241.8", "38:     QC 250.3", "39:     QC 69.4", "40:     QC 159.8", "41:     QC 165.5", "42:     QC 171.3", "43:     QC 177.3", "44:     None()", "45:     QC 183.5", "46:     QC 189.9", "47:     QC 196.6", "48:     QC 199.5", "49:     QC 206.5", "50:     QC 229.1", "51:     QC 254.1", "DQC 23", "DQC 25", "DQC 26", "DQC 31", "DQC 32", "DQC 36", "DQC 43", "DQC 47", "DQC 51", "DQC 53", "DQC 54", "DQC 65", "DQC 71", "DQC 72", "DQC 73", "DQC 74", "DQC 114", "DQC 115", "DQC 116", "DQC 122", "DQC 125", "DQC 131", "DQC 132", "DQC 134", "DQC 143", "DQC 145", "DQC 152", "DQC 155", "DQC 156", "DQC 162", "DQC 165", "DQC 172", "DQC 174", "DQC 205", "DQC 212", "DQC 223", "DQC 225", "DQC 226", "DQC 243", "DQC 244", "DQC 245", "DQC 246", "DQC 251", "DQC 252", "DQC 255", "DQC 261", "DQC 263", "DQC 265", "DQC 266", "DQC 271", "DQC 274", "DQC 306", "DQC 311", "DQC 315", "DQC 325", "DQC 331", "DQC 332", "DQC 343", "DQC 346", "DQC 351", "DQC 356", "DQC 364", "DQC 365", "DQC 371", "DQC 411", "DQC 412", "DQC 413", "DQC 423", "DQC 431", "DQC 432", "DQC 445", "DQC 446", "DQC 452", "DQC 454", "DQC 455", "DQC 462", "DQC 464", "DQC 465", "DQC 466", "DQC 503", "DQC 506", "DQC 516", "DQC 523", "DQC 532", "DQC 546", "DQC 565", "DQC 606", "DQC 612", "DQC 624", "DQC 627", "DQC 631", "DQC 632", "DQC 645", "DQC 654", "DQC 662", "DQC 664", "DQC 703", "DQC 712", "DQC 723", "DQC 731", "DQC 732", "DQC 734", "DQC 743", "DQC 754"})
@@ -1527,7 +1526,7 @@ Partial Class frmMain
         Me.Label2.AutoSize = True
         Me.Label2.Location = New System.Drawing.Point(3, 8)
         Me.Label2.Name = "Label2"
-        Me.Label2.Size = New System.Drawing.Size(58, 17)
+        Me.Label2.Size = New System.Drawing.Size(58, 13)
         Me.Label2.Text = "DTMF code"
         Me.rtbDTMF_ESC.Location = New System.Drawing.Point(100, 5)
         Me.rtbDTMF_ESC.MaxLength = 9
@@ -1544,7 +1543,7 @@ Partial Class frmMain
         Me.Label34.AutoSize = True
         Me.Label34.Location = New System.Drawing.Point(3, 8)
         Me.Label34.Name = "Label34"
-        Me.Label34.Size = New System.Drawing.Size(64, 17)
+        Me.Label34.Size = New System.Drawing.Size(64, 13)
         Me.Label34.Text = "Selcall ID"
         Me.rtbSelcall_ESC.Location = New System.Drawing.Point(100, 5)
         Me.rtbSelcall_ESC.MaxLength = 7
@@ -1561,7 +1560,7 @@ Partial Class frmMain
         Me.Label13.AutoSize = True
         Me.Label13.Location = New System.Drawing.Point(3, 8)
         Me.Label13.Name = "Label13"
-        Me.Label13.Size = New System.Drawing.Size(4, 17)
+        Me.Label13.Size = New System.Drawing.Size(4, 13)
         Me.Label13.Text = ""
         Me.RichTextBox2.Location = New System.Drawing.Point(100, 5)
         Me.RichTextBox2.Multiline = False
@@ -1582,7 +1581,7 @@ Partial Class frmMain
         Me.Label35.AutoSize = True
         Me.Label35.Location = New System.Drawing.Point(14, 566)
         Me.Label35.Name = "Label35"
-        Me.Label35.Size = New System.Drawing.Size(4, 17)
+        Me.Label35.Size = New System.Drawing.Size(4, 13)
         Me.Label35.Text = ""
         Me.gbInput1.Controls.Add(Me.lblInputNum)
         Me.gbInput1.Controls.Add(Me.gbFreq)
@@ -1624,7 +1623,7 @@ Partial Class frmMain
         Me.lblTblFreq.AutoSize = True
         Me.lblTblFreq.Location = New System.Drawing.Point(10, 25)
         Me.lblTblFreq.Name = "lblTblFreq"
-        Me.lblTblFreq.Size = New System.Drawing.Size(106, 17)
+        Me.lblTblFreq.Size = New System.Drawing.Size(106, 13)
         Me.lblTblFreq.Text = "Table Frequencies"
         Me.cmbTxFrqTable1.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmbTxFrqTable1.Location = New System.Drawing.Point(126, 21)
@@ -1633,7 +1632,7 @@ Partial Class frmMain
         Me.lblTX_Freq.AutoSize = True
         Me.lblTX_Freq.Location = New System.Drawing.Point(10, 52)
         Me.lblTX_Freq.Name = "lblTX_Freq"
-        Me.lblTX_Freq.Size = New System.Drawing.Size(76, 17)
+        Me.lblTX_Freq.Size = New System.Drawing.Size(76, 13)
         Me.lblTX_Freq.Text = "TX Frequency"
         Me.rtbTxFreq1.Location = New System.Drawing.Point(126, 49)
         Me.rtbTxFreq1.MaxLength = 10
@@ -1643,12 +1642,12 @@ Partial Class frmMain
         Me.lblMHz.AutoSize = True
         Me.lblMHz.Location = New System.Drawing.Point(222, 52)
         Me.lblMHz.Name = "lblMHz"
-        Me.lblMHz.Size = New System.Drawing.Size(22, 17)
+        Me.lblMHz.Size = New System.Drawing.Size(22, 13)
         Me.lblMHz.Text = "MHz"
         Me.lblQC.AutoSize = True
         Me.lblQC.Location = New System.Drawing.Point(10, 79)
         Me.lblQC.Name = "lblQC"
-        Me.lblQC.Size = New System.Drawing.Size(40, 17)
+        Me.lblQC.Size = New System.Drawing.Size(40, 13)
         Me.lblQC.Text = "QC/DQC"
         Me.cmbTxScc1.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmbTxScc1.Items.AddRange(New Object() {"0:      None()", "1:      QC 67", "2:      QC 71.9", "3:      QC 74.4", "4:      QC 77.0", "5:      QC 79.7", "6:      QC 82.5", "7:      QC 85.4", "8:      QC 88.5", "9:      QC 91.5", "10:     QC 94.8", "11:     QC 97.4", "12:     QC 100.0", "13:     QC 103.5", "14:     QC 107.2", "15:     QC 110.9", "16:     QC 114.8", "17:     QC 118.8", "18:     QC 123.0", "19:     QC 127.3", "20:     QC 131.8", "21:     QC 136.5", "22:     QC 141.3", "23:     QC 146.2", "24:     QC 151.4", "25:     QC 156.7", "26:     QC 162.2", "27:     QC 167.9", "28:     QC 173.8", "29:     QC 179.9", "30:     QC 186.2", "31:     QC 192.8", "32:     QC 203.5", "33:     QC 210.7", "34:     QC 218.1", "35:     QC 225.7", "36:     QC 233.6", "37:     QC 241.8", "38:     QC 250.3", "39:     QC 69.4", "40:     QC 159.8", "41:     QC 165.5", "42:     QC 171.3", "43:     QC 177.3", "44:     None()", "45:     QC 183.5", "46:     QC 189.9", "47:     QC 196.6", "48:     QC 199.5", "49:     QC 206.5", "50:     QC 229.1", "51:     QC 254.1", "DQC 23", "DQC 25", "DQC 26", "DQC 31", "DQC 32", "DQC 36", "DQC 43", "DQC 47", "DQC 51", "DQC 53", "DQC 54", "DQC 65", "DQC 71", "DQC 72", "DQC 73", "DQC 74", "DQC 114", "DQC 115", "DQC 116", "DQC 122", "DQC 125", "DQC 131", "DQC 132", "DQC 134", "DQC 143", "DQC 145", "DQC 152", "DQC 155", "DQC 156", "DQC 162", "DQC 165", "DQC 172", "DQC 174", "DQC 205", "DQC 212", "DQC 223", "DQC 225", "DQC 226", "DQC 243", "DQC 244", "DQC 245", "DQC 246", "DQC 251", "DQC 252", "DQC 255", "DQC 261", "DQC 263", "DQC 265", "DQC 266", "DQC 271", "DQC 274", "DQC 306", "DQC 311", "DQC 315", "DQC 325", "DQC 331", "DQC 332", "DQC 343", "DQC 346", "DQC 351", "DQC 356", "DQC 364", "DQC 365", "DQC 371", "DQC 411", "DQC 412", "DQC 413", "DQC 423", "DQC 431", "DQC 432", "DQC 445", "DQC 446", "DQC 452", "DQC 454", "DQC 455", "DQC 462", "DQC 464", "DQC 465", "DQC 466", "DQC 503", "DQC 506", "DQC 516", "DQC 523", "DQC 532", "DQC 546", "DQC 565", "DQC 606", "DQC 612", "DQC 624", "DQC 627", "DQC 631", "DQC 632", "DQC 645", "DQC 654", "DQC 662", "DQC 664", "DQC 703", "DQC 712", "DQC 723", "DQC 731", "DQC 732", "DQC 734", "DQC 743", "DQC 754"})
@@ -1658,7 +1657,7 @@ Partial Class frmMain
         Me.lblHz.AutoSize = True
         Me.lblHz.Location = New System.Drawing.Point(282, 79)
         Me.lblHz.Name = "lblHz"
-        Me.lblHz.Size = New System.Drawing.Size(16, 17)
+        Me.lblHz.Size = New System.Drawing.Size(16, 13)
         Me.lblHz.Text = "Hz"
         Me.chkQCEncodePol1.AutoSize = True
         Me.chkQCEncodePol1.Enabled = False
@@ -1735,12 +1734,12 @@ Partial Class frmMain
         Me.Label8.AutoSize = True
         Me.Label8.Location = New System.Drawing.Point(320, 24)
         Me.Label8.Name = "Label8"
-        Me.Label8.Size = New System.Drawing.Size(4, 17)
+        Me.Label8.Size = New System.Drawing.Size(4, 13)
         Me.Label8.Text = ""
         Me.Label9.AutoSize = True
         Me.Label9.Location = New System.Drawing.Point(320, 50)
         Me.Label9.Name = "Label9"
-        Me.Label9.Size = New System.Drawing.Size(4, 17)
+        Me.Label9.Size = New System.Drawing.Size(4, 13)
         Me.Label9.Text = ""
         Me.gbAnalogSet1.Controls.Add(Me.Label113)
         Me.gbAnalogSet1.Controls.Add(Me.rtbHiAnaSetPt1)
@@ -1755,7 +1754,7 @@ Partial Class frmMain
         Me.Label113.AutoSize = True
         Me.Label113.Location = New System.Drawing.Point(10, 25)
         Me.Label113.Name = "Label113"
-        Me.Label113.Size = New System.Drawing.Size(160, 17)
+        Me.Label113.Size = New System.Drawing.Size(160, 13)
         Me.Label113.Text = "High Analog Setpoint (VDC)"
         Me.rtbHiAnaSetPt1.Location = New System.Drawing.Point(236, 22)
         Me.rtbHiAnaSetPt1.MaxLength = 5
@@ -1766,7 +1765,7 @@ Partial Class frmMain
         Me.Label111.AutoSize = True
         Me.Label111.Location = New System.Drawing.Point(10, 51)
         Me.Label111.Name = "Label111"
-        Me.Label111.Size = New System.Drawing.Size(154, 17)
+        Me.Label111.Size = New System.Drawing.Size(154, 13)
         Me.Label111.Text = "Low Analog Setpoint (VDC)"
         Me.rtbLoAnaSetPt1.Location = New System.Drawing.Point(236, 48)
         Me.rtbLoAnaSetPt1.MaxLength = 5
@@ -1777,7 +1776,7 @@ Partial Class frmMain
         Me.Label7.AutoSize = True
         Me.Label7.Location = New System.Drawing.Point(10, 77)
         Me.Label7.Name = "Label7"
-        Me.Label7.Size = New System.Drawing.Size(100, 17)
+        Me.Label7.Size = New System.Drawing.Size(100, 13)
         Me.Label7.Text = "Hysteresis (VDC)"
         Me.rtbHyst1.Location = New System.Drawing.Point(236, 74)
         Me.rtbHyst1.MaxLength = 5
@@ -1841,35 +1840,35 @@ Partial Class frmMain
         Me.lblInputOpOpen.AutoSize = True
         Me.lblInputOpOpen.Location = New System.Drawing.Point(253, 15)
         Me.lblInputOpOpen.Name = "lblInputOpOpen"
-        Me.lblInputOpOpen.Size = New System.Drawing.Size(28, 17)
+        Me.lblInputOpOpen.Size = New System.Drawing.Size(28, 13)
         Me.lblInputOpOpen.Text = "OPEN"
         Me.lblInputOpReset.AutoSize = True
         Me.lblInputOpReset.Location = New System.Drawing.Point(253, 15)
         Me.lblInputOpReset.Name = "lblInputOpReset"
-        Me.lblInputOpReset.Size = New System.Drawing.Size(34, 17)
+        Me.lblInputOpReset.Size = New System.Drawing.Size(34, 13)
         Me.lblInputOpReset.Text = "RESET"
         Me.lblInputOpReset.Visible = False
         Me.lblInputOpKeyfobOp.AutoSize = True
         Me.lblInputOpKeyfobOp.Location = New System.Drawing.Point(253, 15)
         Me.lblInputOpKeyfobOp.Name = "lblInputOpKeyfobOp"
-        Me.lblInputOpKeyfobOp.Size = New System.Drawing.Size(100, 17)
+        Me.lblInputOpKeyfobOp.Size = New System.Drawing.Size(100, 13)
         Me.lblInputOpKeyfobOp.Text = "RENVERA-KEYFOB-1"
         Me.lblInputOpKeyfobOp.Visible = False
         Me.lblInputOpClosed.AutoSize = True
         Me.lblInputOpClosed.Location = New System.Drawing.Point(449, 15)
         Me.lblInputOpClosed.Name = "lblInputOpClosed"
-        Me.lblInputOpClosed.Size = New System.Drawing.Size(40, 17)
+        Me.lblInputOpClosed.Size = New System.Drawing.Size(40, 13)
         Me.lblInputOpClosed.Text = "CLOSED"
         Me.lblInputOpAssist.AutoSize = True
         Me.lblInputOpAssist.Location = New System.Drawing.Point(449, 15)
         Me.lblInputOpAssist.Name = "lblInputOpAssist"
-        Me.lblInputOpAssist.Size = New System.Drawing.Size(40, 17)
+        Me.lblInputOpAssist.Size = New System.Drawing.Size(40, 13)
         Me.lblInputOpAssist.Text = "ASSIST"
         Me.lblInputOpAssist.Visible = False
         Me.lblInputOpKeyfobCl.AutoSize = True
         Me.lblInputOpKeyfobCl.Location = New System.Drawing.Point(449, 15)
         Me.lblInputOpKeyfobCl.Name = "lblInputOpKeyfobCl"
-        Me.lblInputOpKeyfobCl.Size = New System.Drawing.Size(100, 17)
+        Me.lblInputOpKeyfobCl.Size = New System.Drawing.Size(100, 13)
         Me.lblInputOpKeyfobCl.Text = "RENVERA-KEYFOB-2"
         Me.lblInputOpKeyfobCl.Visible = False
         Me.pnlInOPOpen.Controls.Add(Me.cmbDebounceTimeOp1)
@@ -1923,35 +1922,35 @@ Partial Class frmMain
         Me.lblANIOpen.AutoSize = True
         Me.lblANIOpen.Location = New System.Drawing.Point(253, 15)
         Me.lblANIOpen.Name = "lblANIOpen"
-        Me.lblANIOpen.Size = New System.Drawing.Size(28, 17)
+        Me.lblANIOpen.Size = New System.Drawing.Size(28, 13)
         Me.lblANIOpen.Text = "OPEN"
         Me.lblANIReset.AutoSize = True
         Me.lblANIReset.Location = New System.Drawing.Point(253, 15)
         Me.lblANIReset.Name = "lblANIReset"
-        Me.lblANIReset.Size = New System.Drawing.Size(34, 17)
+        Me.lblANIReset.Size = New System.Drawing.Size(34, 13)
         Me.lblANIReset.Text = "RESET"
         Me.lblANIReset.Visible = False
         Me.lblANIKeyOp.AutoSize = True
         Me.lblANIKeyOp.Location = New System.Drawing.Point(253, 15)
         Me.lblANIKeyOp.Name = "lblANIKeyOp"
-        Me.lblANIKeyOp.Size = New System.Drawing.Size(100, 17)
+        Me.lblANIKeyOp.Size = New System.Drawing.Size(100, 13)
         Me.lblANIKeyOp.Text = "RENVERA-KEYFOB-1"
         Me.lblANIKeyOp.Visible = False
         Me.lblANIClosed.AutoSize = True
         Me.lblANIClosed.Location = New System.Drawing.Point(449, 15)
         Me.lblANIClosed.Name = "lblANIClosed"
-        Me.lblANIClosed.Size = New System.Drawing.Size(40, 17)
+        Me.lblANIClosed.Size = New System.Drawing.Size(40, 13)
         Me.lblANIClosed.Text = "CLOSED"
         Me.lblANIAssist.AutoSize = True
         Me.lblANIAssist.Location = New System.Drawing.Point(449, 15)
         Me.lblANIAssist.Name = "lblANIAssist"
-        Me.lblANIAssist.Size = New System.Drawing.Size(40, 17)
+        Me.lblANIAssist.Size = New System.Drawing.Size(40, 13)
         Me.lblANIAssist.Text = "ASSIST"
         Me.lblANIAssist.Visible = False
         Me.lblANIKeyCl.AutoSize = True
         Me.lblANIKeyCl.Location = New System.Drawing.Point(449, 15)
         Me.lblANIKeyCl.Name = "lblANIKeyCl"
-        Me.lblANIKeyCl.Size = New System.Drawing.Size(100, 17)
+        Me.lblANIKeyCl.Size = New System.Drawing.Size(100, 13)
         Me.lblANIKeyCl.Text = "RENVERA-KEYFOB-2"
         Me.lblANIKeyCl.Visible = False
         Me.pnlANIOpen.Controls.Add(Me.lblDTMF_1op)
@@ -1964,7 +1963,7 @@ Partial Class frmMain
         Me.lblDTMF_1op.AutoSize = True
         Me.lblDTMF_1op.Location = New System.Drawing.Point(3, 8)
         Me.lblDTMF_1op.Name = "lblDTMF_1op"
-        Me.lblDTMF_1op.Size = New System.Drawing.Size(28, 17)
+        Me.lblDTMF_1op.Size = New System.Drawing.Size(28, 13)
         Me.lblDTMF_1op.Text = "DTMF"
         Me.rtbDTMF_1op.Location = New System.Drawing.Point(70, 5)
         Me.rtbDTMF_1op.MaxLength = 9
@@ -1974,7 +1973,7 @@ Partial Class frmMain
         Me.lblSelcall_1op.AutoSize = True
         Me.lblSelcall_1op.Location = New System.Drawing.Point(3, 8)
         Me.lblSelcall_1op.Name = "lblSelcall_1op"
-        Me.lblSelcall_1op.Size = New System.Drawing.Size(64, 17)
+        Me.lblSelcall_1op.Size = New System.Drawing.Size(64, 13)
         Me.lblSelcall_1op.Text = "Selcall ID"
         Me.lblSelcall_1op.Visible = False
         Me.rtbSelcall_1op.Location = New System.Drawing.Point(70, 5)
@@ -1993,7 +1992,7 @@ Partial Class frmMain
         Me.lblDTMF_1cl.AutoSize = True
         Me.lblDTMF_1cl.Location = New System.Drawing.Point(3, 8)
         Me.lblDTMF_1cl.Name = "lblDTMF_1cl"
-        Me.lblDTMF_1cl.Size = New System.Drawing.Size(28, 17)
+        Me.lblDTMF_1cl.Size = New System.Drawing.Size(28, 13)
         Me.lblDTMF_1cl.Text = "DTMF"
         Me.rtbDTMF_1cl.Location = New System.Drawing.Point(70, 5)
         Me.rtbDTMF_1cl.MaxLength = 9
@@ -2003,7 +2002,7 @@ Partial Class frmMain
         Me.lblSelcall_1cl.AutoSize = True
         Me.lblSelcall_1cl.Location = New System.Drawing.Point(3, 8)
         Me.lblSelcall_1cl.Name = "lblSelcall_1cl"
-        Me.lblSelcall_1cl.Size = New System.Drawing.Size(64, 17)
+        Me.lblSelcall_1cl.Size = New System.Drawing.Size(64, 13)
         Me.lblSelcall_1cl.Text = "Selcall ID"
         Me.lblSelcall_1cl.Visible = False
         Me.rtbSelcall_1cl.Location = New System.Drawing.Point(70, 5)
@@ -2030,50 +2029,50 @@ Partial Class frmMain
         Me.lblRepMsgOnTx.AutoSize = True
         Me.lblRepMsgOnTx.Location = New System.Drawing.Point(10, 41)
         Me.lblRepMsgOnTx.Name = "lblRepMsgOnTx"
-        Me.lblRepMsgOnTx.Size = New System.Drawing.Size(202, 17)
+        Me.lblRepMsgOnTx.Size = New System.Drawing.Size(202, 13)
         Me.lblRepMsgOnTx.Text = "Play message on each transmission"
         Me.lblNumMsgTxs.AutoSize = True
         Me.lblNumMsgTxs.Location = New System.Drawing.Point(10, 69)
         Me.lblNumMsgTxs.Name = "lblNumMsgTxs"
-        Me.lblNumMsgTxs.Size = New System.Drawing.Size(190, 17)
+        Me.lblNumMsgTxs.Size = New System.Drawing.Size(190, 13)
         Me.lblNumMsgTxs.Text = "Number of message transmissions"
         Me.lblTimeBetnTxs.AutoSize = True
         Me.lblTimeBetnTxs.Location = New System.Drawing.Point(10, 97)
         Me.lblTimeBetnTxs.Name = "lblTimeBetnTxs"
-        Me.lblTimeBetnTxs.Size = New System.Drawing.Size(160, 17)
+        Me.lblTimeBetnTxs.Size = New System.Drawing.Size(160, 13)
         Me.lblTimeBetnTxs.Text = "Time between transmissions"
         Me.lblMsgRepOp.AutoSize = True
         Me.lblMsgRepOp.Location = New System.Drawing.Point(253, 15)
         Me.lblMsgRepOp.Name = "lblMsgRepOp"
-        Me.lblMsgRepOp.Size = New System.Drawing.Size(28, 17)
+        Me.lblMsgRepOp.Size = New System.Drawing.Size(28, 13)
         Me.lblMsgRepOp.Text = "OPEN"
         Me.lblMsgRepReset.AutoSize = True
         Me.lblMsgRepReset.Location = New System.Drawing.Point(253, 15)
         Me.lblMsgRepReset.Name = "lblMsgRepReset"
-        Me.lblMsgRepReset.Size = New System.Drawing.Size(34, 17)
+        Me.lblMsgRepReset.Size = New System.Drawing.Size(34, 13)
         Me.lblMsgRepReset.Text = "RESET"
         Me.lblMsgRepReset.Visible = False
         Me.lblMsgRepKeyfobOp.AutoSize = True
         Me.lblMsgRepKeyfobOp.Location = New System.Drawing.Point(253, 15)
         Me.lblMsgRepKeyfobOp.Name = "lblMsgRepKeyfobOp"
-        Me.lblMsgRepKeyfobOp.Size = New System.Drawing.Size(100, 17)
+        Me.lblMsgRepKeyfobOp.Size = New System.Drawing.Size(100, 13)
         Me.lblMsgRepKeyfobOp.Text = "RENVERA-KEYFOB-1"
         Me.lblMsgRepKeyfobOp.Visible = False
         Me.lblMsgRepCl1.AutoSize = True
         Me.lblMsgRepCl1.Location = New System.Drawing.Point(449, 15)
         Me.lblMsgRepCl1.Name = "lblMsgRepCl1"
-        Me.lblMsgRepCl1.Size = New System.Drawing.Size(40, 17)
+        Me.lblMsgRepCl1.Size = New System.Drawing.Size(40, 13)
         Me.lblMsgRepCl1.Text = "CLOSED"
         Me.lblMsgRepAssist.AutoSize = True
         Me.lblMsgRepAssist.Location = New System.Drawing.Point(449, 15)
         Me.lblMsgRepAssist.Name = "lblMsgRepAssist"
-        Me.lblMsgRepAssist.Size = New System.Drawing.Size(40, 17)
+        Me.lblMsgRepAssist.Size = New System.Drawing.Size(40, 13)
         Me.lblMsgRepAssist.Text = "ASSIST"
         Me.lblMsgRepAssist.Visible = False
         Me.lblMsgRepKeyfobCl.AutoSize = True
         Me.lblMsgRepKeyfobCl.Location = New System.Drawing.Point(449, 15)
         Me.lblMsgRepKeyfobCl.Name = "lblMsgRepKeyfobCl"
-        Me.lblMsgRepKeyfobCl.Size = New System.Drawing.Size(100, 17)
+        Me.lblMsgRepKeyfobCl.Size = New System.Drawing.Size(100, 13)
         Me.lblMsgRepKeyfobCl.Text = "RENVERA-KEYFOB-2"
         Me.lblMsgRepKeyfobCl.Visible = False
         Me.pnlMsgRepOpen.Controls.Add(Me.cmbRepeatPhraseOP1)
@@ -2135,45 +2134,45 @@ Partial Class frmMain
         Me.Label20.AutoSize = True
         Me.Label20.Location = New System.Drawing.Point(10, 41)
         Me.Label20.Name = "Label20"
-        Me.Label20.Size = New System.Drawing.Size(52, 17)
+        Me.Label20.Size = New System.Drawing.Size(52, 13)
         Me.Label20.Text = "Recorded"
         Me.Label23.AutoSize = True
         Me.Label23.Location = New System.Drawing.Point(10, 69)
         Me.Label23.Name = "Label23"
-        Me.Label23.Size = New System.Drawing.Size(82, 17)
+        Me.Label23.Size = New System.Drawing.Size(82, 13)
         Me.Label23.Text = "Allotted time"
         Me.lblVMOpen.AutoSize = True
         Me.lblVMOpen.Location = New System.Drawing.Point(253, 15)
         Me.lblVMOpen.Name = "lblVMOpen"
-        Me.lblVMOpen.Size = New System.Drawing.Size(28, 17)
+        Me.lblVMOpen.Size = New System.Drawing.Size(28, 13)
         Me.lblVMOpen.Text = "OPEN"
         Me.lblVMReset.AutoSize = True
         Me.lblVMReset.Location = New System.Drawing.Point(253, 15)
         Me.lblVMReset.Name = "lblVMReset"
-        Me.lblVMReset.Size = New System.Drawing.Size(34, 17)
+        Me.lblVMReset.Size = New System.Drawing.Size(34, 13)
         Me.lblVMReset.Text = "RESET"
         Me.lblVMReset.Visible = False
         Me.lblVMKeyfobOp.AutoSize = True
         Me.lblVMKeyfobOp.Location = New System.Drawing.Point(253, 15)
         Me.lblVMKeyfobOp.Name = "lblVMKeyfobOp"
-        Me.lblVMKeyfobOp.Size = New System.Drawing.Size(100, 17)
+        Me.lblVMKeyfobOp.Size = New System.Drawing.Size(100, 13)
         Me.lblVMKeyfobOp.Text = "RENVERA-KEYFOB-1"
         Me.lblVMKeyfobOp.Visible = False
         Me.lblVMClosed.AutoSize = True
         Me.lblVMClosed.Location = New System.Drawing.Point(449, 15)
         Me.lblVMClosed.Name = "lblVMClosed"
-        Me.lblVMClosed.Size = New System.Drawing.Size(40, 17)
+        Me.lblVMClosed.Size = New System.Drawing.Size(40, 13)
         Me.lblVMClosed.Text = "CLOSED"
         Me.lblVMAssist.AutoSize = True
         Me.lblVMAssist.Location = New System.Drawing.Point(449, 15)
         Me.lblVMAssist.Name = "lblVMAssist"
-        Me.lblVMAssist.Size = New System.Drawing.Size(40, 17)
+        Me.lblVMAssist.Size = New System.Drawing.Size(40, 13)
         Me.lblVMAssist.Text = "ASSIST"
         Me.lblVMAssist.Visible = False
         Me.lblVMKeyfobCl.AutoSize = True
         Me.lblVMKeyfobCl.Location = New System.Drawing.Point(449, 15)
         Me.lblVMKeyfobCl.Name = "lblVMKeyfobCl"
-        Me.lblVMKeyfobCl.Size = New System.Drawing.Size(100, 17)
+        Me.lblVMKeyfobCl.Size = New System.Drawing.Size(100, 13)
         Me.lblVMKeyfobCl.Text = "RENVERA-KEYFOB-2"
         Me.lblVMKeyfobCl.Visible = False
         Me.pnlVoiceMsgOpen.Controls.Add(Me.rtbMsgInp_1_Op_Rec)
@@ -2256,7 +2255,7 @@ Partial Class frmMain
         Me.Label81.AutoSize = True
         Me.Label81.Location = New System.Drawing.Point(14, 47)
         Me.Label81.Name = "Label81"
-        Me.Label81.Size = New System.Drawing.Size(106, 17)
+        Me.Label81.Size = New System.Drawing.Size(106, 13)
         Me.Label81.Text = "Table Frequencies"
         Me.cmbTxFrqTablePwr.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmbTxFrqTablePwr.Location = New System.Drawing.Point(130, 43)
@@ -2265,7 +2264,7 @@ Partial Class frmMain
         Me.Label21.AutoSize = True
         Me.Label21.Location = New System.Drawing.Point(14, 74)
         Me.Label21.Name = "Label21"
-        Me.Label21.Size = New System.Drawing.Size(76, 17)
+        Me.Label21.Size = New System.Drawing.Size(76, 13)
         Me.Label21.Text = "TX Frequency"
         Me.rtbTxFreqPwr.Location = New System.Drawing.Point(130, 71)
         Me.rtbTxFreqPwr.MaxLength = 10
@@ -2275,12 +2274,12 @@ Partial Class frmMain
         Me.Label41.AutoSize = True
         Me.Label41.Location = New System.Drawing.Point(226, 74)
         Me.Label41.Name = "Label41"
-        Me.Label41.Size = New System.Drawing.Size(22, 17)
+        Me.Label41.Size = New System.Drawing.Size(22, 13)
         Me.Label41.Text = "MHz"
         Me.Label79.AutoSize = True
         Me.Label79.Location = New System.Drawing.Point(14, 101)
         Me.Label79.Name = "Label79"
-        Me.Label79.Size = New System.Drawing.Size(40, 17)
+        Me.Label79.Size = New System.Drawing.Size(40, 13)
         Me.Label79.Text = "QC/DQC"
         Me.cmbTxSccPwr.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmbTxSccPwr.Items.AddRange(New Object() {"0:      None()", "1:      QC 67", "2:      QC 71.9", "3:      QC 74.4", "4:      QC 77.0", "5:      QC 79.7", "6:      QC 82.5", "7:      QC 85.4", "8:      QC 88.5", "9:      QC 91.5", "10:     QC 94.8", "11:     QC 97.4", "12:     QC 100.0", "13:     QC 103.5", "14:     QC 107.2", "15:     QC 110.9", "16:     QC 114.8", "17:     QC 118.8", "18:     QC 123.0", "19:     QC 127.3", "20:     QC 131.8", "21:     QC 136.5", "22:     QC 141.3", "23:     QC 146.2", "24:     QC 151.4", "25:     QC 156.7", "26:     QC 162.2", "27:     QC 167.9", "28:     QC 173.8", "29:     QC 179.9", "30:     QC 186.2", "31:     QC 192.8", "32:     QC 203.5", "33:     QC 210.7", "34:     QC 218.1", "35:     QC 225.7", "36:     QC 233.6", "37:     QC 241.8", "38:     QC 250.3", "39:     QC 69.4", "40:     QC 159.8", "41:     QC 165.5", "42:     QC 171.3", "43:     QC 177.3", "44:     None()", "45:     QC 183.5", "46:     QC 189.9", "47:     QC 196.6", "48:     QC 199.5", "49:     QC 206.5", "50:     QC 229.1", "51:     QC 254.1", "DQC 23", "DQC 25", "DQC 26", "DQC 31", "DQC 32", "DQC 36", "DQC 43", "DQC 47", "DQC 51", "DQC 53", "DQC 54", "DQC 65", "DQC 71", "DQC 72", "DQC 73", "DQC 74", "DQC 114", "DQC 115", "DQC 116", "DQC 122", "DQC 125", "DQC 131", "DQC 132", "DQC 134", "DQC 143", "DQC 145", "DQC 152", "DQC 155", "DQC 156", "DQC 162", "DQC 165", "DQC 172", "DQC 174", "DQC 205", "DQC 212", "DQC 223", "DQC 225", "DQC 226", "DQC 243", "DQC 244", "DQC 245", "DQC 246", "DQC 251", "DQC 252", "DQC 255", "DQC 261", "DQC 263", "DQC 265", "DQC 266", "DQC 271", "DQC 274", "DQC 306", "DQC 311", "DQC 315", "DQC 325", "DQC 331", "DQC 332", "DQC 343", "DQC 346", "DQC 351", "DQC 356", "DQC 364", "DQC 365", "DQC 371", "DQC 411", "DQC 412", "DQC 413", "DQC 423", "DQC 431", "DQC 432", "DQC 445", "DQC 446", "DQC 452", "DQC 454", "DQC 455", "DQC 462", "DQC 464", "DQC 465", "DQC 466", "DQC 503", "DQC 506", "DQC 516", "DQC 523", "DQC 532", "DQC 546", "DQC 565", "DQC 606", "DQC 612", "DQC 624", "DQC 627", "DQC 631", "DQC 632", "DQC 645", "DQC 654", "DQC 662", "DQC 664", "DQC 703", "DQC 712", "DQC 723", "DQC 731", "DQC 732", "DQC 734", "DQC 743", "DQC 754"})
@@ -2290,7 +2289,7 @@ Partial Class frmMain
         Me.Label80.AutoSize = True
         Me.Label80.Location = New System.Drawing.Point(286, 101)
         Me.Label80.Name = "Label80"
-        Me.Label80.Size = New System.Drawing.Size(16, 17)
+        Me.Label80.Size = New System.Drawing.Size(16, 13)
         Me.Label80.Text = "Hz"
         Me.chkQCEncodePolPwr.AutoSize = True
         Me.chkQCEncodePolPwr.Enabled = False
@@ -2363,7 +2362,7 @@ Partial Class frmMain
         Me.lblDTMF_Power.AutoSize = True
         Me.lblDTMF_Power.Location = New System.Drawing.Point(10, 52)
         Me.lblDTMF_Power.Name = "lblDTMF_Power"
-        Me.lblDTMF_Power.Size = New System.Drawing.Size(28, 17)
+        Me.lblDTMF_Power.Size = New System.Drawing.Size(28, 13)
         Me.lblDTMF_Power.Text = "DTMF"
         Me.rtbDTMF_Power.Location = New System.Drawing.Point(90, 49)
         Me.rtbDTMF_Power.MaxLength = 9
@@ -2373,7 +2372,7 @@ Partial Class frmMain
         Me.lblSelcall_Power.AutoSize = True
         Me.lblSelcall_Power.Location = New System.Drawing.Point(10, 52)
         Me.lblSelcall_Power.Name = "lblSelcall_Power"
-        Me.lblSelcall_Power.Size = New System.Drawing.Size(64, 17)
+        Me.lblSelcall_Power.Size = New System.Drawing.Size(64, 13)
         Me.lblSelcall_Power.Text = "Selcall ID"
         Me.lblSelcall_Power.Visible = False
         Me.rtbSelcall_Power.Location = New System.Drawing.Point(90, 49)
@@ -2393,7 +2392,7 @@ Partial Class frmMain
         Me.Label126.AutoSize = True
         Me.Label126.Location = New System.Drawing.Point(10, 25)
         Me.Label126.Name = "Label126"
-        Me.Label126.Size = New System.Drawing.Size(202, 17)
+        Me.Label126.Size = New System.Drawing.Size(202, 13)
         Me.Label126.Text = "Play message on each transmission"
         Me.cmbRepeatPhrasePwr.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmbRepeatPhrasePwr.Items.AddRange(New Object() {"1", "2", "3", "4", "5", "6", "7", "8", "9"})
@@ -2403,7 +2402,7 @@ Partial Class frmMain
         Me.Label127.AutoSize = True
         Me.Label127.Location = New System.Drawing.Point(10, 53)
         Me.Label127.Name = "Label127"
-        Me.Label127.Size = New System.Drawing.Size(160, 17)
+        Me.Label127.Size = New System.Drawing.Size(160, 13)
         Me.Label127.Text = "Time between transmissions"
         Me.cmbTimeBetweenMsgPwr.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmbTimeBetweenMsgPwr.Items.AddRange(New Object() {"No Message", "15 Seconds", "30 Seconds", "45 Seconds", "1 Minute", "2 Minutes", "3 Minutes", "4 Minutes", "5 Minutes", "10 Minutes", "15 Minutes", "20 Minutes", "30 Minutes", "45 Minutes", "1 Hour", "2 Hours"})
@@ -2436,17 +2435,17 @@ Partial Class frmMain
         Me.Label139.AutoSize = True
         Me.Label139.Location = New System.Drawing.Point(126, 18)
         Me.Label139.Name = "Label139"
-        Me.Label139.Size = New System.Drawing.Size(52, 17)
+        Me.Label139.Size = New System.Drawing.Size(52, 13)
         Me.Label139.Text = "Recorded"
         Me.Label140.AutoSize = True
         Me.Label140.Location = New System.Drawing.Point(196, 18)
         Me.Label140.Name = "Label140"
-        Me.Label140.Size = New System.Drawing.Size(82, 17)
+        Me.Label140.Size = New System.Drawing.Size(82, 13)
         Me.Label140.Text = "Allotted time"
         Me.Label138.AutoSize = True
         Me.Label138.Location = New System.Drawing.Point(8, 40)
         Me.Label138.Name = "Label138"
-        Me.Label138.Size = New System.Drawing.Size(70, 17)
+        Me.Label138.Size = New System.Drawing.Size(70, 13)
         Me.Label138.Text = "Low Battery"
         Me.rtbMsgLoBatRec.Location = New System.Drawing.Point(126, 36)
         Me.rtbMsgLoBatRec.Multiline = False
@@ -2469,7 +2468,7 @@ Partial Class frmMain
         Me.lblPowerFail.AutoSize = True
         Me.lblPowerFail.Location = New System.Drawing.Point(8, 66)
         Me.lblPowerFail.Name = "lblPowerFail"
-        Me.lblPowerFail.Size = New System.Drawing.Size(64, 17)
+        Me.lblPowerFail.Size = New System.Drawing.Size(64, 13)
         Me.lblPowerFail.Text = "Power Fail"
         Me.rtbMsgPwrFailRec.Location = New System.Drawing.Point(126, 62)
         Me.rtbMsgPwrFailRec.Multiline = False
@@ -2492,7 +2491,7 @@ Partial Class frmMain
         Me.lblLoc1.AutoSize = True
         Me.lblLoc1.Location = New System.Drawing.Point(8, 92)
         Me.lblLoc1.Name = "lblLoc1"
-        Me.lblLoc1.Size = New System.Drawing.Size(52, 17)
+        Me.lblLoc1.Size = New System.Drawing.Size(52, 13)
         Me.lblLoc1.Text = "Location"
         Me.rtbMsgLocRec.Location = New System.Drawing.Point(126, 88)
         Me.rtbMsgLocRec.Multiline = False
@@ -2600,7 +2599,7 @@ Partial Class frmMain
         Me.Label3.AutoSize = True
         Me.Label3.Location = New System.Drawing.Point(5, 5)
         Me.Label3.Name = "Label3"
-        Me.Label3.Size = New System.Drawing.Size(64, 17)
+        Me.Label3.Size = New System.Drawing.Size(64, 13)
         Me.Label3.Text = "Location 2"
         Me.rtbMsgLoc2Rec.Location = New System.Drawing.Point(123, 1)
         Me.rtbMsgLoc2Rec.Multiline = False
@@ -2623,7 +2622,7 @@ Partial Class frmMain
         Me.Label4.AutoSize = True
         Me.Label4.Location = New System.Drawing.Point(5, 31)
         Me.Label4.Name = "Label4"
-        Me.Label4.Size = New System.Drawing.Size(64, 17)
+        Me.Label4.Size = New System.Drawing.Size(64, 13)
         Me.Label4.Text = "Location 3"
         Me.rtbMsgLoc3Rec.Location = New System.Drawing.Point(123, 27)
         Me.rtbMsgLoc3Rec.Multiline = False
@@ -2646,7 +2645,7 @@ Partial Class frmMain
         Me.Label16.AutoSize = True
         Me.Label16.Location = New System.Drawing.Point(5, 57)
         Me.Label16.Name = "Label16"
-        Me.Label16.Size = New System.Drawing.Size(64, 17)
+        Me.Label16.Size = New System.Drawing.Size(64, 13)
         Me.Label16.Text = "Location 4"
         Me.rtbMsgLoc4Rec.Location = New System.Drawing.Point(123, 53)
         Me.rtbMsgLoc4Rec.Multiline = False
@@ -2669,7 +2668,7 @@ Partial Class frmMain
         Me.Label17.AutoSize = True
         Me.Label17.Location = New System.Drawing.Point(5, 83)
         Me.Label17.Name = "Label17"
-        Me.Label17.Size = New System.Drawing.Size(64, 17)
+        Me.Label17.Size = New System.Drawing.Size(64, 13)
         Me.Label17.Text = "Location 5"
         Me.rtbMsgLoc5Rec.Location = New System.Drawing.Point(123, 79)
         Me.rtbMsgLoc5Rec.Multiline = False
@@ -2692,7 +2691,7 @@ Partial Class frmMain
         Me.Label18.AutoSize = True
         Me.Label18.Location = New System.Drawing.Point(5, 109)
         Me.Label18.Name = "Label18"
-        Me.Label18.Size = New System.Drawing.Size(64, 17)
+        Me.Label18.Size = New System.Drawing.Size(64, 13)
         Me.Label18.Text = "Location 6"
         Me.rtbMsgLoc6Rec.Location = New System.Drawing.Point(123, 105)
         Me.rtbMsgLoc6Rec.Multiline = False
@@ -2715,7 +2714,7 @@ Partial Class frmMain
         Me.Label19.AutoSize = True
         Me.Label19.Location = New System.Drawing.Point(5, 135)
         Me.Label19.Name = "Label19"
-        Me.Label19.Size = New System.Drawing.Size(64, 17)
+        Me.Label19.Size = New System.Drawing.Size(64, 13)
         Me.Label19.Text = "Location 7"
         Me.rtbMsgLoc7Rec.Location = New System.Drawing.Point(123, 131)
         Me.rtbMsgLoc7Rec.Multiline = False
@@ -2738,7 +2737,7 @@ Partial Class frmMain
         Me.Label5.AutoSize = True
         Me.Label5.Location = New System.Drawing.Point(5, 161)
         Me.Label5.Name = "Label5"
-        Me.Label5.Size = New System.Drawing.Size(64, 17)
+        Me.Label5.Size = New System.Drawing.Size(64, 13)
         Me.Label5.Text = "Location 8"
         Me.rtbMsgLoc8Rec.Location = New System.Drawing.Point(123, 157)
         Me.rtbMsgLoc8Rec.Multiline = False
@@ -2761,12 +2760,12 @@ Partial Class frmMain
         Me.Label28.AutoSize = True
         Me.Label28.Location = New System.Drawing.Point(478, 4)
         Me.Label28.Name = "Label28"
-        Me.Label28.Size = New System.Drawing.Size(4, 17)
+        Me.Label28.Size = New System.Drawing.Size(4, 13)
         Me.Label28.Text = ""
         Me.Label6.AutoSize = True
         Me.Label6.Location = New System.Drawing.Point(5, 5)
         Me.Label6.Name = "Label6"
-        Me.Label6.Size = New System.Drawing.Size(64, 17)
+        Me.Label6.Size = New System.Drawing.Size(64, 13)
         Me.Label6.Text = "Location 9"
         Me.rtbMsgLoc9Rec.Location = New System.Drawing.Point(123, 1)
         Me.rtbMsgLoc9Rec.Multiline = False
@@ -2789,7 +2788,7 @@ Partial Class frmMain
         Me.Label14.AutoSize = True
         Me.Label14.Location = New System.Drawing.Point(5, 31)
         Me.Label14.Name = "Label14"
-        Me.Label14.Size = New System.Drawing.Size(70, 17)
+        Me.Label14.Size = New System.Drawing.Size(70, 13)
         Me.Label14.Text = "Location 10"
         Me.rtbMsgLoc10Rec.Location = New System.Drawing.Point(123, 27)
         Me.rtbMsgLoc10Rec.Multiline = False
@@ -2812,7 +2811,7 @@ Partial Class frmMain
         Me.Label15.AutoSize = True
         Me.Label15.Location = New System.Drawing.Point(5, 57)
         Me.Label15.Name = "Label15"
-        Me.Label15.Size = New System.Drawing.Size(70, 17)
+        Me.Label15.Size = New System.Drawing.Size(70, 13)
         Me.Label15.Text = "Location 11"
         Me.rtbMsgLoc11Rec.Location = New System.Drawing.Point(123, 53)
         Me.rtbMsgLoc11Rec.Multiline = False
@@ -2835,7 +2834,7 @@ Partial Class frmMain
         Me.Label27.AutoSize = True
         Me.Label27.Location = New System.Drawing.Point(5, 83)
         Me.Label27.Name = "Label27"
-        Me.Label27.Size = New System.Drawing.Size(70, 17)
+        Me.Label27.Size = New System.Drawing.Size(70, 13)
         Me.Label27.Text = "Location 12"
         Me.rtbMsgLoc12Rec.Location = New System.Drawing.Point(123, 79)
         Me.rtbMsgLoc12Rec.Multiline = False
@@ -2858,7 +2857,7 @@ Partial Class frmMain
         Me.Label26.AutoSize = True
         Me.Label26.Location = New System.Drawing.Point(5, 109)
         Me.Label26.Name = "Label26"
-        Me.Label26.Size = New System.Drawing.Size(70, 17)
+        Me.Label26.Size = New System.Drawing.Size(70, 13)
         Me.Label26.Text = "Location 13"
         Me.rtbMsgLoc13Rec.Location = New System.Drawing.Point(123, 105)
         Me.rtbMsgLoc13Rec.Multiline = False
@@ -2881,7 +2880,7 @@ Partial Class frmMain
         Me.Label25.AutoSize = True
         Me.Label25.Location = New System.Drawing.Point(5, 135)
         Me.Label25.Name = "Label25"
-        Me.Label25.Size = New System.Drawing.Size(70, 17)
+        Me.Label25.Size = New System.Drawing.Size(70, 13)
         Me.Label25.Text = "Location 14"
         Me.rtbMsgLoc14Rec.Location = New System.Drawing.Point(123, 131)
         Me.rtbMsgLoc14Rec.Multiline = False
@@ -2904,7 +2903,7 @@ Partial Class frmMain
         Me.Label24.AutoSize = True
         Me.Label24.Location = New System.Drawing.Point(5, 161)
         Me.Label24.Name = "Label24"
-        Me.Label24.Size = New System.Drawing.Size(70, 17)
+        Me.Label24.Size = New System.Drawing.Size(70, 13)
         Me.Label24.Text = "Location 15"
         Me.rtbMsgLoc15Rec.Location = New System.Drawing.Point(123, 157)
         Me.rtbMsgLoc15Rec.Multiline = False
@@ -2927,7 +2926,7 @@ Partial Class frmMain
         Me.Label22.AutoSize = True
         Me.Label22.Location = New System.Drawing.Point(5, 187)
         Me.Label22.Name = "Label22"
-        Me.Label22.Size = New System.Drawing.Size(46, 17)
+        Me.Label22.Size = New System.Drawing.Size(46, 13)
         Me.Label22.Text = "Cleared"
         Me.rtbMsgLocCCRec.Location = New System.Drawing.Point(123, 183)
         Me.rtbMsgLocCCRec.Multiline = False
@@ -2950,7 +2949,7 @@ Partial Class frmMain
         Me.Label29.AutoSize = True
         Me.Label29.Location = New System.Drawing.Point(478, 4)
         Me.Label29.Name = "Label29"
-        Me.Label29.Size = New System.Drawing.Size(4, 17)
+        Me.Label29.Size = New System.Drawing.Size(4, 13)
         Me.Label29.Text = ""
         Me.gbterminal.Controls.Add(Me.rtbTerminal)
         Me.gbterminal.Controls.Add(Me.GroupBox1)
@@ -3111,7 +3110,7 @@ Partial Class frmMain
         Me.Label117.AutoSize = True
         Me.Label117.Location = New System.Drawing.Point(12, 24)
         Me.Label117.Name = "Label117"
-        Me.Label117.Size = New System.Drawing.Size(118, 17)
+        Me.Label117.Size = New System.Drawing.Size(118, 13)
         Me.Label117.Text = "Alignment Frequency"
         Me.rtb_AlignFreq.Location = New System.Drawing.Point(150, 21)
         Me.rtb_AlignFreq.Multiline = False
@@ -3121,7 +3120,7 @@ Partial Class frmMain
         Me.lbluomAlignFreq.AutoSize = True
         Me.lbluomAlignFreq.Location = New System.Drawing.Point(256, 24)
         Me.lbluomAlignFreq.Name = "lbluomAlignFreq"
-        Me.lbluomAlignFreq.Size = New System.Drawing.Size(22, 17)
+        Me.lbluomAlignFreq.Size = New System.Drawing.Size(22, 13)
         Me.lbluomAlignFreq.Text = "MHz"
         Me.gbAlignFrequency.Controls.Add(Me.rbAlignFreq)
         Me.gbAlignFrequency.Controls.Add(Me.rtbAlignFreq)
@@ -3399,7 +3398,7 @@ Partial Class frmMain
         Me.Label121.AutoSize = True
         Me.Label121.Location = New System.Drawing.Point(12, 78)
         Me.Label121.Name = "Label121"
-        Me.Label121.Size = New System.Drawing.Size(4, 17)
+        Me.Label121.Size = New System.Drawing.Size(4, 13)
         Me.Label121.Text = ""
         Me.gbAlignSelect.Controls.Add(Me.cmdFrequency)
         Me.gbAlignSelect.Controls.Add(Me.cmdBalance)
@@ -3492,17 +3491,17 @@ Partial Class frmMain
         Me.Label115.AutoSize = True
         Me.Label115.Location = New System.Drawing.Point(20, 24)
         Me.Label115.Name = "Label115"
-        Me.Label115.Size = New System.Drawing.Size(64, 17)
+        Me.Label115.Size = New System.Drawing.Size(64, 13)
         Me.Label115.Text = "Selcall ID"
         Me.Label116.AutoSize = True
         Me.Label116.Location = New System.Drawing.Point(120, 24)
         Me.Label116.Name = "Label116"
-        Me.Label116.Size = New System.Drawing.Size(58, 17)
+        Me.Label116.Size = New System.Drawing.Size(58, 13)
         Me.Label116.Text = "Frequency"
         Me.Label97.AutoSize = True
         Me.Label97.Location = New System.Drawing.Point(34, 49)
         Me.Label97.Name = "Label97"
-        Me.Label97.Size = New System.Drawing.Size(16, 17)
+        Me.Label97.Size = New System.Drawing.Size(16, 13)
         Me.Label97.Text = "0:"
         Me.rtbIDCode0.Location = New System.Drawing.Point(120, 46)
         Me.rtbIDCode0.MaxLength = 4
@@ -3513,12 +3512,12 @@ Partial Class frmMain
         Me.lblhz0.AutoSize = True
         Me.lblhz0.Location = New System.Drawing.Point(196, 49)
         Me.lblhz0.Name = "lblhz0"
-        Me.lblhz0.Size = New System.Drawing.Size(16, 17)
+        Me.lblhz0.Size = New System.Drawing.Size(16, 13)
         Me.lblhz0.Text = "Hz"
         Me.Label98.AutoSize = True
         Me.Label98.Location = New System.Drawing.Point(34, 75)
         Me.Label98.Name = "Label98"
-        Me.Label98.Size = New System.Drawing.Size(16, 17)
+        Me.Label98.Size = New System.Drawing.Size(16, 13)
         Me.Label98.Text = "1:"
         Me.rtbIDCode1.Location = New System.Drawing.Point(120, 72)
         Me.rtbIDCode1.MaxLength = 4
@@ -3529,12 +3528,12 @@ Partial Class frmMain
         Me.lblhz1.AutoSize = True
         Me.lblhz1.Location = New System.Drawing.Point(196, 75)
         Me.lblhz1.Name = "lblhz1"
-        Me.lblhz1.Size = New System.Drawing.Size(16, 17)
+        Me.lblhz1.Size = New System.Drawing.Size(16, 13)
         Me.lblhz1.Text = "Hz"
         Me.Label99.AutoSize = True
         Me.Label99.Location = New System.Drawing.Point(34, 101)
         Me.Label99.Name = "Label99"
-        Me.Label99.Size = New System.Drawing.Size(16, 17)
+        Me.Label99.Size = New System.Drawing.Size(16, 13)
         Me.Label99.Text = "2:"
         Me.rtbIDCode2.Location = New System.Drawing.Point(120, 98)
         Me.rtbIDCode2.MaxLength = 4
@@ -3545,12 +3544,12 @@ Partial Class frmMain
         Me.lblhz2.AutoSize = True
         Me.lblhz2.Location = New System.Drawing.Point(196, 101)
         Me.lblhz2.Name = "lblhz2"
-        Me.lblhz2.Size = New System.Drawing.Size(16, 17)
+        Me.lblhz2.Size = New System.Drawing.Size(16, 13)
         Me.lblhz2.Text = "Hz"
         Me.Label100.AutoSize = True
         Me.Label100.Location = New System.Drawing.Point(34, 127)
         Me.Label100.Name = "Label100"
-        Me.Label100.Size = New System.Drawing.Size(16, 17)
+        Me.Label100.Size = New System.Drawing.Size(16, 13)
         Me.Label100.Text = "3:"
         Me.rtbIDCode3.Location = New System.Drawing.Point(120, 124)
         Me.rtbIDCode3.MaxLength = 4
@@ -3561,12 +3560,12 @@ Partial Class frmMain
         Me.lblhz3.AutoSize = True
         Me.lblhz3.Location = New System.Drawing.Point(196, 127)
         Me.lblhz3.Name = "lblhz3"
-        Me.lblhz3.Size = New System.Drawing.Size(16, 17)
+        Me.lblhz3.Size = New System.Drawing.Size(16, 13)
         Me.lblhz3.Text = "Hz"
         Me.Label101.AutoSize = True
         Me.Label101.Location = New System.Drawing.Point(34, 153)
         Me.Label101.Name = "Label101"
-        Me.Label101.Size = New System.Drawing.Size(16, 17)
+        Me.Label101.Size = New System.Drawing.Size(16, 13)
         Me.Label101.Text = "4:"
         Me.rtbIDCode4.Location = New System.Drawing.Point(120, 150)
         Me.rtbIDCode4.MaxLength = 4
@@ -3577,12 +3576,12 @@ Partial Class frmMain
         Me.lblhz4.AutoSize = True
         Me.lblhz4.Location = New System.Drawing.Point(196, 153)
         Me.lblhz4.Name = "lblhz4"
-        Me.lblhz4.Size = New System.Drawing.Size(16, 17)
+        Me.lblhz4.Size = New System.Drawing.Size(16, 13)
         Me.lblhz4.Text = "Hz"
         Me.Label102.AutoSize = True
         Me.Label102.Location = New System.Drawing.Point(34, 179)
         Me.Label102.Name = "Label102"
-        Me.Label102.Size = New System.Drawing.Size(16, 17)
+        Me.Label102.Size = New System.Drawing.Size(16, 13)
         Me.Label102.Text = "5:"
         Me.rtbIDCode5.Location = New System.Drawing.Point(120, 176)
         Me.rtbIDCode5.MaxLength = 4
@@ -3593,12 +3592,12 @@ Partial Class frmMain
         Me.lblhz5.AutoSize = True
         Me.lblhz5.Location = New System.Drawing.Point(196, 179)
         Me.lblhz5.Name = "lblhz5"
-        Me.lblhz5.Size = New System.Drawing.Size(16, 17)
+        Me.lblhz5.Size = New System.Drawing.Size(16, 13)
         Me.lblhz5.Text = "Hz"
         Me.Label103.AutoSize = True
         Me.Label103.Location = New System.Drawing.Point(34, 205)
         Me.Label103.Name = "Label103"
-        Me.Label103.Size = New System.Drawing.Size(16, 17)
+        Me.Label103.Size = New System.Drawing.Size(16, 13)
         Me.Label103.Text = "6:"
         Me.rtbIDCode6.Location = New System.Drawing.Point(120, 202)
         Me.rtbIDCode6.MaxLength = 4
@@ -3609,12 +3608,12 @@ Partial Class frmMain
         Me.lblhz6.AutoSize = True
         Me.lblhz6.Location = New System.Drawing.Point(196, 205)
         Me.lblhz6.Name = "lblhz6"
-        Me.lblhz6.Size = New System.Drawing.Size(16, 17)
+        Me.lblhz6.Size = New System.Drawing.Size(16, 13)
         Me.lblhz6.Text = "Hz"
         Me.Label104.AutoSize = True
         Me.Label104.Location = New System.Drawing.Point(34, 231)
         Me.Label104.Name = "Label104"
-        Me.Label104.Size = New System.Drawing.Size(16, 17)
+        Me.Label104.Size = New System.Drawing.Size(16, 13)
         Me.Label104.Text = "7:"
         Me.rtbIDCode7.Location = New System.Drawing.Point(120, 228)
         Me.rtbIDCode7.MaxLength = 4
@@ -3625,12 +3624,12 @@ Partial Class frmMain
         Me.lblhz7.AutoSize = True
         Me.lblhz7.Location = New System.Drawing.Point(196, 231)
         Me.lblhz7.Name = "lblhz7"
-        Me.lblhz7.Size = New System.Drawing.Size(16, 17)
+        Me.lblhz7.Size = New System.Drawing.Size(16, 13)
         Me.lblhz7.Text = "Hz"
         Me.Label105.AutoSize = True
         Me.Label105.Location = New System.Drawing.Point(34, 257)
         Me.Label105.Name = "Label105"
-        Me.Label105.Size = New System.Drawing.Size(16, 17)
+        Me.Label105.Size = New System.Drawing.Size(16, 13)
         Me.Label105.Text = "8:"
         Me.rtbIDCode8.Location = New System.Drawing.Point(120, 254)
         Me.rtbIDCode8.MaxLength = 4
@@ -3641,12 +3640,12 @@ Partial Class frmMain
         Me.lblhz8.AutoSize = True
         Me.lblhz8.Location = New System.Drawing.Point(196, 257)
         Me.lblhz8.Name = "lblhz8"
-        Me.lblhz8.Size = New System.Drawing.Size(16, 17)
+        Me.lblhz8.Size = New System.Drawing.Size(16, 13)
         Me.lblhz8.Text = "Hz"
         Me.Label106.AutoSize = True
         Me.Label106.Location = New System.Drawing.Point(34, 283)
         Me.Label106.Name = "Label106"
-        Me.Label106.Size = New System.Drawing.Size(16, 17)
+        Me.Label106.Size = New System.Drawing.Size(16, 13)
         Me.Label106.Text = "9:"
         Me.rtbIDCode9.Location = New System.Drawing.Point(120, 280)
         Me.rtbIDCode9.MaxLength = 4
@@ -3657,12 +3656,12 @@ Partial Class frmMain
         Me.lblhz9.AutoSize = True
         Me.lblhz9.Location = New System.Drawing.Point(196, 283)
         Me.lblhz9.Name = "lblhz9"
-        Me.lblhz9.Size = New System.Drawing.Size(16, 17)
+        Me.lblhz9.Size = New System.Drawing.Size(16, 13)
         Me.lblhz9.Text = "Hz"
         Me.Label107.AutoSize = True
         Me.Label107.Location = New System.Drawing.Point(34, 309)
         Me.Label107.Name = "Label107"
-        Me.Label107.Size = New System.Drawing.Size(46, 17)
+        Me.Label107.Size = New System.Drawing.Size(46, 13)
         Me.Label107.Text = "Repeat:"
         Me.rtbIDCodeE.Location = New System.Drawing.Point(120, 306)
         Me.rtbIDCodeE.MaxLength = 4
@@ -3673,12 +3672,12 @@ Partial Class frmMain
         Me.Label10.AutoSize = True
         Me.Label10.Location = New System.Drawing.Point(196, 309)
         Me.Label10.Name = "Label10"
-        Me.Label10.Size = New System.Drawing.Size(16, 17)
+        Me.Label10.Size = New System.Drawing.Size(16, 13)
         Me.Label10.Text = "Hz"
         Me.Label108.AutoSize = True
         Me.Label108.Location = New System.Drawing.Point(20, 349)
         Me.Label108.Name = "Label108"
-        Me.Label108.Size = New System.Drawing.Size(76, 17)
+        Me.Label108.Size = New System.Drawing.Size(76, 13)
         Me.Label108.Text = "Start delay:"
         Me.rtbIDDelay.Location = New System.Drawing.Point(120, 346)
         Me.rtbIDDelay.MaxLength = 4
@@ -3689,12 +3688,12 @@ Partial Class frmMain
         Me.Label110.AutoSize = True
         Me.Label110.Location = New System.Drawing.Point(196, 349)
         Me.Label110.Name = "Label110"
-        Me.Label110.Size = New System.Drawing.Size(16, 17)
+        Me.Label110.Size = New System.Drawing.Size(16, 13)
         Me.Label110.Text = "ms"
         Me.Label109.AutoSize = True
         Me.Label109.Location = New System.Drawing.Point(20, 375)
         Me.Label109.Name = "Label109"
-        Me.Label109.Size = New System.Drawing.Size(52, 17)
+        Me.Label109.Size = New System.Drawing.Size(52, 13)
         Me.Label109.Text = "On time:"
         Me.rtbIDDuration.Location = New System.Drawing.Point(120, 372)
         Me.rtbIDDuration.MaxLength = 4
@@ -3705,7 +3704,7 @@ Partial Class frmMain
         Me.Label112.AutoSize = True
         Me.Label112.Location = New System.Drawing.Point(196, 375)
         Me.Label112.Name = "Label112"
-        Me.Label112.Size = New System.Drawing.Size(16, 17)
+        Me.Label112.Size = New System.Drawing.Size(16, 13)
         Me.Label112.Text = "ms"
         Me.cmdReset.Location = New System.Drawing.Point(20, 410)
         Me.cmdReset.Name = "cmdReset"
@@ -3714,12 +3713,12 @@ Partial Class frmMain
         Me.Label12.AutoSize = True
         Me.Label12.Location = New System.Drawing.Point(240, 24)
         Me.Label12.Name = "Label12"
-        Me.Label12.Size = New System.Drawing.Size(4, 17)
+        Me.Label12.Size = New System.Drawing.Size(4, 13)
         Me.Label12.Text = ""
         Me.Label83.AutoSize = True
         Me.Label83.Location = New System.Drawing.Point(240, 50)
         Me.Label83.Name = "Label83"
-        Me.Label83.Size = New System.Drawing.Size(4, 17)
+        Me.Label83.Size = New System.Drawing.Size(4, 13)
         Me.Label83.Text = ""
         Me.gbProgID.Controls.Add(Me.gbRadioID)
         Me.gbProgID.Controls.Add(Me.gbRFD)
@@ -3741,28 +3740,28 @@ Partial Class frmMain
         Me.lblFWRev.AutoSize = True
         Me.lblFWRev.Location = New System.Drawing.Point(12, 24)
         Me.lblFWRev.Name = "lblFWRev"
-        Me.lblFWRev.Size = New System.Drawing.Size(106, 17)
+        Me.lblFWRev.Size = New System.Drawing.Size(106, 13)
         Me.lblFWRev.Text = "Firmware Version:"
         Me.lblSERIALN.AutoSize = True
         Me.lblSERIALN.Location = New System.Drawing.Point(12, 48)
         Me.lblSERIALN.Name = "lblSERIALN"
-        Me.lblSERIALN.Size = New System.Drawing.Size(118, 17)
+        Me.lblSERIALN.Size = New System.Drawing.Size(118, 13)
         Me.lblSERIALN.Text = "Case Serial Number:"
         Me.lblBoardSerNum.AutoSize = True
         Me.lblBoardSerNum.Location = New System.Drawing.Point(12, 72)
         Me.lblBoardSerNum.Name = "lblBoardSerNum"
-        Me.lblBoardSerNum.Size = New System.Drawing.Size(124, 17)
+        Me.lblBoardSerNum.Size = New System.Drawing.Size(124, 13)
         Me.lblBoardSerNum.Text = "Board Serial Number:"
         Me.lblBoardSerNum.Visible = False
         Me.lblEEDOM.AutoSize = True
         Me.lblEEDOM.Location = New System.Drawing.Point(12, 96)
         Me.lblEEDOM.Name = "lblEEDOM"
-        Me.lblEEDOM.Size = New System.Drawing.Size(124, 17)
+        Me.lblEEDOM.Size = New System.Drawing.Size(124, 13)
         Me.lblEEDOM.Text = "Date of Manufacture:"
         Me.lblFCCID.AutoSize = True
         Me.lblFCCID.Location = New System.Drawing.Point(12, 120)
         Me.lblFCCID.Name = "lblFCCID"
-        Me.lblFCCID.Size = New System.Drawing.Size(46, 17)
+        Me.lblFCCID.Size = New System.Drawing.Size(46, 13)
         Me.lblFCCID.Text = "FCC ID:"
         Me.gbRFD.Controls.Add(Me.lblMaxFreq)
         Me.gbRFD.Controls.Add(Me.lblMinFreq)
@@ -3774,17 +3773,17 @@ Partial Class frmMain
         Me.lblMaxFreq.AutoSize = True
         Me.lblMaxFreq.Location = New System.Drawing.Point(12, 24)
         Me.lblMaxFreq.Name = "lblMaxFreq"
-        Me.lblMaxFreq.Size = New System.Drawing.Size(112, 17)
+        Me.lblMaxFreq.Size = New System.Drawing.Size(112, 13)
         Me.lblMaxFreq.Text = "Maximum Frequency:"
         Me.lblMinFreq.AutoSize = True
         Me.lblMinFreq.Location = New System.Drawing.Point(12, 48)
         Me.lblMinFreq.Name = "lblMinFreq"
-        Me.lblMinFreq.Size = New System.Drawing.Size(112, 17)
+        Me.lblMinFreq.Size = New System.Drawing.Size(112, 13)
         Me.lblMinFreq.Text = "Minimum Frequency:"
         Me.lblAlignFreq.AutoSize = True
         Me.lblAlignFreq.Location = New System.Drawing.Point(12, 72)
         Me.lblAlignFreq.Name = "lblAlignFreq"
-        Me.lblAlignFreq.Size = New System.Drawing.Size(124, 17)
+        Me.lblAlignFreq.Size = New System.Drawing.Size(124, 13)
         Me.lblAlignFreq.Text = "Alignment Frequency:"
         Me.gbPD.Controls.Add(Me.lblDLFW)
         Me.gbPD.Controls.Add(Me.lblFingerCode)
@@ -3796,12 +3795,12 @@ Partial Class frmMain
         Me.lblDLFW.AutoSize = True
         Me.lblDLFW.Location = New System.Drawing.Point(12, 24)
         Me.lblDLFW.Name = "lblDLFW"
-        Me.lblDLFW.Size = New System.Drawing.Size(148, 17)
+        Me.lblDLFW.Size = New System.Drawing.Size(148, 13)
         Me.lblDLFW.Text = "Date Last Re-Programmed:"
         Me.lblFingerCode.AutoSize = True
         Me.lblFingerCode.Location = New System.Drawing.Point(12, 53)
         Me.lblFingerCode.Name = "lblFingerCode"
-        Me.lblFingerCode.Size = New System.Drawing.Size(178, 17)
+        Me.lblFingerCode.Size = New System.Drawing.Size(178, 13)
         Me.lblFingerCode.Text = "Program USB Cable Fingerprint"
         Me.rtbFinger.Location = New System.Drawing.Point(220, 50)
         Me.rtbFinger.MaxLength = 3
@@ -3835,7 +3834,7 @@ Partial Class frmMain
         Me.lblProg.AutoSize = True
         Me.lblProg.Location = New System.Drawing.Point(12, 26)
         Me.lblProg.Name = "lblProg"
-        Me.lblProg.Size = New System.Drawing.Size(82, 17)
+        Me.lblProg.Size = New System.Drawing.Size(82, 13)
         Me.lblProg.Text = "Reading Radio"
         Me.ProgressBar1.Location = New System.Drawing.Point(12, 50)
         Me.ProgressBar1.Name = "ProgressBar1"
