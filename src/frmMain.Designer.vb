@@ -3504,7 +3504,7 @@ Partial Class frmMain
         Me.Label97.Size = New System.Drawing.Size(16, 13)
         Me.Label97.Text = "0:"
         Me.rtbIDCode0.Location = New System.Drawing.Point(120, 46)
-        Me.rtbIDCode0.MaxLength = 4
+        Me.rtbIDCode0.MaxLength = 8
         Me.rtbIDCode0.Multiline = False
         Me.rtbIDCode0.Name = "rtbIDCode0"
         Me.rtbIDCode0.Size = New System.Drawing.Size(70, 20)
@@ -3520,7 +3520,7 @@ Partial Class frmMain
         Me.Label98.Size = New System.Drawing.Size(16, 13)
         Me.Label98.Text = "1:"
         Me.rtbIDCode1.Location = New System.Drawing.Point(120, 72)
-        Me.rtbIDCode1.MaxLength = 4
+        Me.rtbIDCode1.MaxLength = 8
         Me.rtbIDCode1.Multiline = False
         Me.rtbIDCode1.Name = "rtbIDCode1"
         Me.rtbIDCode1.Size = New System.Drawing.Size(70, 20)
@@ -3536,7 +3536,7 @@ Partial Class frmMain
         Me.Label99.Size = New System.Drawing.Size(16, 13)
         Me.Label99.Text = "2:"
         Me.rtbIDCode2.Location = New System.Drawing.Point(120, 98)
-        Me.rtbIDCode2.MaxLength = 4
+        Me.rtbIDCode2.MaxLength = 8
         Me.rtbIDCode2.Multiline = False
         Me.rtbIDCode2.Name = "rtbIDCode2"
         Me.rtbIDCode2.Size = New System.Drawing.Size(70, 20)
@@ -3552,7 +3552,7 @@ Partial Class frmMain
         Me.Label100.Size = New System.Drawing.Size(16, 13)
         Me.Label100.Text = "3:"
         Me.rtbIDCode3.Location = New System.Drawing.Point(120, 124)
-        Me.rtbIDCode3.MaxLength = 4
+        Me.rtbIDCode3.MaxLength = 8
         Me.rtbIDCode3.Multiline = False
         Me.rtbIDCode3.Name = "rtbIDCode3"
         Me.rtbIDCode3.Size = New System.Drawing.Size(70, 20)
@@ -3568,7 +3568,7 @@ Partial Class frmMain
         Me.Label101.Size = New System.Drawing.Size(16, 13)
         Me.Label101.Text = "4:"
         Me.rtbIDCode4.Location = New System.Drawing.Point(120, 150)
-        Me.rtbIDCode4.MaxLength = 4
+        Me.rtbIDCode4.MaxLength = 8
         Me.rtbIDCode4.Multiline = False
         Me.rtbIDCode4.Name = "rtbIDCode4"
         Me.rtbIDCode4.Size = New System.Drawing.Size(70, 20)
@@ -3584,7 +3584,7 @@ Partial Class frmMain
         Me.Label102.Size = New System.Drawing.Size(16, 13)
         Me.Label102.Text = "5:"
         Me.rtbIDCode5.Location = New System.Drawing.Point(120, 176)
-        Me.rtbIDCode5.MaxLength = 4
+        Me.rtbIDCode5.MaxLength = 8
         Me.rtbIDCode5.Multiline = False
         Me.rtbIDCode5.Name = "rtbIDCode5"
         Me.rtbIDCode5.Size = New System.Drawing.Size(70, 20)
@@ -3600,7 +3600,7 @@ Partial Class frmMain
         Me.Label103.Size = New System.Drawing.Size(16, 13)
         Me.Label103.Text = "6:"
         Me.rtbIDCode6.Location = New System.Drawing.Point(120, 202)
-        Me.rtbIDCode6.MaxLength = 4
+        Me.rtbIDCode6.MaxLength = 8
         Me.rtbIDCode6.Multiline = False
         Me.rtbIDCode6.Name = "rtbIDCode6"
         Me.rtbIDCode6.Size = New System.Drawing.Size(70, 20)
@@ -3616,7 +3616,7 @@ Partial Class frmMain
         Me.Label104.Size = New System.Drawing.Size(16, 13)
         Me.Label104.Text = "7:"
         Me.rtbIDCode7.Location = New System.Drawing.Point(120, 228)
-        Me.rtbIDCode7.MaxLength = 4
+        Me.rtbIDCode7.MaxLength = 8
         Me.rtbIDCode7.Multiline = False
         Me.rtbIDCode7.Name = "rtbIDCode7"
         Me.rtbIDCode7.Size = New System.Drawing.Size(70, 20)
@@ -3632,7 +3632,7 @@ Partial Class frmMain
         Me.Label105.Size = New System.Drawing.Size(16, 13)
         Me.Label105.Text = "8:"
         Me.rtbIDCode8.Location = New System.Drawing.Point(120, 254)
-        Me.rtbIDCode8.MaxLength = 4
+        Me.rtbIDCode8.MaxLength = 8
         Me.rtbIDCode8.Multiline = False
         Me.rtbIDCode8.Name = "rtbIDCode8"
         Me.rtbIDCode8.Size = New System.Drawing.Size(70, 20)
@@ -3648,7 +3648,7 @@ Partial Class frmMain
         Me.Label106.Size = New System.Drawing.Size(16, 13)
         Me.Label106.Text = "9:"
         Me.rtbIDCode9.Location = New System.Drawing.Point(120, 280)
-        Me.rtbIDCode9.MaxLength = 4
+        Me.rtbIDCode9.MaxLength = 8
         Me.rtbIDCode9.Multiline = False
         Me.rtbIDCode9.Name = "rtbIDCode9"
         Me.rtbIDCode9.Size = New System.Drawing.Size(70, 20)
@@ -3664,7 +3664,7 @@ Partial Class frmMain
         Me.Label107.Size = New System.Drawing.Size(46, 13)
         Me.Label107.Text = "Repeat:"
         Me.rtbIDCodeE.Location = New System.Drawing.Point(120, 306)
-        Me.rtbIDCodeE.MaxLength = 4
+        Me.rtbIDCodeE.MaxLength = 8
         Me.rtbIDCodeE.Multiline = False
         Me.rtbIDCodeE.Name = "rtbIDCodeE"
         Me.rtbIDCodeE.Size = New System.Drawing.Size(70, 20)
