@@ -1876,7 +1876,7 @@ Partial Class frmMain
         Me.pnlInOPOpen.Name = "pnlInOPOpen"
         Me.pnlInOPOpen.Size = New System.Drawing.Size(184, 30)
         Me.cmbDebounceTimeOp1.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cmbDebounceTimeOp1.Items.AddRange(New Object() {"Normal", "Dwell 1 Sec", "Dwell 2 Sec", "Dwell 3 Sec", "Dwell 4 Sec", "Dwell 5 Sec", "Holdoff 1 Sec", "Holdoff 2 Sec", "Holdoff 3 Sec", "Holdoff 4 Sec", "Holdoff 5 Sec"})
+        Me.cmbDebounceTimeOp1.Items.AddRange(New Object() {"Normal", "Dwell 1", "Dwell 2", "Dwell 3", "Dwell 4", "Dwell 5", "Holdoff 1", "Holdoff 2", "Holdoff 3", "Holdoff 4", "Holdoff 5"})
         Me.cmbDebounceTimeOp1.Location = New System.Drawing.Point(3, 4)
         Me.cmbDebounceTimeOp1.Name = "cmbDebounceTimeOp1"
         Me.cmbDebounceTimeOp1.Size = New System.Drawing.Size(172, 21)
@@ -1885,7 +1885,7 @@ Partial Class frmMain
         Me.pnlInOPClosed.Name = "pnlInOPClosed"
         Me.pnlInOPClosed.Size = New System.Drawing.Size(184, 30)
         Me.cmbDebounceTimeCl1.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cmbDebounceTimeCl1.Items.AddRange(New Object() {"Normal", "Dwell 1 Sec", "Dwell 2 Sec", "Dwell 3 Sec", "Dwell 4 Sec", "Dwell 5 Sec", "Holdoff 1 Sec", "Holdoff 2 Sec", "Holdoff 3 Sec", "Holdoff 4 Sec", "Holdoff 5 Sec"})
+        Me.cmbDebounceTimeCl1.Items.AddRange(New Object() {"Normal", "Dwell 1", "Dwell 2", "Dwell 3", "Dwell 4", "Dwell 5", "Holdoff 1", "Holdoff 2", "Holdoff 3", "Holdoff 4", "Holdoff 5"})
         Me.cmbDebounceTimeCl1.Location = New System.Drawing.Point(3, 4)
         Me.cmbDebounceTimeCl1.Name = "cmbDebounceTimeCl1"
         Me.cmbDebounceTimeCl1.Size = New System.Drawing.Size(172, 21)
