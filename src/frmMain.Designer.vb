@@ -3508,7 +3508,6 @@ Partial Class frmMain
         Me.rtbIDCode0.Multiline = False
         Me.rtbIDCode0.Name = "rtbIDCode0"
         Me.rtbIDCode0.Size = New System.Drawing.Size(70, 20)
-        Me.rtbIDCode0.Tag = "V|450|2110|"
         Me.lblhz0.AutoSize = True
         Me.lblhz0.Location = New System.Drawing.Point(196, 49)
         Me.lblhz0.Name = "lblhz0"
@@ -3524,7 +3523,6 @@ Partial Class frmMain
         Me.rtbIDCode1.Multiline = False
         Me.rtbIDCode1.Name = "rtbIDCode1"
         Me.rtbIDCode1.Size = New System.Drawing.Size(70, 20)
-        Me.rtbIDCode1.Tag = "V|450|2110|"
         Me.lblhz1.AutoSize = True
         Me.lblhz1.Location = New System.Drawing.Point(196, 75)
         Me.lblhz1.Name = "lblhz1"
@@ -3540,7 +3538,6 @@ Partial Class frmMain
         Me.rtbIDCode2.Multiline = False
         Me.rtbIDCode2.Name = "rtbIDCode2"
         Me.rtbIDCode2.Size = New System.Drawing.Size(70, 20)
-        Me.rtbIDCode2.Tag = "V|450|2110|"
         Me.lblhz2.AutoSize = True
         Me.lblhz2.Location = New System.Drawing.Point(196, 101)
         Me.lblhz2.Name = "lblhz2"
@@ -3556,7 +3553,6 @@ Partial Class frmMain
         Me.rtbIDCode3.Multiline = False
         Me.rtbIDCode3.Name = "rtbIDCode3"
         Me.rtbIDCode3.Size = New System.Drawing.Size(70, 20)
-        Me.rtbIDCode3.Tag = "V|450|2110|"
         Me.lblhz3.AutoSize = True
         Me.lblhz3.Location = New System.Drawing.Point(196, 127)
         Me.lblhz3.Name = "lblhz3"
@@ -3572,7 +3568,6 @@ Partial Class frmMain
         Me.rtbIDCode4.Multiline = False
         Me.rtbIDCode4.Name = "rtbIDCode4"
         Me.rtbIDCode4.Size = New System.Drawing.Size(70, 20)
-        Me.rtbIDCode4.Tag = "V|450|2110|"
         Me.lblhz4.AutoSize = True
         Me.lblhz4.Location = New System.Drawing.Point(196, 153)
         Me.lblhz4.Name = "lblhz4"
@@ -3588,7 +3583,6 @@ Partial Class frmMain
         Me.rtbIDCode5.Multiline = False
         Me.rtbIDCode5.Name = "rtbIDCode5"
         Me.rtbIDCode5.Size = New System.Drawing.Size(70, 20)
-        Me.rtbIDCode5.Tag = "V|450|2110|"
         Me.lblhz5.AutoSize = True
         Me.lblhz5.Location = New System.Drawing.Point(196, 179)
         Me.lblhz5.Name = "lblhz5"
@@ -3604,7 +3598,6 @@ Partial Class frmMain
         Me.rtbIDCode6.Multiline = False
         Me.rtbIDCode6.Name = "rtbIDCode6"
         Me.rtbIDCode6.Size = New System.Drawing.Size(70, 20)
-        Me.rtbIDCode6.Tag = "V|450|2110|"
         Me.lblhz6.AutoSize = True
         Me.lblhz6.Location = New System.Drawing.Point(196, 205)
         Me.lblhz6.Name = "lblhz6"
@@ -3620,7 +3613,6 @@ Partial Class frmMain
         Me.rtbIDCode7.Multiline = False
         Me.rtbIDCode7.Name = "rtbIDCode7"
         Me.rtbIDCode7.Size = New System.Drawing.Size(70, 20)
-        Me.rtbIDCode7.Tag = "V|450|2110|"
         Me.lblhz7.AutoSize = True
         Me.lblhz7.Location = New System.Drawing.Point(196, 231)
         Me.lblhz7.Name = "lblhz7"
@@ -3636,7 +3628,6 @@ Partial Class frmMain
         Me.rtbIDCode8.Multiline = False
         Me.rtbIDCode8.Name = "rtbIDCode8"
         Me.rtbIDCode8.Size = New System.Drawing.Size(70, 20)
-        Me.rtbIDCode8.Tag = "V|450|2110|"
         Me.lblhz8.AutoSize = True
         Me.lblhz8.Location = New System.Drawing.Point(196, 257)
         Me.lblhz8.Name = "lblhz8"
@@ -3652,7 +3643,6 @@ Partial Class frmMain
         Me.rtbIDCode9.Multiline = False
         Me.rtbIDCode9.Name = "rtbIDCode9"
         Me.rtbIDCode9.Size = New System.Drawing.Size(70, 20)
-        Me.rtbIDCode9.Tag = "V|450|2110|"
         Me.lblhz9.AutoSize = True
         Me.lblhz9.Location = New System.Drawing.Point(196, 283)
         Me.lblhz9.Name = "lblhz9"
@@ -3668,7 +3658,6 @@ Partial Class frmMain
         Me.rtbIDCodeE.Multiline = False
         Me.rtbIDCodeE.Name = "rtbIDCodeE"
         Me.rtbIDCodeE.Size = New System.Drawing.Size(70, 20)
-        Me.rtbIDCodeE.Tag = "V|450|2110|"
         Me.Label10.AutoSize = True
         Me.Label10.Location = New System.Drawing.Point(196, 309)
         Me.Label10.Name = "Label10"
