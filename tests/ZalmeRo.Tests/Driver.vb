@@ -12,7 +12,7 @@ Public Module Driver
 
     Public ReadOnly Property Main As frmMain
         Get
-            Return My.MyProject.Forms.frmMain
+            Return Global.ZalmeRo.My.MyProject.Forms.frmMain
         End Get
     End Property
 
@@ -21,7 +21,7 @@ Public Module Driver
     ''' waits until the form shows "Connected". The radio's EEPROM is the built-in image.
     ''' </summary>
     Public Sub Start(Optional ByVal Firmware As String = "32.41", Optional ByVal ModelByte As Byte = &H1, Optional ByVal Attached As Boolean = True)
-        My.MyProject.Forms.frmMain = Nothing
+        Global.ZalmeRo.My.MyProject.Forms.frmMain = Nothing
         SimpleUSB.SimpleUSB.Eeprom = Nothing
         SimpleUSB.SimpleUSB.Firmware = Firmware
         SimpleUSB.SimpleUSB.ModelByte = ModelByte
