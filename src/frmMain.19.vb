@@ -350,6 +350,7 @@ Partial Public Class frmMain
 
         If ChanIndex = 5 Then
             lblPowOptions.Text = col_Pwr_Opt.HeaderText
+            Load_Power_Data()
             gbPower.Visible = True
             gbMain.Visible = False
             tlpOK_Cancel.Visible = True

@@ -24,6 +24,7 @@ Partial Public Class frmMain
                 ' Any accepted change to the input count clears Msg_Recorded, because the stored
                 ' messages no longer match the allocation.
                 RadioData.UserPrefs.Msg_Recorded = 0
+                rtbMsgInp_1_Op_Rec.Text = "No" : rtbMsgInp_1_Cl_Rec.Text = "No"
                 currentNumInp = cmbNumInp.SelectedIndex
                 ' SelectedIndex n turns on inputs 1 to n+1. Input 1 is always on.
                 If cmbNumInp.SelectedIndex = 0 Then
@@ -61,6 +62,7 @@ Partial Public Class frmMain
             If iMsg = 1 Then 'User selected to change message allocation
                 DataChanged = True
                 RadioData.UserPrefs.Msg_Recorded = 0
+                rtbMsgInp_1_Op_Rec.Text = "No" : rtbMsgInp_1_Cl_Rec.Text = "No"
                 currentNumInp = cmbNumInp.SelectedIndex
                 If cmbNumInp.SelectedIndex = 0 Then
                     ' An input that is turned off also has its checkbox cleared and disabled. An

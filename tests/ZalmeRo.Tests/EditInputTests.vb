@@ -1,0 +1,120 @@
+Imports System.Reflection
+
+''' <summary>
+''' The grid's edit screens after Read Radio on the standard model: an input column (gbInput1)
+''' and the power column (gbPower), the message allocation, and the play and record buttons.
+''' </summary>
+Public Class EditInputTests
+
+    ' Raises a control's event the way Windows Forms does, through its protected On... method.
+    Private Shared Sub Raise(ByVal Target As Control, ByVal Method As String, ByVal e As EventArgs)
+        Target.GetType().GetMethod(Method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Target, {e})
+    End Sub
+
+    Private Shared Sub ReadAndOpen(ByVal Column As Integer)
+        Driver.Start()
+        Driver.Answer(Sub() Driver.Main.ReadRadioToolStripMenuItem.PerformClick(), "OK")
+        Driver.Main.DataGridView1.CurrentCell = Driver.Main.DataGridView1.Rows(0).Cells(Column)
+        Raise(Driver.Main.DataGridView1, "OnDoubleClick", EventArgs.Empty)
+    End Sub
+
+    ' Types Text into a box it has entered, then presses Enter; returns the messages shown.
+    Private Shared Function TypeIn(ByVal Box As RichTextBox, ByVal Text As String) As List(Of String)
+        Raise(Box, "OnEnter", EventArgs.Empty)
+        Box.Text = Text
+        Return Driver.Answer(Sub() Raise(Box, "OnKeyPress", New KeyPressEventArgs(ChrW(13))))
+    End Function
+
+    Private Shared Function Cell(ByVal Row As Integer, ByVal Column As Integer) As String
+        Return CStr(Driver.Main.DataGridView1.Rows(Row).Cells(Column).Value)
+    End Function
+
+    <Fact>
+    Public Sub InputColumnShowsItsValuesAndOkCommitsTheEdit()
+        ReadAndOpen(0)
+        Dim M As frmMain = Driver.Main
+        Assert.True(M.gbInput1.Visible)
+        Assert.Equal({Cell(0, 0), Cell(1, 0), Cell(5, 0)}, {M.rtbTxFreq1.Text, CStr(M.cmbTxScc1.SelectedItem), M.rtbDTMF_1op.Text})
+
+        Assert.Empty(TypeIn(M.rtbTxFreq1, "151.6275"))
+        M.cmbTxScc1.SelectedIndex = 60
+        M.cmbRepeatMsgCL1.SelectedIndex = 4
+        Assert.Empty(Driver.Answer(Sub() M.OK_Button.PerformClick()))
+
+        Assert.False(M.gbInput1.Visible)
+        Assert.Equal({"151.627500", CStr(M.cmbTxScc1.Items(60))}, {Cell(0, 0), Cell(1, 0)})
+        Dim Radio As Structures.t_Radio = Structures.RadioData
+        Assert.Equal("151.627500", Utilities.freqToStr(Radio.ChanStruct(0, 0) * 256 + Radio.ChanStruct(0, 1)))
+        Assert.Equal(4, CInt(Radio.MessageRepeatData.RepeatMsg(0, 6)))
+    End Sub
+
+    <Fact>
+    Public Sub OffStepAndOutOfBandFrequenciesAreRefused()
+        ReadAndOpen(0)
+        Dim Box As RichTextBox = Driver.Main.rtbTxFreq1
+        Assert.Equal({"Invalid Frequency: The frequency entered, 151.6263, is not a valid frequency."}, TypeIn(Box, "151.6263"))
+        Assert.Equal("151.625000", Box.Text)
+        Assert.Equal({"Invalid Frequency: The frequency entered, 180.000000, is outside the radio's range of 150.000000 to 174.000000 MHz."}, TypeIn(Box, "180"))
+        Assert.Equal("151.625000", Box.Text)
+    End Sub
+
+    <Fact>
+    Public Sub PowerColumnShowsRadioDataAgainAfterCancel()
+        ReadAndOpen(4)
+        Dim M As frmMain = Driver.Main
+        Assert.True(M.gbPower.Visible)
+        Assert.Equal({Cell(0, 4), Cell(1, 4), Cell(5, 4)}, {M.rtbTxFreqPwr.Text, CStr(M.cmbTxSccPwr.SelectedItem), M.rtbDTMF_Power.Text})
+
+        M.rtbTxFreqPwr.Text = "151.640000"
+        M.cmbTxSccPwr.SelectedIndex = 5
+        Driver.Answer(Sub() M.Cancel_Button.PerformClick())
+        Raise(M.DataGridView1, "OnDoubleClick", EventArgs.Empty)
+
+        Assert.Equal({"151.625000", "151.625000"}, {Cell(0, 4), M.rtbTxFreqPwr.Text})
+        Assert.Equal(Cell(1, 4), CStr(M.cmbTxSccPwr.SelectedItem))
+        Assert.Equal(106, CInt(Structures.RadioData.ChanStruct(4, 1)))
+    End Sub
+
+    <Fact>
+    Public Sub AllocationChangeClearsRecordedFlagsAndRefusesPlay()
+        Driver.Start()
+        SimpleUSB.SimpleUSB.Eeprom(79) = &HFF     ' every input message recorded
+        Dim M As frmMain = Driver.Main
+        Driver.Answer(Sub() M.ReadRadioToolStripMenuItem.PerformClick(), "OK")
+        Assert.Equal({"Yes", "Yes"}, {Cell(24, 0), Cell(25, 0)})
+
+        M.cmbNumInp.SelectedIndex = 1
+        Dim Seen = Driver.Answer(Sub() Raise(M.cmbNumInp, "OnSelectionChangeCommitted", EventArgs.Empty), "OK")
+        Assert.StartsWith("Message Allocation Changed: Selecting this will change the message allocation.", Assert.Single(Seen))
+        Assert.Equal(0, CInt(Structures.RadioData.UserPrefs.Msg_Recorded))
+        Assert.Equal({"No", "No", "6 Seconds"}, {Cell(24, 0), Cell(25, 0), Cell(29, 0)})
+
+        M.DataGridView1.CurrentCell = M.DataGridView1.Rows(0).Cells(0)
+        Raise(M.DataGridView1, "OnDoubleClick", EventArgs.Empty)
+        Assert.Equal({"Message Allocation Changed: Message allocation has changed. The radio must be programmed before any messages can be played."},
+                     Driver.Answer(Sub() M.cmdPlayClosed1.PerformClick()))
+    End Sub
+
+    <Fact>
+    Public Sub PlaySendsCommand97WithItsMessageNumber()
+        ReadAndOpen(0)
+        Array.Clear(SendReceive.usbinBuf, 0, 8)
+        Assert.Empty(Driver.Answer(Sub() Driver.Main.cmdPlayClosed1.PerformClick()))
+        ' The stand-in echoes the packet it got.
+        Assert.Equal(New Byte() {97, 0, 1}, SendReceive.usbinBuf.Take(3).ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub RecordOpensRecMsgWhoseRecordSends96WithTheMessageNumber()
+        ReadAndOpen(4)
+        Dim Got As Byte() = Nothing
+        Driver.Answer(Sub() Driver.Main.cmdRecLoBat.PerformClick(),
+                      New Action(Of Form)(Sub(Dialog)
+                                              Driver.Press(Dialog, "Record")
+                                              Got = SendReceive.usbinBuf.Take(3).ToArray()
+                                              Driver.Press(Dialog, "Stop")
+                                          End Sub))
+        Assert.Equal(New Byte() {96, 0, 8}, Got)
+    End Sub
+
+End Class
