@@ -58,7 +58,7 @@ Partial Public Class frmMain
             UpgradeJM60()
         ElseIf e.KeyValue = Keys.F1 Then
             OpenHelpFile()
-        ElseIf e.Control = True And e.KeyValue = Keys.C Then
+        ElseIf e.Control = True And e.KeyCode = Keys.C Then
             Me.Refresh()
             SaveTextRDF()
         End If
@@ -79,7 +79,8 @@ Partial Public Class frmMain
             FileName = S_FDlg.FileName
             FileNum = FreeFile()
             FileOpen(FileNum, FileName, OpenMode.Binary, OpenAccess.Read)
-            FileGet(FileNum, SourceRadio2)
+            ' A file shorter than the record gets no FileID, as in Open File.
+            If LOF(FileNum) >= Len(SourceRadio2) Then FileGet(FileNum, SourceRadio2) Else SourceRadio2.FileID = ""
             FileClose(FileNum)
             ' A file whose FileID is not "RRCP5" is rejected before inBuf or the model fields are
             ' changed.

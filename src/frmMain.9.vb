@@ -503,7 +503,9 @@ Partial Public Class frmMain
             ' The file is read directly into SourceRadio2 in its binary record layout, so it must
             ' have been written with that same layout.
             FileOpen(FN, FileName, OpenMode.Binary, OpenAccess.Read)
-            FileGet(FN, SourceRadio2)
+            ' A file shorter than the record, a text file say, would make FileGet read past its
+            ' end; it gets no FileID instead and is refused below.
+            If LOF(FN) >= Len(SourceRadio2) Then FileGet(FN, SourceRadio2) Else SourceRadio2.FileID = ""
             FileClose(FN)
 
             ' "RRCP5" is the signature written on save. Any other file is rejected before inBuf or
