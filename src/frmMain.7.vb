@@ -53,7 +53,7 @@ Partial Public Class frmMain
     'Factory Upgrade menu code, pressed ALT-SHIFT-F12
     Private Sub frmMain_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         ' The firmware upgrade shortcut works only while Label1 shows "Connected".
-        If Label1.Text = "Connected" And e.Alt = True And e.KeyValue = Keys.F12 And e.Shift = True Then
+        If Label1.Text = "Connected" And e.Alt = True And e.KeyCode = Keys.F12 And e.Shift = True Then
             Me.Refresh()
             UpgradeJM60()
         ElseIf e.KeyValue = Keys.F1 Then
