@@ -2955,7 +2955,6 @@ Partial Class frmMain
         Me.gbterminal.Controls.Add(Me.GroupBox1)
         Me.gbterminal.Controls.Add(Me.chkPTT2)
         Me.gbterminal.Controls.Add(Me.chkFeedThrough2)
-        Me.gbterminal.Controls.Add(Me.txtPotDmp)
         Me.gbterminal.Controls.Add(Me.txtAlignFreq)
         Me.gbterminal.Controls.Add(Me.gbFlash)
         Me.gbterminal.Location = New System.Drawing.Point(2, 54)
@@ -3054,7 +3053,7 @@ Partial Class frmMain
         Me.chkFeedThrough2.Name = "chkFeedThrough2"
         Me.chkFeedThrough2.Size = New System.Drawing.Size(120, 17)
         Me.chkFeedThrough2.Text = "Feed Through Off"
-        Me.txtPotDmp.Location = New System.Drawing.Point(626, 350)
+        Me.txtPotDmp.Location = New System.Drawing.Point(664, 372)
         Me.txtPotDmp.Name = "txtPotDmp"
         Me.txtPotDmp.ReadOnly = True
         Me.txtPotDmp.Size = New System.Drawing.Size(100, 20)
@@ -3102,6 +3101,7 @@ Partial Class frmMain
         Me.gbAlign.Controls.Add(Me.gbAlignPower)
         Me.gbAlign.Controls.Add(Me.gbScroll)
         Me.gbAlign.Controls.Add(Me.gbAlignSelect)
+        Me.gbAlign.Controls.Add(Me.txtPotDmp)
         Me.gbAlign.Location = New System.Drawing.Point(2, 54)
         Me.gbAlign.Name = "gbAlign"
         Me.gbAlign.Size = New System.Drawing.Size(996, 596)
