@@ -257,13 +257,13 @@ Partial Public Class frmMain
             cmbTxFrqTable1_3.SelectedIndex = 0
             sender.Text = OldValue
             sender.Select(0, sender.Text.Length)
-            chkWidebandINPUT_2.Enabled = True
+            chkWidebandINPUT_3.Enabled = True
         Else
             OldValue = sender.Text  'used in KeyPress events for the RichTextBoxes
             cmbTxFrqTable1_3.SelectedIndex = 0
             sender.Text = OldValue
             sender.Select(0, sender.Text.Length)
-            chkWidebandINPUT_2.Enabled = False
+            chkWidebandINPUT_3.Enabled = False
         End If
 
     End Sub

@@ -163,6 +163,7 @@ Partial Public Class frmMain
 
         'Display Program USB Cable Fingerprint
         rtbFinger.Text = RadioData.Hidden.FINGER
+        OldValueFinger = rtbFinger.Text
         rtbFinger.SelectionAlignment = HorizontalAlignment.Center
 
 
