@@ -803,39 +803,39 @@ Partial Class frmMain
         Me.DataGridView1.Name = "DataGridView1"
         Me.DataGridView1.ReadOnly = True
         Me.DataGridView1.RowHeadersWidth = 250
-        Me.DataGridView1.Size = New System.Drawing.Size(650, 516)
+        Me.DataGridView1.Size = New System.Drawing.Size(702, 516)
         Me.col_Input_1.HeaderText = "Input 1"
         Me.col_Input_1.Name = "col_Input_1"
         Me.col_Input_1.ReadOnly = True
         Me.col_Input_1.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.col_Input_1.Width = 70
+        Me.col_Input_1.Width = 85
         Me.col_Input_2.HeaderText = "Input 2"
         Me.col_Input_2.Name = "col_Input_2"
         Me.col_Input_2.ReadOnly = True
         Me.col_Input_2.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.col_Input_2.Width = 70
+        Me.col_Input_2.Width = 85
         Me.col_Input_3.HeaderText = "Input 3"
         Me.col_Input_3.Name = "col_Input_3"
         Me.col_Input_3.ReadOnly = True
         Me.col_Input_3.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.col_Input_3.Width = 70
+        Me.col_Input_3.Width = 85
         Me.col_Input_4.HeaderText = "Input 4"
         Me.col_Input_4.Name = "col_Input_4"
         Me.col_Input_4.ReadOnly = True
         Me.col_Input_4.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.col_Input_4.Width = 70
+        Me.col_Input_4.Width = 85
         Me.col_Pwr_Opt.HeaderText = "Power Options"
         Me.col_Pwr_Opt.Name = "col_Pwr_Opt"
         Me.col_Pwr_Opt.ReadOnly = True
         Me.col_Pwr_Opt.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.col_Pwr_Opt.Width = 100
+        Me.col_Pwr_Opt.Width = 95
         Me.gbMsgCfg.Controls.Add(Me.lblNumInp)
         Me.gbMsgCfg.Controls.Add(Me.cmbNumInp)
         Me.gbMsgCfg.Controls.Add(Me.gbPlaySingMsg)
         Me.gbMsgCfg.Controls.Add(Me.pnlMsgGroups)
-        Me.gbMsgCfg.Location = New System.Drawing.Point(664, 14)
+        Me.gbMsgCfg.Location = New System.Drawing.Point(720, 14)
         Me.gbMsgCfg.Name = "gbMsgCfg"
-        Me.gbMsgCfg.Size = New System.Drawing.Size(322, 164)
+        Me.gbMsgCfg.Size = New System.Drawing.Size(268, 164)
         Me.gbMsgCfg.Text = "Message Configuration"
         Me.lblNumInp.AutoSize = True
         Me.lblNumInp.Location = New System.Drawing.Point(9, 23)
@@ -853,7 +853,7 @@ Partial Class frmMain
         Me.gbPlaySingMsg.Controls.Add(Me.chkSing_Both_4)
         Me.gbPlaySingMsg.Location = New System.Drawing.Point(9, 54)
         Me.gbPlaySingMsg.Name = "gbPlaySingMsg"
-        Me.gbPlaySingMsg.Size = New System.Drawing.Size(304, 100)
+        Me.gbPlaySingMsg.Size = New System.Drawing.Size(250, 100)
         Me.gbPlaySingMsg.Text = "Play Single Message"
         Me.chkSing_Both_1.AutoSize = True
         Me.chkSing_Both_1.Location = New System.Drawing.Point(12, 24)
@@ -861,7 +861,7 @@ Partial Class frmMain
         Me.chkSing_Both_1.Size = New System.Drawing.Size(66, 17)
         Me.chkSing_Both_1.Text = "Input 1"
         Me.chkSing_Both_2.AutoSize = True
-        Me.chkSing_Both_2.Location = New System.Drawing.Point(150, 24)
+        Me.chkSing_Both_2.Location = New System.Drawing.Point(130, 24)
         Me.chkSing_Both_2.Name = "chkSing_Both_2"
         Me.chkSing_Both_2.Size = New System.Drawing.Size(66, 17)
         Me.chkSing_Both_2.Text = "Input 2"
@@ -871,7 +871,7 @@ Partial Class frmMain
         Me.chkSing_Both_3.Size = New System.Drawing.Size(66, 17)
         Me.chkSing_Both_3.Text = "Input 3"
         Me.chkSing_Both_4.AutoSize = True
-        Me.chkSing_Both_4.Location = New System.Drawing.Point(150, 56)
+        Me.chkSing_Both_4.Location = New System.Drawing.Point(130, 56)
         Me.chkSing_Both_4.Name = "chkSing_Both_4"
         Me.chkSing_Both_4.Size = New System.Drawing.Size(66, 17)
         Me.chkSing_Both_4.Text = "Input 4"
@@ -883,7 +883,7 @@ Partial Class frmMain
         Me.pnlMsgGroups.Controls.Add(Me.lblsec2)
         Me.pnlMsgGroups.Location = New System.Drawing.Point(9, 54)
         Me.pnlMsgGroups.Name = "pnlMsgGroups"
-        Me.pnlMsgGroups.Size = New System.Drawing.Size(304, 100)
+        Me.pnlMsgGroups.Size = New System.Drawing.Size(250, 100)
         Me.pnlMsgGroups.Visible = False
         Me.rbGroupA.AutoSize = True
         Me.rbGroupA.Location = New System.Drawing.Point(6, 8)
@@ -901,26 +901,26 @@ Partial Class frmMain
         Me.rbGroupAB.Size = New System.Drawing.Size(102, 17)
         Me.rbGroupAB.Text = "Group A and B"
         Me.lblMsgLength.AutoSize = True
-        Me.lblMsgLength.Location = New System.Drawing.Point(150, 10)
+        Me.lblMsgLength.Location = New System.Drawing.Point(130, 10)
         Me.lblMsgLength.Name = "lblMsgLength"
         Me.lblMsgLength.Size = New System.Drawing.Size(88, 13)
         Me.lblMsgLength.Text = "Message length"
-        Me.rtbGrpMsgLen.Location = New System.Drawing.Point(150, 30)
+        Me.rtbGrpMsgLen.Location = New System.Drawing.Point(130, 30)
         Me.rtbGrpMsgLen.Multiline = False
         Me.rtbGrpMsgLen.Name = "rtbGrpMsgLen"
         Me.rtbGrpMsgLen.ReadOnly = True
         Me.rtbGrpMsgLen.Size = New System.Drawing.Size(50, 20)
         Me.lblsec2.AutoSize = True
-        Me.lblsec2.Location = New System.Drawing.Point(206, 33)
+        Me.lblsec2.Location = New System.Drawing.Point(186, 33)
         Me.lblsec2.Name = "lblsec2"
         Me.lblsec2.Size = New System.Drawing.Size(22, 13)
         Me.lblsec2.Text = "SEC"
         Me.gbPowerStrobe.Controls.Add(Me.rbPS250ms)
         Me.gbPowerStrobe.Controls.Add(Me.rbPS1s)
         Me.gbPowerStrobe.Controls.Add(Me.rbPS)
-        Me.gbPowerStrobe.Location = New System.Drawing.Point(664, 184)
+        Me.gbPowerStrobe.Location = New System.Drawing.Point(720, 184)
         Me.gbPowerStrobe.Name = "gbPowerStrobe"
-        Me.gbPowerStrobe.Size = New System.Drawing.Size(322, 50)
+        Me.gbPowerStrobe.Size = New System.Drawing.Size(268, 50)
         Me.gbPowerStrobe.Text = "Check Inputs Every"
         Me.rbPS250ms.AutoSize = True
         Me.rbPS250ms.Checked = True
@@ -934,53 +934,53 @@ Partial Class frmMain
         Me.rbPS1s.Size = New System.Drawing.Size(54, 17)
         Me.rbPS1s.Text = "1 Sec"
         Me.rbPS.AutoSize = True
-        Me.rbPS.Location = New System.Drawing.Point(210, 20)
+        Me.rbPS.Location = New System.Drawing.Point(190, 20)
         Me.rbPS.Name = "rbPS"
         Me.rbPS.Size = New System.Drawing.Size(36, 17)
         Me.rbPS.Text = "PS"
         Me.rbPS.Visible = False
         Me.lblMsgDlyTX.AutoSize = True
-        Me.lblMsgDlyTX.Location = New System.Drawing.Point(668, 247)
+        Me.lblMsgDlyTX.Location = New System.Drawing.Point(724, 247)
         Me.lblMsgDlyTX.Name = "lblMsgDlyTX"
         Me.lblMsgDlyTX.Size = New System.Drawing.Size(118, 13)
         Me.lblMsgDlyTX.Text = "Message delay on TX"
-        Me.rtbMsgDlyTX.Location = New System.Drawing.Point(820, 244)
+        Me.rtbMsgDlyTX.Location = New System.Drawing.Point(870, 244)
         Me.rtbMsgDlyTX.MaxLength = 4
         Me.rtbMsgDlyTX.Multiline = False
         Me.rtbMsgDlyTX.Name = "rtbMsgDlyTX"
         Me.rtbMsgDlyTX.Size = New System.Drawing.Size(50, 20)
         Me.rtbMsgDlyTX.Tag = "V|.25|5|"
-        Me.txtMsgDlyTX.Location = New System.Drawing.Point(820, 244)
+        Me.txtMsgDlyTX.Location = New System.Drawing.Point(870, 244)
         Me.txtMsgDlyTX.Name = "txtMsgDlyTX"
         Me.txtMsgDlyTX.Size = New System.Drawing.Size(50, 20)
         Me.txtMsgDlyTX.Visible = False
         Me.lblsec.AutoSize = True
-        Me.lblsec.Location = New System.Drawing.Point(876, 247)
+        Me.lblsec.Location = New System.Drawing.Point(926, 247)
         Me.lblsec.Name = "lblsec"
         Me.lblsec.Size = New System.Drawing.Size(22, 13)
         Me.lblsec.Text = "SEC"
         Me.chkSupressMsg.AutoSize = True
-        Me.chkSupressMsg.Location = New System.Drawing.Point(668, 276)
+        Me.chkSupressMsg.Location = New System.Drawing.Point(724, 276)
         Me.chkSupressMsg.Name = "chkSupressMsg"
         Me.chkSupressMsg.Size = New System.Drawing.Size(222, 17)
         Me.chkSupressMsg.Text = "Transmit input status on power up"
         Me.cmbAppPwrBattMsg.AutoSize = True
-        Me.cmbAppPwrBattMsg.Location = New System.Drawing.Point(668, 302)
+        Me.cmbAppPwrBattMsg.Location = New System.Drawing.Point(724, 302)
         Me.cmbAppPwrBattMsg.Name = "cmbAppPwrBattMsg"
         Me.cmbAppPwrBattMsg.Size = New System.Drawing.Size(234, 17)
         Me.cmbAppPwrBattMsg.Text = "Append power fail / battery message"
         Me.chkEPFAFB.AutoSize = True
-        Me.chkEPFAFB.Location = New System.Drawing.Point(668, 328)
+        Me.chkEPFAFB.Location = New System.Drawing.Point(724, 328)
         Me.chkEPFAFB.Name = "chkEPFAFB"
         Me.chkEPFAFB.Size = New System.Drawing.Size(216, 17)
         Me.chkEPFAFB.Text = "External power fail alarm enable"
         Me.chkLBFAFB.AutoSize = True
-        Me.chkLBFAFB.Location = New System.Drawing.Point(668, 354)
+        Me.chkLBFAFB.Location = New System.Drawing.Point(724, 354)
         Me.chkLBFAFB.Name = "chkLBFAFB"
         Me.chkLBFAFB.Size = New System.Drawing.Size(198, 17)
         Me.chkLBFAFB.Text = "Low battery fail alarm enable"
         Me.chkEnLocMsg.AutoSize = True
-        Me.chkEnLocMsg.Location = New System.Drawing.Point(668, 380)
+        Me.chkEnLocMsg.Location = New System.Drawing.Point(724, 380)
         Me.chkEnLocMsg.Name = "chkEnLocMsg"
         Me.chkEnLocMsg.Size = New System.Drawing.Size(150, 17)
         Me.chkEnLocMsg.Text = "Play Location Message"
@@ -2955,7 +2955,6 @@ Partial Class frmMain
         Me.gbterminal.Controls.Add(Me.GroupBox1)
         Me.gbterminal.Controls.Add(Me.chkPTT2)
         Me.gbterminal.Controls.Add(Me.chkFeedThrough2)
-        Me.gbterminal.Controls.Add(Me.txtPotDmp)
         Me.gbterminal.Controls.Add(Me.txtAlignFreq)
         Me.gbterminal.Controls.Add(Me.gbFlash)
         Me.gbterminal.Location = New System.Drawing.Point(2, 54)
@@ -3054,7 +3053,7 @@ Partial Class frmMain
         Me.chkFeedThrough2.Name = "chkFeedThrough2"
         Me.chkFeedThrough2.Size = New System.Drawing.Size(120, 17)
         Me.chkFeedThrough2.Text = "Feed Through Off"
-        Me.txtPotDmp.Location = New System.Drawing.Point(626, 350)
+        Me.txtPotDmp.Location = New System.Drawing.Point(664, 372)
         Me.txtPotDmp.Name = "txtPotDmp"
         Me.txtPotDmp.ReadOnly = True
         Me.txtPotDmp.Size = New System.Drawing.Size(100, 20)
@@ -3102,6 +3101,7 @@ Partial Class frmMain
         Me.gbAlign.Controls.Add(Me.gbAlignPower)
         Me.gbAlign.Controls.Add(Me.gbScroll)
         Me.gbAlign.Controls.Add(Me.gbAlignSelect)
+        Me.gbAlign.Controls.Add(Me.txtPotDmp)
         Me.gbAlign.Location = New System.Drawing.Point(2, 54)
         Me.gbAlign.Name = "gbAlign"
         Me.gbAlign.Size = New System.Drawing.Size(996, 596)
