@@ -46,7 +46,7 @@ Module Comm
             RadioData.LoAnaSetPt(i) = inbuf(i * 13 + 11)
             RadioData.Hysteresis(i) = inbuf(i * 13 + 12)
         Next i
-        RadioData.UserPrefs.Inp_Msgs = inbuf(78)
+        RadioData.UserPrefs.Inp_Msgs = inbuf(78) And &H3F
         RadioData.UserPrefs.Msg_Recorded = inbuf(79)
         Dim tmp As Byte
         ' The top two bits of byte 78 hold the number of inputs: 0x40 means 1, 0x80 means 2 and
@@ -281,7 +281,7 @@ Bad_IDCODE_Table:
             RadioData.Hysteresis(i) = inbuf(addr + 12)
         Next i
 
-        RadioData.UserPrefs.Inp_Msgs = inbuf(78)
+        RadioData.UserPrefs.Inp_Msgs = inbuf(78) And &H3F
         RadioData.UserPrefs.Msg_Recorded = inbuf(79)
         tmp = inbuf(78) And &HC0
         RadioData.UserPrefs.NumInp = 0
@@ -611,7 +611,7 @@ Bad_IDCODE_Table:
         If RadioData.UserPrefs.NumInp = 1 Then outBuf(78) = &H40
         If RadioData.UserPrefs.NumInp = 2 Then outBuf(78) = &H80
         If RadioData.UserPrefs.NumInp = 3 Then outBuf(78) = &HC0
-        ' Inp_Msgs is added to the input-count bits in the top of the byte, not ORed into them.
+        ' Inp_Msgs holds only the low six bits, so adding it leaves the input-count bits as set.
         outBuf(78) = outBuf(78) + RadioData.UserPrefs.Inp_Msgs
         outBuf(79) = RadioData.UserPrefs.Msg_Recorded
 
