@@ -53,12 +53,12 @@ Partial Public Class frmMain
     'Factory Upgrade menu code, pressed ALT-SHIFT-F12
     Private Sub frmMain_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         ' The firmware upgrade shortcut works only while Label1 shows "Connected".
-        If Label1.Text = "Connected" And e.Alt = True And e.KeyValue = Keys.F12 And e.Shift = True Then
+        If Label1.Text = "Connected" And e.Alt = True And e.KeyCode = Keys.F12 And e.Shift = True Then
             Me.Refresh()
             UpgradeJM60()
         ElseIf e.KeyValue = Keys.F1 Then
             OpenHelpFile()
-        ElseIf e.Control = True And e.KeyValue = Keys.C Then
+        ElseIf e.Control = True And e.KeyCode = Keys.C Then
             Me.Refresh()
             SaveTextRDF()
         End If
@@ -79,7 +79,8 @@ Partial Public Class frmMain
             FileName = S_FDlg.FileName
             FileNum = FreeFile()
             FileOpen(FileNum, FileName, OpenMode.Binary, OpenAccess.Read)
-            FileGet(FileNum, SourceRadio2)
+            ' A file shorter than the record gets no FileID, as in Open File.
+            If LOF(FileNum) >= Len(SourceRadio2) Then FileGet(FileNum, SourceRadio2) Else SourceRadio2.FileID = ""
             FileClose(FileNum)
             ' A file whose FileID is not "RRCP5" is rejected before inBuf or the model fields are
             ' changed.
