@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports SimpleUSB
 
 ''' <summary>
@@ -9,8 +8,7 @@ Public Class AlignTests
 
     ' Starts the program, reads the radio and opens the alignment screen, as a user does.
     Private Function Tuning() As frmMain
-        Driver.Start()
-        Driver.Answer(Sub() Main.ReadRadioToolStripMenuItem.PerformClick())
+        Driver.StartAndRead()
         Driver.Answer(Sub() Main.PTuneRadioToolStripMenuItem.PerformClick())
         Return Main
     End Function
@@ -18,14 +16,13 @@ Public Class AlignTests
     ' Moves the slider as a user's drag does: Scroll is raised first, then Value takes NewValue.
     Private Sub Slide(ByVal Bar As HScrollBar, ByVal NewValue As Integer)
         Dim e As New ScrollEventArgs(ScrollEventType.ThumbPosition, Bar.Value, NewValue)
-        GetType(ScrollBar).GetMethod("OnScroll", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Bar, {e})
+        Driver.Raise(Bar, "OnScroll", e)
         Bar.Value = e.NewValue
     End Sub
 
     <Fact>
     Public Sub PTuneShowsTheRadiosAlignmentWithTheAlignmentChannelSetAndExitGoesBack()
-        Driver.Start()
-        Driver.Answer(Sub() Main.ReadRadioToolStripMenuItem.PerformClick())
+        Driver.StartAndRead()
         ' Changed on the radio after the read: PTune reads it again and puts channel 5 back.
         SimpleUSB.SimpleUSB.Eeprom(&HA6) = 85
         SimpleUSB.SimpleUSB.Eeprom(&H35) = 7

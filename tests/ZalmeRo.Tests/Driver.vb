@@ -31,6 +31,15 @@ Public Module Driver
         If Attached Then Pump(Function() Main.Label1.Text = "Connected")
     End Sub
 
+    ''' <summary>
+    ''' Starts the program as Start does, then runs Radio > Read Radio, answering the "Message
+    ''' Configuration" notice (standard models) with its first button.
+    ''' </summary>
+    Public Sub StartAndRead(Optional ByVal Firmware As String = "32.41", Optional ByVal ModelByte As Byte = &H1)
+        Start(Firmware, ModelByte)
+        Answer(Sub() Main.ReadRadioToolStripMenuItem.PerformClick())
+    End Sub
+
     ''' <summary>Runs the message loop until the condition holds, or fails after the timeout.</summary>
     Public Sub Pump(ByVal Condition As Func(Of Boolean), Optional ByVal Seconds As Integer = 20)
         Dim Until As Date = Now.AddSeconds(Seconds)
@@ -106,5 +115,13 @@ Public Module Driver
         Next
         Return False
     End Function
+
+    ''' <summary>
+    ''' Raises a control's event as Windows Forms does, through its protected On... method, which
+    ''' may be declared on any type the control inherits from.
+    ''' </summary>
+    Public Sub Raise(ByVal Target As Control, ByVal Method As String, ByVal e As EventArgs)
+        Target.GetType().GetMethod(Method, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(Target, {e})
+    End Sub
 
 End Module

@@ -1,28 +1,20 @@
-Imports System.Reflection
-
 ''' <summary>
 ''' The grid's edit screens after Read Radio on the standard model: an input column (gbInput1)
 ''' and the power column (gbPower), the message allocation, and the play and record buttons.
 ''' </summary>
 Public Class EditInputTests
 
-    ' Raises a control's event the way Windows Forms does, through its protected On... method.
-    Private Shared Sub Raise(ByVal Target As Control, ByVal Method As String, ByVal e As EventArgs)
-        Target.GetType().GetMethod(Method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Target, {e})
-    End Sub
-
     Private Shared Sub ReadAndOpen(ByVal Column As Integer)
-        Driver.Start()
-        Driver.Answer(Sub() Driver.Main.ReadRadioToolStripMenuItem.PerformClick(), "OK")
+        Driver.StartAndRead()
         Driver.Main.DataGridView1.CurrentCell = Driver.Main.DataGridView1.Rows(0).Cells(Column)
-        Raise(Driver.Main.DataGridView1, "OnDoubleClick", EventArgs.Empty)
+        Driver.Raise(Driver.Main.DataGridView1, "OnDoubleClick", EventArgs.Empty)
     End Sub
 
     ' Types Text into a box it has entered, then presses Enter; returns the messages shown.
     Private Shared Function TypeIn(ByVal Box As RichTextBox, ByVal Text As String) As List(Of String)
-        Raise(Box, "OnEnter", EventArgs.Empty)
+        Driver.Raise(Box, "OnEnter", EventArgs.Empty)
         Box.Text = Text
-        Return Driver.Answer(Sub() Raise(Box, "OnKeyPress", New KeyPressEventArgs(ChrW(13))))
+        Return Driver.Answer(Sub() Driver.Raise(Box, "OnKeyPress", New KeyPressEventArgs(ChrW(13))))
     End Function
 
     Private Shared Function Cell(ByVal Row As Integer, ByVal Column As Integer) As String
@@ -68,7 +60,7 @@ Public Class EditInputTests
         M.rtbTxFreqPwr.Text = "151.640000"
         M.cmbTxSccPwr.SelectedIndex = 5
         Driver.Answer(Sub() M.Cancel_Button.PerformClick())
-        Raise(M.DataGridView1, "OnDoubleClick", EventArgs.Empty)
+        Driver.Raise(M.DataGridView1, "OnDoubleClick", EventArgs.Empty)
 
         Assert.Equal({"151.625000", "151.625000"}, {Cell(0, 4), M.rtbTxFreqPwr.Text})
         Assert.Equal(Cell(1, 4), CStr(M.cmbTxSccPwr.SelectedItem))
@@ -84,13 +76,13 @@ Public Class EditInputTests
         Assert.Equal({"Yes", "Yes"}, {Cell(24, 0), Cell(25, 0)})
 
         M.cmbNumInp.SelectedIndex = 1
-        Dim Seen = Driver.Answer(Sub() Raise(M.cmbNumInp, "OnSelectionChangeCommitted", EventArgs.Empty), "OK")
+        Dim Seen = Driver.Answer(Sub() Driver.Raise(M.cmbNumInp, "OnSelectionChangeCommitted", EventArgs.Empty), "OK")
         Assert.StartsWith("Message Allocation Changed: Selecting this will change the message allocation.", Assert.Single(Seen))
         Assert.Equal(0, CInt(Structures.RadioData.UserPrefs.Msg_Recorded))
         Assert.Equal({"No", "No", "6 Seconds"}, {Cell(24, 0), Cell(25, 0), Cell(29, 0)})
 
         M.DataGridView1.CurrentCell = M.DataGridView1.Rows(0).Cells(0)
-        Raise(M.DataGridView1, "OnDoubleClick", EventArgs.Empty)
+        Driver.Raise(M.DataGridView1, "OnDoubleClick", EventArgs.Empty)
         Assert.Equal({"Message Allocation Changed: Message allocation has changed. The radio must be programmed before any messages can be played."},
                      Driver.Answer(Sub() M.cmdPlayClosed1.PerformClick()))
     End Sub

@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ''' <summary>
 ''' The Edit menu's Program ID and Selcall screens, the expanded (RQA) screen's escalate channel
 ''' and Help > About, driven as a user does after Read Radio.
@@ -12,19 +10,14 @@ Public Class EditScreenTests
         Box.SelectAll()
         For Each Key As Char In Keys
             Dim e As New KeyPressEventArgs(Key)
-            GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Box, {e})
+            Driver.Raise(Box, "OnKeyPress", e)
             If Not e.Handled AndAlso e.KeyChar >= " "c Then Box.SelectedText = e.KeyChar
         Next
     End Sub
 
-    Private Sub Read(Optional ByVal Firmware As String = "32.41", Optional ByVal ModelByte As Byte = &H1)
-        Driver.Start(Firmware, ModelByte)
-        Driver.Answer(Sub() Main.ReadRadioToolStripMenuItem.PerformClick())
-    End Sub
-
     <Fact>
     Public Sub ProgramIdShowsTheRadioAndSendsTheNewFingerprint()
-        Read()
+        Driver.StartAndRead()
         ' Cancel before the fingerprint box was ever entered keeps the fingerprint.
         Main.ProgramIDToolStripMenuItem.PerformClick()
         Main.Cancel_Button.PerformClick()
@@ -46,7 +39,7 @@ Public Class EditScreenTests
 
     <Fact>
     Public Sub SelcallResetsToDefaultsAndRefusesABadTone()
-        Read()
+        Driver.StartAndRead()
         Main.SelcallMenuItem.PerformClick()
         Main.cmdReset.PerformClick()
         Assert.Equal({"1981", "300", "100"}, {Main.rtbIDCode0.Text, Main.rtbIDDelay.Text, Main.rtbIDDuration.Text})
@@ -64,7 +57,7 @@ Public Class EditScreenTests
 
     <Fact>
     Public Sub ExpandedEscalateChannelIsProgrammedIntoTheRadio()
-        Read("32.52", &H11)
+        Driver.StartAndRead("32.52", &H11)
         Main.cmbEscMsgOn.SelectedIndex = 1
         Main.chkEscalateEn.Checked = True
         Type(Main.rtbTxFreq1_3, "160" & vbCr)
@@ -77,7 +70,7 @@ Public Class EditScreenTests
 
     <Fact>
     Public Sub CanadaEscalateFrequencyFreesItsOwnWidebandBox()
-        Read("32.52", &H22)
+        Driver.StartAndRead("32.52", &H22)
         Main.cmbEscMsgOn.SelectedIndex = 1
         Main.chkEscalateEn.Checked = True
         Dim Main2 As Boolean = Main.chkWidebandINPUT_2.Enabled

@@ -10,8 +10,7 @@ Public Class FileTests
 
     <Fact>
     Public Sub SaveThenOpenInAFreshStartGivesTheSameRecordAndScreen()
-        Driver.Start()
-        Driver.Answer(Sub() Main.ReadRadioToolStripMenuItem.PerformClick())
+        Driver.StartAndRead()
         Dim Screen As List(Of String) = ScreenValues()
         File.Delete(Rdf)
         Assert.Equal({"Save As: "}, Driver.Answer(Sub() Main.SaveFileToolStripMenuItem.PerformClick(), Rdf))
@@ -33,8 +32,7 @@ Public Class FileTests
 
     <Fact>
     Public Sub OpenRefusesATextFileAndChangesNothing()
-        Driver.Start()
-        Driver.Answer(Sub() Main.ReadRadioToolStripMenuItem.PerformClick())
+        Driver.StartAndRead()
         Dim Screen As List(Of String) = ScreenValues()
         Dim Image As Byte() = inBuf.ToArray()
         Dim Text As String = Path.Combine(Path.GetTempPath(), "ZalmeRo FileTests.txt")
@@ -63,7 +61,7 @@ Public Class FileTests
         File.Delete(Text)
 
         ' The form's KeyDown, which KeyPreview raises for the key pressed anywhere on it.
-        Assert.Equal({"Open: ", "Save As: "}, Driver.Answer(Sub() GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Main, {New KeyEventArgs(Keys.Control Or Keys.C)}),
+        Assert.Equal({"Open: ", "Save As: "}, Driver.Answer(Sub() Driver.Raise(Main, "OnKeyDown", New KeyEventArgs(Keys.Control Or Keys.C)),
                                    Rdf, Text))
         Dim Expected As New List(Of String)
         For Line As Integer = 0 To 1008 Step 16
@@ -78,8 +76,7 @@ Public Class FileTests
     <InlineData(&H1, "RENVERA-151")>
     <InlineData(&H11, "RQA-151")>
     Public Sub PrintPreviewOfAStandardModelHoldsTheScreenValues(ByVal ModelByte As Byte, ByVal Name As String)
-        Driver.Start("32.41", ModelByte)
-        Driver.Answer(Sub() Main.ReadRadioToolStripMenuItem.PerformClick())
+        Driver.StartAndRead("32.41", ModelByte)
         Dim Lines As String() = Preview()
         Assert.StartsWith("RALREDOR RADIO MODEL:" & Name & " ", Lines(0))
         Assert.Contains("CUSTOMER ID:                        " & Main.rtbCustID.Text, Lines)
@@ -91,8 +88,7 @@ Public Class FileTests
 
     <Fact>
     Public Sub PrintPreviewOfAnExpandedModelHoldsTheScreenValues()
-        Driver.Start("32.52", &H11)
-        Driver.Answer(Sub() Main.ReadRadioToolStripMenuItem.PerformClick())
+        Driver.StartAndRead("32.52", &H11)
         Dim Lines As String() = Preview()
         Assert.StartsWith("RALREDOR RADIO MODEL:RQA-151 ", Lines(0))
         Assert.Contains("FIRMWARE VERSION:                   32.52", Lines)
@@ -103,8 +99,7 @@ Public Class FileTests
 
     <Fact>
     Public Sub QuitOnTheAlignmentScreenSendsCommand0AndCloses()
-        Driver.Start()
-        Driver.Answer(Sub() Main.ReadRadioToolStripMenuItem.PerformClick())
+        Driver.StartAndRead()
         Driver.Answer(Sub() Main.PTuneRadioToolStripMenuItem.PerformClick())
         Dim Form As frmMain = Main
         Assert.True(Form.gbAlign.Visible)

@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ''' <summary>
 ''' Radio > Read Radio and Radio > Program Radio, driven through the menus against the stand-in
 ''' radio, and the EEPROM decoders and encoders of Comm that these jobs run through.
@@ -11,16 +9,6 @@ Public Class ReadProgramTests
             Return SimpleUSB.SimpleUSB.Eeprom
         End Get
     End Property
-
-    ' A user's key in a box: the form's own KeyPress handler sees it.
-    Private Shared Sub Key(ByVal Box As Control, ByVal KeyChar As Char)
-        GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Box, {New KeyPressEventArgs(KeyChar)})
-    End Sub
-
-    ' A user's double-click: the form's own DoubleClick handler sees it.
-    Private Shared Sub DoubleClick(ByVal Where As Control)
-        GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Where, {EventArgs.Empty})
-    End Sub
 
     ' Bytes 95-96 as Program Radio writes them: days since 31 Dec 2010, high byte first.
     Private Shared Sub PutToday(ByVal Image As Byte())
@@ -76,11 +64,11 @@ Public Class ReadProgramTests
         Dim Expected = CType(Eeprom.Clone(), Byte())
         Driver.Answer(Sub() Main.ReadRadioToolStripMenuItem.PerformClick())
         Main.DataGridView1.CurrentCell = Main.DataGridView1.Rows(0).Cells(0)
-        DoubleClick(Main.DataGridView1)
+        Driver.Raise(Main.DataGridView1, "OnDoubleClick", EventArgs.Empty)
         Assert.True(Main.gbInput1.Visible)
         Main.rtbTxFreq1.Focus()
         Main.rtbTxFreq1.Text = "152.5"
-        Key(Main.rtbTxFreq1, ChrW(13))
+        Driver.Raise(Main.rtbTxFreq1, "OnKeyPress", New KeyPressEventArgs(ChrW(13)))
         Main.OK_Button.PerformClick()
         Assert.Equal("152.500000", Main.DataGridView1.Rows(0).Cells(0).Value)
         Main.rtbCustID.Text = "NEW SITE"
@@ -101,8 +89,7 @@ Public Class ReadProgramTests
     Public Sub ProgramRefusesAnotherModelAndReadNeedsARadio()
         Dim File As String = IO.Path.Combine(IO.Path.GetTempPath(), "ReadProgramTests.rdf")
         IO.File.Delete(File)
-        Driver.Start()
-        Driver.Answer(Sub() Main.ReadRadioToolStripMenuItem.PerformClick())
+        Driver.StartAndRead()
         Driver.Answer(Sub() Main.SaveFileToolStripMenuItem.PerformClick(), File)
         Dim Before = CType(Eeprom.Clone(), Byte())
         SimpleUSB.SimpleUSB.ModelByte = &H2
@@ -117,7 +104,7 @@ Public Class ReadProgramTests
         Driver.Answer(Sub() Main.OpenFileToolStripMenuItem.PerformClick(), File)
         IO.File.Delete(File)
         Main.DataGridView1.CurrentCell = Main.DataGridView1.Rows(0).Cells(0)
-        DoubleClick(Main.DataGridView1)
+        Driver.Raise(Main.DataGridView1, "OnDoubleClick", EventArgs.Empty)
         Main.Cancel_Button.PerformClick()
         Assert.Equal({"Radio Not Connected: Radio is not Connected."}, Driver.Answer(Sub() Main.ReadRadioToolStripMenuItem.PerformClick()))
     End Sub

@@ -1,20 +1,17 @@
 Imports System.IO
-Imports System.Reflection
 
 Public Class TerminalFirmwareTests
 
     ' The terminal's commands are enabled by a read, so the user reads the radio first.
     Private Sub EnterTerminal()
-        Driver.Start()
-        Driver.Answer(Sub() Main.ReadRadioToolStripMenuItem.PerformClick(), "OK")
+        Driver.StartAndRead()
         Main.TerminalModeToolStripMenuItem.PerformClick()
     End Sub
 
     ' Keys reach the terminal's KeyPress handler as typed keys do.
     Private Sub Type(ByVal Keys As String)
-        Dim OnKeyPress As MethodInfo = GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance)
         For Each Key As Char In Keys
-            OnKeyPress.Invoke(Main.rtbTerminal, {New KeyPressEventArgs(Key)})
+            Driver.Raise(Main.rtbTerminal, "OnKeyPress", New KeyPressEventArgs(Key))
         Next
     End Sub
 
@@ -91,8 +88,7 @@ Public Class TerminalFirmwareTests
     <Fact>
     Public Sub ShortcutRefusesFirmwareOfTheOtherFamily()
         Driver.Start()
-        Dim OnKeyDown As MethodInfo = GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance)
-        Dim Seen As List(Of String) = Driver.Answer(Sub() OnKeyDown.Invoke(Main, {New KeyEventArgs(Keys.F12 Or Keys.Shift Or Keys.Alt)}),
+        Dim Seen As List(Of String) = Driver.Answer(Sub() Driver.Raise(Main, "OnKeyDown", New KeyEventArgs(Keys.F12 Or Keys.Shift Or Keys.Alt)),
                                                     S19("RADIOTYPE=RQA151_451"), "OK")
         Assert.Equal({"Cannot Upgrade Firmware!: Cannot Upgrade Firmware!,wrong radio type or older hardware version"}, Seen.Skip(1))
         Assert.False(SimpleUSB.SimpleUSB.BootLoader)
