@@ -107,6 +107,7 @@ Module Utilities
         AddRadio("RENVERA-152-RCVR", &H31, 0, 19, False)
         AddRadio("RENVERA-151-PS", &H32, 0, 19, False)
         AddRadio("RENVERA-152-PS", &H33, 0, 19, False)
+        AddRadio("RENVERA-151-POS", &H3E, 0, 19, False, True)
         ' UHF variants
         AddRadio("RENVERA-451-CANADA", &H34, 1, 2, False)
         AddRadio("RENVERA-452-CANADA", &H35, 1, 2, False)
@@ -120,8 +121,8 @@ Module Utilities
         AddRadio("RENVERA-452-PS", &H3D, 1, 77, False)
     End Sub
 
-    ' Appends one row; the fields every model shares are set here.
-    Private Sub AddRadio(ByVal Name As String, ByVal ModelByte As Byte, ByVal Band As Integer, ByVal NFreqTable As Integer, ByVal Expanded As Boolean)
+    ' Appends one row; the fields every model shares are set here. Only POS models pass POS.
+    Private Sub AddRadio(ByVal Name As String, ByVal ModelByte As Byte, ByVal Band As Integer, ByVal NFreqTable As Integer, ByVal Expanded As Boolean, Optional ByVal POS As Boolean = False)
         Dim Row As New t_RadioList
         Row.Name = Name
         Row.DefNamePref = Name
@@ -132,7 +133,7 @@ Module Utilities
         Row.Band = Band
         Row.EepromBytes = 1024
         Row.NFreqTable = NFreqTable
-        Row.POS = False
+        Row.POS = POS
         Row.MemMapId = 50
         ReDim Preserve RadioList(UBound(RadioList) + 1)
         RadioList(UBound(RadioList)) = Row

@@ -90,9 +90,7 @@ Partial Public Class frmMain
             Return (False)
         End If
 
-        ' The hysteresis is divided by 1000 before it is compared with the setpoint span. For
-        ' example, 200 passes only when High minus Low is more than 0.2.
-        If (rtbHyst1.Text / 1000) < (rtbHiAnaSetPt1.Text - rtbLoAnaSetPt1.Text) Then
+        If rtbHyst1.Text < (rtbHiAnaSetPt1.Text - rtbLoAnaSetPt1.Text) Then
             Structures.RadioData.Hysteresis(ChIndex) = CInt(((rtbHyst1.Text / 5) * 255) + 0.05)
         Else
             MsgBox("Error saving form data...The hysteresis must be less than the difference" & vbCrLf & " between the High Analog Setpoint and Low Analog Setpoint levels.", MsgBoxStyle.OkOnly, "Form System Error")

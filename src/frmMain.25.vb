@@ -359,8 +359,11 @@ Partial Class frmMain
                 Structures.RadioData.UserPrefs.Msg_Recorded = Structures.RadioData.UserPrefs.Msg_Recorded Xor 16             '0x10 (OPEN code RECORDED)
             End If
         Else    ' User pressed cancel, restore value in control
-            ' On Cancel, the checkbox goes back to the allocation last accepted.
-            chkSing_Both_2.Checked = Curr_chkSing_Both_2
+            ' On Cancel, the group goes back to the one in RadioData (bits &H1 and &H2): the question
+            ' is asked only while no group change has been accepted.
+            rbGroupA.Checked = (Structures.RadioData.UserPrefs.Inp_Msgs And 3) = 1
+            rbGroupB.Checked = (Structures.RadioData.UserPrefs.Inp_Msgs And 3) = 2
+            rbGroupAB.Checked = (Structures.RadioData.UserPrefs.Inp_Msgs And 3) = 3
         End If
         ' This runs on Cancel too. UpdateGrid is called once per input, with ChanIndex going 1 to
         ' SelectedIndex + 1.
@@ -413,7 +416,9 @@ Partial Class frmMain
                 Structures.RadioData.UserPrefs.Msg_Recorded = Structures.RadioData.UserPrefs.Msg_Recorded Xor 16             '0x10 (OPEN code RECORDED)
             End If
         Else    ' User pressed cancel, restore value in control
-            chkSing_Both_2.Checked = Curr_chkSing_Both_2
+            rbGroupA.Checked = (Structures.RadioData.UserPrefs.Inp_Msgs And 3) = 1
+            rbGroupB.Checked = (Structures.RadioData.UserPrefs.Inp_Msgs And 3) = 2
+            rbGroupAB.Checked = (Structures.RadioData.UserPrefs.Inp_Msgs And 3) = 3
         End If
         For ChanCount = 0 To cmbNumInp.SelectedIndex
             ChanIndex = ChanCount + 1
@@ -463,7 +468,9 @@ Partial Class frmMain
                 Structures.RadioData.UserPrefs.Msg_Recorded = Structures.RadioData.UserPrefs.Msg_Recorded Xor 16             '0x10 (OPEN code RECORDED)
             End If
         Else    ' User pressed cancel, restore value in control
-            chkSing_Both_2.Checked = Curr_chkSing_Both_2
+            rbGroupA.Checked = (Structures.RadioData.UserPrefs.Inp_Msgs And 3) = 1
+            rbGroupB.Checked = (Structures.RadioData.UserPrefs.Inp_Msgs And 3) = 2
+            rbGroupAB.Checked = (Structures.RadioData.UserPrefs.Inp_Msgs And 3) = 3
         End If
 
 

@@ -41,13 +41,22 @@ Public Class EditInputTests
     End Sub
 
     <Fact>
-    Public Sub OffStepAndOutOfBandFrequenciesAreRefused()
+    Public Sub OffStepAndOutOfBandFrequenciesAndTooLargeHysteresisAreRefused()
         ReadAndOpen(0)
-        Dim Box As RichTextBox = Driver.Main.rtbTxFreq1
+        Dim M As frmMain = Driver.Main
+        Dim Box As RichTextBox = M.rtbTxFreq1
         Assert.Equal({"Invalid Frequency: The frequency entered, 151.6263, is not a valid frequency."}, TypeIn(Box, "151.6263"))
         Assert.Equal("151.625000", Box.Text)
         Assert.Equal({"Invalid Frequency: The frequency entered, 180.000000, is outside the radio's range of 150.000000 to 174.000000 MHz."}, TypeIn(Box, "180"))
         Assert.Equal("151.625000", Box.Text)
+
+        ' A hysteresis of 4 V across a 3 V span.
+        Dim Before As Byte = Structures.RadioData.Hysteresis(0)
+        M.rbAnalog1.Checked = True
+        M.rtbHiAnaSetPt1.Text = "4" : M.rtbLoAnaSetPt1.Text = "1" : M.rtbHyst1.Text = "4"
+        Assert.Equal({"Form System Error: Error saving form data...The hysteresis must be less than the difference" & vbCrLf & " between the High Analog Setpoint and Low Analog Setpoint levels."},
+                     Driver.Answer(Sub() M.OK_Button.PerformClick()))
+        Assert.Equal(Before, Structures.RadioData.Hysteresis(0))
     End Sub
 
     <Fact>
