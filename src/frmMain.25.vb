@@ -365,10 +365,11 @@ Partial Class frmMain
             rbGroupB.Checked = (Structures.RadioData.UserPrefs.Inp_Msgs And 3) = 2
             rbGroupAB.Checked = (Structures.RadioData.UserPrefs.Inp_Msgs And 3) = 3
         End If
-        ' This runs on Cancel too. UpdateGrid is called once per input, with ChanIndex going 1 to
-        ' SelectedIndex + 1.
+        ' This runs on Cancel too. Each input is loaded and copied into its grid column, with
+        ' ChanIndex going 1 to SelectedIndex + 1.
         For ChanCount = 0 To cmbNumInp.SelectedIndex
             ChanIndex = ChanCount + 1
+            Load_Input_Data()
             UpdateGrid()
         Next ChanCount
 
@@ -422,6 +423,7 @@ Partial Class frmMain
         End If
         For ChanCount = 0 To cmbNumInp.SelectedIndex
             ChanIndex = ChanCount + 1
+            Load_Input_Data()
             UpdateGrid()
         Next ChanCount
     End Sub
@@ -476,6 +478,7 @@ Partial Class frmMain
 
         For ChanCount = 0 To cmbNumInp.SelectedIndex
             ChanIndex = ChanCount + 1
+            Load_Input_Data()
             UpdateGrid()
         Next ChanCount
     End Sub

@@ -7,7 +7,8 @@ Public Class PosTests
     <Fact>
     Public Sub GroupBIsProgrammedAndLocationMessagesPlayTheirOwnNumber()
         Driver.Start(ModelByte:=&H3E)
-        SimpleUSB.SimpleUSB.Eeprom(78) = &H1      ' Group A
+        SimpleUSB.SimpleUSB.Eeprom(78) = &H81     ' 3 messages, Group A
+        SimpleUSB.SimpleUSB.Eeprom(0) = &H19 : SimpleUSB.SimpleUSB.Eeprom(1) = &HC8     ' 152.500000
         Dim M As frmMain = Driver.Main
         Driver.Answer(Sub() M.ReadRadioToolStripMenuItem.PerformClick())
         Assert.True(M.pnlMsgGroups.Visible)
@@ -19,7 +20,10 @@ Public Class PosTests
         Dim Seen = Driver.Answer(Sub() M.rbGroupB.PerformClick(), "Cancel")
         Assert.StartsWith("Message Allocation Changed: Selecting this will change the message allocation for Group B.", Assert.Single(Seen))
         Assert.Equal({True, False}, {M.rbGroupA.Checked, M.rbGroupB.Checked})
+        Assert.Equal("8", M.rtbGrpMsgLen.Text)
         Driver.Answer(Sub() M.rbGroupB.PerformClick(), "OK")
+        ' Each Message column keeps its own input's data.
+        Assert.Equal({"152.500000", "154.570000", "158.940000"}, Enumerable.Range(0, 3).Select(Function(c) CStr(M.DataGridView1.Rows(0).Cells(c).Value)))
         Assert.Empty(Driver.Answer(Sub() M.ProgramRadioToolStripMenuItem.PerformClick()))
         Assert.Equal(&H2, SimpleUSB.SimpleUSB.Eeprom(78) And &H3)
         Driver.Answer(Sub() M.ReadRadioToolStripMenuItem.PerformClick())
