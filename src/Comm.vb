@@ -326,7 +326,7 @@ Bad_IDCODE_Table:
         RadioData.UserPrefs.PS_Time = IIf((inbuf(134) And &H40) <> 0, 1, 0)
         RadioData.UserPrefs.AppPwrBattMsg = IIf((inbuf(134) And &H20) <> 0, 1, 0)
         RadioData.UserPrefs.EnEscalateChan = IIf((inbuf(134) And &H4) <> 0, 1, 0)
-        RadioData.UserPrefs.PTTProgEn = IIf((inbuf(134) And &H2) <> 0, 0, 1)
+        RadioData.UserPrefs.PTTProgEn = IIf((inbuf(134) And &H2) <> 0, 1, 0)
         RadioData.UserPrefs.LBFAFB = IIf((inbuf(134) And &H1) <> 0, 1, 0)
 
         RadioData.UserPrefs.DelBeforeBeep = inbuf(143)
@@ -507,8 +507,8 @@ Bad_IDCODE_Table:
     End Function
 
     ''' <summary>
-    ''' Returns whole days from 31 December 2010 to today. For example, 1 January 2011 gives 1. Only
-    ''' the patterns "M/d/yyyy" and "d/MM/yyyy" set BaseDate.
+    ''' Returns whole days from 31 December 2010 to today. For example, 1 January 2011 gives 1. The
+    ''' patterns "M/d/yyyy" and "d/MM/yyyy" parse BaseDate from text; any other takes the literal.
     ''' </summary>
     Public Function GetDate() As Long
         Dim BaseDate As Date
@@ -547,6 +547,8 @@ Bad_IDCODE_Table:
             BaseDate = "12/31/2010"
         ElseIf sys_shortdate = "d/MM/yyyy" Then
             BaseDate = "31/12/2010"
+        Else
+            BaseDate = #12/31/2010#
         End If
 
 
@@ -1019,7 +1021,7 @@ Bad_IDCODE_Table:
                         frmMain.USB1.ReadBulkEndpoint(4, usbinBuf, 8)
                         temp += 1
                     Loop Until (usbinBuf(0) = outBuf(outBufCtr)) Or (temp >= 3)
-                    If temp >= 3 Then
+                    If usbinBuf(0) <> outBuf(outBufCtr) Then
                         MsgBox("Programming error at " & outBufCtr, , "Programming error")
                         Return False
                     End If
@@ -1029,9 +1031,9 @@ Bad_IDCODE_Table:
 
             Else
 
-                ' This runs to the next writable address. For map 50, the block from 440 ends only
-                ' at 1024, and that is what ends the loop.
-                Do While Not OKtoWriteHere(outBufCtr, RType, Name, Rev, mem_map_id)
+                ' This runs to the next writable address, or to 511 when none is left before it,
+                ' as for map 50 from 440 on and for any other map from 0.
+                Do While outBufCtr < 511 And Not OKtoWriteHere(outBufCtr, RType, Name, Rev, mem_map_id)
                     outBufCtr = outBufCtr + 1
                 Loop
 

@@ -18,7 +18,8 @@ Module SendReceive
     Public BootAddr As Integer
     Public BootState As Integer
     Public BootInProcess As Boolean
-    ' The .s19 file as read; it starts as one zero byte, which means no file is loaded yet.
+    ' The .s19 file as read; one zero byte, as at the start and after each finished upgrade,
+    ' means no file is loaded.
     Public Srec_image() As Byte = New Byte(0) {}
     ' The program image, index = flash address - &H8000, covering &H8000-&HFFFF.
     Public flash_image(&H7FFF) As Byte

@@ -82,7 +82,6 @@ Partial Public Class frmMain
         If rbFirmVer.Checked = True Then      'read firmware version
             Read_FWVer()        'sets fwrev
             rtbFirmVer.Text = formattedHex(usbinBuf(0), 2) & "." & formattedHex(usbinBuf(1), 2) & vbCr
-            fwrev = rtbFirmVer.Text
         End If
     End Sub
 
@@ -210,10 +209,13 @@ Partial Public Class frmMain
 
             'Digipot Channel select
         ElseIf rbSetChan.Checked = True Then
-            usboutBuf(1) = CByte(Convert.ToInt32(CStr(e.KeyChar), 16))    'convert hexstring to binary; digipot channel number
-            DoUSBWrite()
-            ' Cleared after one keystroke so the next key is not taken as another channel number.
-            rbSetChan.Checked = False
+            ' Only a hex digit is a channel number; any other key sends nothing.
+            If e.KeyChar Like "[0-9A-F]" Then
+                usboutBuf(1) = CByte(Convert.ToInt32(CStr(e.KeyChar), 16))    'convert hexstring to binary; digipot channel number
+                DoUSBWrite()
+                ' Cleared after one keystroke so the next key is not taken as another channel number.
+                rbSetChan.Checked = False
+            End If
 
             'Digipot Channel change method
         ElseIf rbReadPot.Checked = True Then

@@ -473,6 +473,12 @@ Partial Public Class frmMain
                 TuneEnabled = &H17
                 OldValue = rtbAlignHiPwr.Text
 
+                usboutBuf(0) = &H2
+                Index = 55
+                Call SendChar(Index, "00")
+
+                Call DoUSBRead()
+
                 usboutBuf(0) = &H77
                 usboutBuf(1) = &H5
                 Call DoUSBWrite()

@@ -237,8 +237,8 @@ Partial Public Class frmMain
         ElseIf Tune = 6 Then
             rbAlignHiPwr.Enabled = True
             rbAlignLowPwr.Enabled = True
-            ' Low power uses selector 21 and high power uses 23. The cancel path and the menu
-            ' handler pair these selectors with the opposite radio buttons.
+            ' Low power uses selector 21 and high power uses 23, in the cancel path and the menu
+            ' handler too.
             If rbAlignLowPwr.Checked = True Then
                 Disable_PTT()
                 usboutBuf(0) = 21
@@ -323,7 +323,7 @@ Partial Public Class frmMain
                 rtbAdj_W_Voice_Dev.Text = OldValue
             ElseIf rbNVQCDEV.Checked = True Then
                 Disable_PTT()
-                rtbAdj_N_Voice_Dev.Enabled = False
+                rtbNVQCDEV.Enabled = False
                 usboutBuf(0) = 19
                 usboutBuf(1) = &HEB
                 DoUSBWrite()
@@ -335,8 +335,9 @@ Partial Public Class frmMain
             rbAlignNarQCDev.Enabled = True
             Disable_PTT()
             rtbAlignSubAudNar.Enabled = False
+            rtbAlignSubAudWide.Enabled = False
             ' Both sub-audible deviations share selector 20, so one write serves whichever radio
-            ' button is checked. Only the narrow field is disabled here.
+            ' button is checked.
             usboutBuf(0) = 20
             usboutBuf(1) = &HEB
             DoUSBWrite()
@@ -395,18 +396,18 @@ Partial Public Class frmMain
             ElseIf rbDtmfOn.Checked = True Then
                 rtbDtmfOn.Text = OldValue
                 rtbDtmfOn.Enabled = False
-                rtbDtmfOff.SelectionAlignment = HorizontalAlignment.Center
+                rtbDtmfOn.SelectionAlignment = HorizontalAlignment.Center
             ElseIf rbDtmfOff.Checked = True Then
                 rtbDtmfOff.Text = OldValue
                 rtbDtmfOff.Enabled = False
-                rtbDtmfOn.SelectionAlignment = HorizontalAlignment.Center
+                rtbDtmfOff.SelectionAlignment = HorizontalAlignment.Center
             End If
         ElseIf Tune = 6 Then
             rbAlignHiPwr.Enabled = True
             rbAlignLowPwr.Enabled = True
             If rbAlignHiPwr.Checked = True Then
                 Disable_PTT()
-                usboutBuf(0) = 21
+                usboutBuf(0) = 23
                 usboutBuf(1) = &HEB
                 DoUSBWrite()
                 DoUSBRead()
@@ -414,7 +415,7 @@ Partial Public Class frmMain
                 rtbAlignHiPwr.Text = OldValue
             ElseIf rbAlignLowPwr.Checked = True Then
                 Disable_PTT()
-                usboutBuf(0) = 23
+                usboutBuf(0) = 21
                 usboutBuf(1) = &HEB
                 DoUSBWrite()
                 DoUSBRead()
@@ -486,6 +487,7 @@ Partial Public Class frmMain
                     txtPotDmp.Text = formattedHex(usbinBuf(0), 2)
                     rtbAlignBal.Text = OldValue
                 ElseIf Tune = 3 Then
+                    rbAdj_W_Voice_Dev.Enabled = True
                     rbAdj_N_Voice_Dev.Enabled = True
                     rbNVQCDEV.Enabled = True
                     If rbAdj_N_Voice_Dev.Checked = True Then
@@ -496,9 +498,17 @@ Partial Public Class frmMain
                         DoUSBWrite()
                         DoUSBRead()
                         rtbAdj_N_Voice_Dev.Text = OldValue
+                    ElseIf rbAdj_W_Voice_Dev.Checked = True Then
+                        Disable_PTT()
+                        rtbAdj_W_Voice_Dev.Enabled = False
+                        usboutBuf(0) = 19
+                        usboutBuf(1) = &HEB
+                        DoUSBWrite()
+                        DoUSBRead()
+                        rtbAdj_W_Voice_Dev.Text = OldValue
                     ElseIf rbNVQCDEV.Checked = True Then
                         Disable_PTT()
-                        rtbAdj_N_Voice_Dev.Enabled = False
+                        rtbNVQCDEV.Enabled = False
                         usboutBuf(0) = 19
                         usboutBuf(1) = &HEB
                         DoUSBWrite()
@@ -506,21 +516,44 @@ Partial Public Class frmMain
                         rtbNVQCDEV.Text = OldValue
                     End If
                 ElseIf Tune = 4 Then
+                    rbAlignWideQCDev.Enabled = True
+                    rbAlignNarQCDev.Enabled = True
                     Disable_PTT()
                     rtbAlignSubAudNar.Enabled = False
+                    rtbAlignSubAudWide.Enabled = False
                     usboutBuf(0) = 20
                     usboutBuf(1) = &HEB
                     DoUSBWrite()
                     DoUSBRead()
                     txtPotDmp.Text = formattedHex(usbinBuf(0), 2)
-                    rtbAlignSubAudNar.Text = OldValue
+                    If rbAlignWideQCDev.Checked = True Then
+                        rtbAlignSubAudWide.Text = OldValue
+                    ElseIf rbAlignNarQCDev.Checked = True Then
+                        rtbAlignSubAudNar.Text = OldValue
+                    End If
                 ElseIf Tune = 5 Then
                     rbAlign_W_DTMF.Enabled = True
                     rbAlign_N_DTMF.Enabled = True
                     rbDtmfDel.Enabled = True
                     rbDtmfOn.Enabled = True
                     rbDtmfOff.Enabled = True
-                    If rbAlign_N_DTMF.Checked = True Then
+                    If rbAlign_W_DTMF.Checked = True Then
+                        Disable_PTT()
+                        rtbAlign_W_DTMF.Enabled = False
+                        usboutBuf(0) = &H82
+                        usboutBuf(1) = &HEB
+                        DoUSBWrite()
+                        usboutBuf(0) = 19
+                        usboutBuf(1) = Convert.ToInt32(Mid(formattedHex(CByte(rtbAdj_W_Voice_Dev.Text), 2), 1, 1), 16)
+                        usboutBuf(2) = Convert.ToInt32(Mid(formattedHex(CByte(rtbAdj_W_Voice_Dev.Text), 2), 2, 1), 16)
+                        DoUSBWrite()
+                        DoUSBRead()
+                        usboutBuf(0) = 19
+                        usboutBuf(1) = &HEA
+                        DoUSBWrite()
+                        DoUSBRead()
+                        rtbAlign_W_DTMF.Text = OldValue
+                    ElseIf rbAlign_N_DTMF.Checked = True Then
                         Disable_PTT()
                         rtbAlign_N_DTMF.Enabled = False
                         usboutBuf(0) = &H82
@@ -543,16 +576,16 @@ Partial Public Class frmMain
                     ElseIf rbDtmfOn.Checked = True Then
                         rtbDtmfOn.Text = OldValue
                         rtbDtmfOn.Enabled = False
-                        rtbDtmfOff.SelectionAlignment = HorizontalAlignment.Center
+                        rtbDtmfOn.SelectionAlignment = HorizontalAlignment.Center
                     ElseIf rbDtmfOff.Checked = True Then
                         rtbDtmfOff.Text = OldValue
                         rtbDtmfOff.Enabled = False
-                        rtbDtmfOn.SelectionAlignment = HorizontalAlignment.Center
+                        rtbDtmfOff.SelectionAlignment = HorizontalAlignment.Center
                     End If
                 ElseIf Tune = 6 Then
                     rbAlignHiPwr.Enabled = True
                     rbAlignLowPwr.Enabled = True
-                    If rbAlignHiPwr.Checked = True Then
+                    If rbAlignLowPwr.Checked = True Then
                         Disable_PTT()
                         rtbAlignLowPwr.Enabled = False
                         usboutBuf(0) = 21
@@ -561,7 +594,7 @@ Partial Public Class frmMain
                         DoUSBRead()
                         txtPotDmp.Text = formattedHex(usbinBuf(0), 2)
                         rtbAlignLowPwr.Text = OldValue
-                    ElseIf rbAlignLowPwr.Checked = True Then
+                    ElseIf rbAlignHiPwr.Checked = True Then
                         Disable_PTT()
                         rtbAlignHiPwr.Enabled = False
                         usboutBuf(0) = 23

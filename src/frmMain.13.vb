@@ -361,14 +361,14 @@ Partial Public Class frmMain
         Else
             rtbDtmfOn.Text = Int(RadioData.DTMFCodeTable.DtmfOn / 32 * 1000).ToString
         End If
-        rtbDtmfOff.SelectionAlignment = HorizontalAlignment.Center
+        rtbDtmfOn.SelectionAlignment = HorizontalAlignment.Center
 
         If RadioData.DTMFCodeTable.DtmfOff = 255 Then
             rtbDtmfOff.Text = "8000"
         Else
             rtbDtmfOff.Text = Int(RadioData.DTMFCodeTable.DtmfOff / 32 * 1000).ToString
         End If
-        rtbDtmfOn.SelectionAlignment = HorizontalAlignment.Center
+        rtbDtmfOff.SelectionAlignment = HorizontalAlignment.Center
         '********    End Alignment   *************
 
     End Sub

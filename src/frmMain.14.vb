@@ -478,7 +478,7 @@ Partial Public Class frmMain
 			Else
 				DataGridView1.Rows(8).Cells(I).Value = IIf(chkTXAlertTonePwr.Checked = True, "Yes", "No")
 			End If
-			DataGridView1.Rows(20).Cells(I).Value = cmbRepeatPhrasePwr.SelectedItem
+			DataGridView1.Rows(18).Cells(I).Value = cmbRepeatPhrasePwr.SelectedItem
 			DataGridView1.Rows(22).Cells(I).Value = cmbTimeBetweenMsgPwr.SelectedItem
 			DataGridView1.Rows(26).Cells(I).Value = rtbMsgLoBatRec.Text
 			DataGridView1.Rows(27).Cells(I).Value = rtbMsgPwrFailRec.Text

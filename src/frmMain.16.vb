@@ -99,6 +99,7 @@ Partial Public Class frmMain
                 rtbTxFreqPwr.Focus()
                 rtbTxFreqPwr.Select(0, rtbTxFreqPwr.Text.Length)
             Else
+                rtbTxFreqPwr.Text = FormatFreq(rtbTxFreqPwr.Text)
             End If
 
         ElseIf InStr("0123456789.", e.KeyChar) <= 0 Then

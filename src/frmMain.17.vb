@@ -79,7 +79,7 @@ Partial Public Class frmMain
         ' These three exclusive choices put 2, 4 or 6 into the same two-bit field of byte 2.
         If rbKeyfob1.Checked Then Structures.RadioData.ChanStruct(ChIndex, 2) = (Structures.RadioData.ChanStruct(ChIndex, 2) Or &H6)
 
-        If rtbHiAnaSetPt1.Text > rtbLoAnaSetPt1.Text Then
+        If CDbl(rtbHiAnaSetPt1.Text) > CDbl(rtbLoAnaSetPt1.Text) Then
             ' Maps 0-5 onto 0-255. For example, 2.5 gives 127.55, which CInt turns into 128. The
             ' text boxes convert implicitly, so non-numeric text raises an exception instead of
             ' returning False.
@@ -128,7 +128,7 @@ Partial Public Class frmMain
                 Structures.RadioData.MessageRepeatData.PressNHoldRes(ChIndex, 8) = False 'Cl_PNHR = 0
                 Structures.RadioData.MessageRepeatData.PressNHoldRes(ChIndex, 9) = False 'Op_PNHR = 0
             End If
-        Else
+        ElseIf rbAnalog1.Checked Then
             Structures.RadioData.MessageRepeatData.PressNHoldRes(ChIndex, 8) = chkPressNHoldRes.Checked
             Structures.RadioData.MessageRepeatData.PressNHoldRes(ChIndex, 9) = chkPressNHoldRes.Checked
         End If
@@ -495,7 +495,8 @@ Partial Public Class frmMain
         End If
 
         '################### Press n Hold Restore
-        ' ComitInputData sets both indexes from the one box, or index 8 alone for a key fob.
+        ' ComitInputData sets index 8 alone for a key fob, and the latched side's index for the
+        ' latch buttons.
         chkPressNHoldRes.Checked = Structures.RadioData.MessageRepeatData.PressNHoldRes(ChIndex, 8) <> 0 Or Structures.RadioData.MessageRepeatData.PressNHoldRes(ChIndex, 9) <> 0
         ' The rest is what the latch and Press and Hold Reset handlers leave on the screen: the box
         ' is offered on a contact closure only while it latches, a key fob with the reset latches

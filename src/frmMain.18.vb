@@ -327,7 +327,7 @@ SaveErr:
             If rbDTMF_ESC.Checked = True Then
                 If rtbDTMF_ESC.TextLength = 0 Then
                     RadioData.DTMFCodeTable.DTMFLen(C2, 0) = 0
-                    For x = 1 To 8
+                    For x = 1 To 9
                         RadioData.DTMFCodeTable.DTMFData(C2, x) = 0
                     Next
                 Else
@@ -470,8 +470,8 @@ SaveErr:
 
         chkLBFAFB_2.Checked = RadioData.UserPrefs.LBFAFB <> 0
         chkPressNHoldRes_2.Checked = RadioData.MessageRepeatData.PressNHoldRes(C2, 8) <> 0
-        ' The decoder and ComitExpandData both store this flag inverted, so it reads straight.
-        chkPTTProgEn.Checked = RadioData.UserPrefs.PTTProgEn <> 0
+        ' PTTProgEn holds bit &H2 of byte 134, which ComitExpandData sets for an unchecked box.
+        chkPTTProgEn.Checked = RadioData.UserPrefs.PTTProgEn = 0
         ' This screen always counts the delay in quarter seconds.
         rtbMsgDlyTX_2.Text = RadioData.UserPrefs.DelBeforeBeep / 4
         rtbMsgDlyTX_2.SelectionAlignment = HorizontalAlignment.Center

@@ -363,9 +363,12 @@ Partial Public Class frmMain
         ElseIf e.KeyChar = vbCr Then
             e.KeyChar = Chr(0)
             If Range.CompareMinMax(rtbMsgDlyTX_2) Then
-                ' Enter here always rounds to quarter steps, whatever rbPS1s says. Leave rounds to
-                ' whole units when rbPS1s is checked.
-                rtbMsgDlyTX_2.Text = CInt(CDbl(rtbMsgDlyTX_2.Text) * 4) / 4
+                ' Whole units when rbPS1s is checked, quarter steps otherwise, as in Leave.
+                If rbPS1s.Checked Then
+                    rtbMsgDlyTX_2.Text = CInt(rtbMsgDlyTX_2.Text)
+                Else
+                    rtbMsgDlyTX_2.Text = CInt(CDbl(rtbMsgDlyTX_2.Text) * 4) / 4
+                End If
                 rtbMsgDlyTX_2.SelectionAlignment = HorizontalAlignment.Center
             Else
                 rtbMsgDlyTX_2.Text = OldValue

@@ -238,7 +238,7 @@ Partial Class frmMain
         rtbMsgDlyTX.Tag = "V|1|5|"
         'Since this radio button checks inputs every second, you
         'need to check the "Message Delay on TX" and display a message box
-        If rtbMsgDlyTX.Text < 1 Then
+        If Val(rtbMsgDlyTX.Text) < 1 Then
             MsgBox("With inputs checked every second, the Message delay on TX can not be less than 1 SEC." & vbNewLine & "Message delay on TX is being set to 1 SEC", , "Message delay on TX Error")
             rtbMsgDlyTX.Text = "1"
             rtbMsgDlyTX.SelectionAlignment = HorizontalAlignment.Center

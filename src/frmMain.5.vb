@@ -51,6 +51,8 @@ Partial Public Class frmMain
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
 
+        ' The timer stops itself first, so a stalled read gives one message.
+        Timer1.Enabled = False
         ' Setting FlashDone makes the next connect hide the main group box instead of re-enabling
         ' the menus.
         FlashDone = True

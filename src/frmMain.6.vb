@@ -97,7 +97,7 @@ Partial Public Class frmMain
         ToolTip1.SetToolTip(chkEPFAFB, SToolTip)
 
         SToolTip = "When selected, the radio will transmit the escalate message on the Second Escalate frequency."
-        ToolTip1.SetToolTip(chkEPFAFB, SToolTip)
+        ToolTip1.SetToolTip(chkEscalateEn, SToolTip)
 
         SToolTip = "When selected the radio will transmit the Low Battery message when the battery" & vbCrLf &
         "voltage drops below the low battery limit."
@@ -163,7 +163,7 @@ Partial Public Class frmMain
         ToolTip1.SetToolTip(rbSelcall1_2, SToolTip)
         SToolTip = "Once escalation has been reached, the radio will transmit the programmed Selcall code" & vbCrLf &
         "at the beginning of each 2nd Escalate Channel transmission."
-        ToolTip1.SetToolTip(rbSelcall1_2, SToolTip)
+        ToolTip1.SetToolTip(rbSelcall_ESC, SToolTip)
 
         SToolTip = "The radio will transmit the programmed Selcall ID code(s) at the beginning of each" & vbCrLf &
         "transmission for this input condition."
@@ -436,9 +436,12 @@ Partial Public Class frmMain
         If Common_Globals.MURS Then
             SToolTip = "Select a transmit frequency from the Table. The MURS model you have cannot be programmed to ""custom"" frequencies."
             ToolTip1.SetToolTip(rtbTxFreq1, SToolTip)
+            ToolTip1.SetToolTip(rtbTxFreq1_2, SToolTip)
+            ToolTip1.SetToolTip(rtbTxFreq1_3, SToolTip)
             ToolTip1.SetToolTip(rtbTxFreqPwr, SToolTip)
             ToolTip1.SetToolTip(cmbTxFrqTable1, SToolTip)
             ToolTip1.SetToolTip(cmbTxFrqTable1_2, SToolTip)
+            ToolTip1.SetToolTip(cmbTxFrqTable1_3, SToolTip)
             ToolTip1.SetToolTip(cmbTxFrqTablePwr, SToolTip)
 
         ElseIf Basic_Globals.LiteProg Then

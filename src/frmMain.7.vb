@@ -18,7 +18,7 @@ Partial Public Class frmMain
         ProcessStart.UseShellExecute = True
         If LiteProg = True Then
             If ExpandedModel = True Then
-                If My.Computer.FileSystem.FileExists("RQA_Basic_Programmer.pdf") Then
+                If My.Computer.FileSystem.FileExists(Application.StartupPath & "\RQA_Basic_Programmer.pdf") Then
                     Process.Start(Application.StartupPath & "\RQA_Basic_Programmer.pdf")
                 Else
                     Process.Start(Application.StartupPath & "\RENVERA_Basic_Programmer.pdf")
@@ -28,7 +28,7 @@ Partial Public Class frmMain
             End If
         Else
             If ExpandedModel = True Then
-                If My.Computer.FileSystem.FileExists("RQA_programmer.pdf") Then
+                If My.Computer.FileSystem.FileExists(Application.StartupPath & "\RQA_programmer.pdf") Then
                     Process.Start(Application.StartupPath & "\RQA_programmer.pdf")
                 Else
                     Process.Start(Application.StartupPath & "\RENVERA_programmer.pdf")
@@ -166,11 +166,11 @@ Partial Public Class frmMain
         ' The Help item is enabled only when the matching manual is found; otherwise it keeps its
         ' designer setting.
         If LiteProg = True Then
-            If My.Computer.FileSystem.FileExists("RENVERA_Basic_Programmer.pdf") Then
+            If My.Computer.FileSystem.FileExists(Application.StartupPath & "\RENVERA_Basic_Programmer.pdf") Then
                 ViewHelpToolStripMenuItem.Enabled = True
             End If
         Else
-            If My.Computer.FileSystem.FileExists("RENVERA_programmer.pdf") Then
+            If My.Computer.FileSystem.FileExists(Application.StartupPath & "\RENVERA_programmer.pdf") Then
                 ViewHelpToolStripMenuItem.Enabled = True
             End If
         End If
@@ -261,7 +261,7 @@ Partial Public Class frmMain
         Select Case BootState
             Case 0
                 ' A file is asked for only while Srec_image's first byte is zero; otherwise the
-                ' image already held is parsed and flashed again.
+                ' image that Upgrade Firmware has just read is parsed and flashed.
                 If Srec_image(0) = 0 Then
                     DisableMenus()
                     FDlg.Filter = "Radio Data Files (*.s19)|*.s19"
@@ -269,7 +269,9 @@ Partial Public Class frmMain
                     FDlg.InitialDirectory = Application.StartupPath
                     If FDlg.ShowDialog() = DialogResult.OK Then
                         FileName = FDlg.FileName
-                        S19_file = My.Computer.FileSystem.OpenTextFileReader(FileName).ReadLine
+                        Using Reader As StreamReader = My.Computer.FileSystem.OpenTextFileReader(FileName)
+                            S19_file = Reader.ReadLine
+                        End Using
                         ' The first line must be the RADIOTYPE header that matches ExpandedModel,
                         ' which CheckForBoot sets from the boot reply.
                         If S19_file = "RADIOTYPE=RENVERA151_451" And ExpandedModel = False Then
@@ -280,10 +282,14 @@ Partial Public Class frmMain
                             DoUSBWrite()
                         Else
                             MsgBox("Cannot Upgrade Firmware!,wrong radio type or older hardware version", vbOKOnly Or vbCritical, "Cannot Upgrade Firmware!")
+                            BootInProcess = False
+                            EnableMenus()
                             Exit Sub
                         End If
                     Else
                         MsgBox("No Firmware Selected.", vbOKOnly Or vbCritical, "Cannot Upgrade Firmware!")
+                        BootInProcess = False
+                        EnableMenus()
                         Exit Sub 'clicked Cancel button
                     End If
                 End If
@@ -345,6 +351,7 @@ Partial Public Class frmMain
                 If BootAddr = 60416 Then 'FA00
                     BootInProcess = False
                     BootState = 0
+                    Srec_image = New Byte(0) {}
                     gbStatus.Visible = False
                     gbStatus.SendToBack()
                     FlashDone = True

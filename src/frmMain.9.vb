@@ -212,9 +212,9 @@ Partial Public Class frmMain
         ElseIf frequency = 464.8375F Then
             If CAN_GMRS Then
             ElseIf bw = 0 Then
-                sFreq = sFreq + " " + "Wide"
+                sFreq = sFreq + "  " + "Wide"
             Else
-                sFreq = sFreq + " " + "Narrow"
+                sFreq = sFreq + "  " + "Narrow"
             End If
         Else
             ' Any frequency not listed above gets only its bandwidth tag.
@@ -272,7 +272,7 @@ Partial Public Class frmMain
             OpenFileToolStripMenuItem.Enabled = False
             SaveFileToolStripMenuItem.Enabled = False
             PrintToolStripMenuItem.Enabled = False
-            mfilePrintPreview.Enabled = True
+            mfilePrintPreview.Enabled = False
         End If
     End Sub
 
@@ -452,7 +452,10 @@ Partial Public Class frmMain
             ' Obtain the filename used...
             FileName = Openfiledlg.FileName
             ' We need to read the first line of the text file to make sure we have the right model and hardware version...
-            Dim Myread1 As String = My.Computer.FileSystem.OpenTextFileReader(FileName).ReadLine
+            Dim Myread1 As String
+            Using Reader As StreamReader = My.Computer.FileSystem.OpenTextFileReader(FileName)
+                Myread1 = Reader.ReadLine
+            End Using
 
             ' Both the header line and fwrev must agree. An RENVERA image is accepted only below 32.5,
             ' and an RQA image only at 32.5 or above. For example, fwrev 32.0 with an RQA header
@@ -511,6 +514,10 @@ Partial Public Class frmMain
             ' "RRCP5" is the signature written on save. Any other file is rejected before inBuf or
             ' the model fields are touched.
             If SourceRadio2.FileID = "RRCP5" Then
+                ' A model this program does not support leaves everything as it was.
+                If Not SearchBy_File_Info(SourceRadio2.fwrev, SourceRadio2.RadioType, RTrim(SourceRadio2.ModelName)) Then
+                    Exit Sub
+                End If
                 ' The loop bound is inclusive, so BufLen + 1 bytes are copied and inBuf must hold
                 ' at least that many.
                 For Index = 0 To SourceRadio2.BufLen
@@ -522,11 +529,6 @@ Partial Public Class frmMain
                 ' radio reports when programming.
                 ModelName = RTrim(ModelName)
                 fwrev = SourceRadio2.fwrev
-                ' At this point inBuf, RadioType, ModelName and fwrev already hold the file's
-                ' values, even if the load stops here.
-                If Not SearchBy_File_Info(fwrev, RadioType, ModelName) Then
-                    Exit Sub
-                End If
                 gbMain.Visible = False
                 gbMain_2.Visible = False
                 ModelProperties()

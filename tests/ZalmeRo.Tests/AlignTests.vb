@@ -69,6 +69,36 @@ Public Class AlignTests
         Assert.Equal("128", m.rtbAlignBal.Text)
         Assert.Equal(Before, SimpleUSB.SimpleUSB.Eeprom)
         Assert.True(m.gbAlignSelect.Enabled)
+
+        ' Adjust Power cancels the pot it tunes (21), whose reply is the value slid to.
+        m.cmdPower.PerformClick()
+        m.rbAlignLowPwr.PerformClick()
+        Driver.Answer(Sub() m.cmdTune.PerformClick())
+        Slide(m.hsAlign, 50)
+        Assert.Empty(Driver.Answer(Sub() m.CmdCancel.PerformClick()))
+        Assert.Equal({"96", "32"}, {m.rtbAlignLowPwr.Text, m.txtPotDmp.Text})
+        Assert.Equal(Before, SimpleUSB.SimpleUSB.Eeprom)
+    End Sub
+
+    ' Leaving PTune through the menu while an item is tuned cancels it as Cancel does: its box
+    ' gets its old value back and every item of its group can be chosen again.
+    <Fact>
+    Public Sub LeavingPTuneWhileTuningPutsThePendingValueBack()
+        Dim m As frmMain = Tuning()
+        For Each Item In {(m.cmdVoice, m.rbAdj_W_Voice_Dev, m.rtbAdj_W_Voice_Dev), (m.cmdTone, m.rbAlignWideQCDev, m.rtbAlignSubAudWide),
+                          (m.cmdDTMF, m.rbAlign_W_DTMF, m.rtbAlign_W_DTMF), (m.cmdPower, m.rbAlignLowPwr, m.rtbAlignLowPwr)}
+            Dim Before As String = Item.Item3.Text
+            Item.Item1.PerformClick()
+            Item.Item2.PerformClick()
+            Driver.Answer(Sub() m.cmdTune.PerformClick())
+            Slide(m.hsAlign, 50)
+            Assert.Equal("50", Item.Item3.Text)
+            Driver.Answer(Sub() m.PTuneRadioToolStripMenuItem.PerformClick())
+            Assert.False(m.gbAlign.Visible)
+            Assert.Equal(Before, Item.Item3.Text)
+            Assert.All(Item.Item2.Parent.Controls.OfType(Of RadioButton)(), Sub(Choice) Assert.True(Choice.Enabled, Choice.Name))
+            Driver.Answer(Sub() m.PTuneRadioToolStripMenuItem.PerformClick())
+        Next
     End Sub
 
     <Fact>

@@ -54,8 +54,9 @@ Public Module Driver
     ''' Runs a user's action and answers each dialog it opens with the next reply, in order: for a
     ''' message box the caption of the button to press, for a file dialog the path to enter, for
     ''' any other form the caption of its button to press, or an Action(Of Form) that works it. A
-    ''' dialog without a reply gets its first button (a message box) or is closed. Returns each
-    ''' dialog as "title: message".
+    ''' dialog without a reply, or with no button of that caption, gets its first button (a
+    ''' message box) or is closed, so an unexpected one cannot stall a test. Returns each dialog as
+    ''' "title: message".
     ''' </summary>
     Public Function Answer(ByVal UserAction As Action, ByVal ParamArray Replies() As Object) As List(Of String)
         Dim Seen As New List(Of String)
@@ -97,10 +98,8 @@ Public Module Driver
             Dim Files As FileDialog = CType(Owner.GetValue(Dialog), FileDialog)
             CType(GetType(FileDialog).GetField("fileNameComboBox", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Files), ComboBox).Text = CStr(Reply)
             Press(Dialog, If(TypeOf Files Is SaveFileDialog, "Save", "Open"))
-        ElseIf Reply IsNot Nothing Then
-            Press(Dialog, CStr(Reply))
-        ElseIf Not Press(Dialog, Nothing) Then
-            Dialog.Close()
+        ElseIf Reply Is Nothing OrElse Not Press(Dialog, CStr(Reply)) Then
+            If Not Press(Dialog, Nothing) Then Dialog.Close()
         End If
     End Sub
 

@@ -31,6 +31,9 @@ Public Class EditInputTests
         Assert.Empty(TypeIn(M.rtbTxFreq1, "151.6275"))
         M.cmbTxScc1.SelectedIndex = 60
         M.cmbRepeatMsgCL1.SelectedIndex = 4
+        ' A contact closure latched closed restores on press and hold when it closes only.
+        M.rbLatchClosed1.PerformClick()
+        Driver.Raise(M.chkPressNHoldRes, "OnClick", EventArgs.Empty)
         Assert.Empty(Driver.Answer(Sub() M.OK_Button.PerformClick()))
 
         Assert.False(M.gbInput1.Visible)
@@ -38,6 +41,8 @@ Public Class EditInputTests
         Dim Radio As Structures.t_Radio = Structures.RadioData
         Assert.Equal("151.627500", Utilities.freqToStr(Radio.ChanStruct(0, 0) * 256 + Radio.ChanStruct(0, 1)))
         Assert.Equal(4, CInt(Radio.MessageRepeatData.RepeatMsg(0, 6)))
+        Assert.Equal({1, 0, 1, 0}, {Radio.MessageRepeatData.Latch_Opt_FB(0, 8), Radio.MessageRepeatData.Latch_Opt_FB(0, 9),
+                                    Radio.MessageRepeatData.PressNHoldRes(0, 8) And 1, Radio.MessageRepeatData.PressNHoldRes(0, 9) And 1})
     End Sub
 
     <Fact>

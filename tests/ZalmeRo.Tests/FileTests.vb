@@ -43,6 +43,18 @@ Public Class FileTests
         Assert.Equal(Screen, ScreenValues())
         Assert.Equal(Image, inBuf)
         Assert.Equal("RENVERA-151", ModelName)
+
+        ' A record of a model this program does not know changes nothing either.
+        Dim Record As New t_RadioFile With {.FileID = "RRCP5", .RadioType = 32, .ModelName = "RENVERA-999", .fwrev = 32.13F,
+                                            .BufLen = 1023, .Buf = Enumerable.Repeat(CByte(&H55), 1025).ToArray(), .Future = New Byte(12) {}}
+        File.Delete(Rdf)
+        FileOpen(1, Rdf, OpenMode.Binary)
+        FilePut(1, Record, 1)
+        FileClose(1)
+        Assert.Equal({"Open: "}, Driver.Answer(Sub() Main.OpenFileToolStripMenuItem.PerformClick(), Rdf))
+        Assert.Equal(Screen, ScreenValues())
+        Assert.Equal(Image, inBuf)
+        Assert.Equal({"RENVERA-151", "32.41"}, {ModelName, CStr(fwrev)})
     End Sub
 
     <Fact>

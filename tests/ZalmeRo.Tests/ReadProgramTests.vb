@@ -53,6 +53,13 @@ Public Class ReadProgramTests
         Assert.Empty(Driver.Answer(Sub() Main.ProgramRadioToolStripMenuItem.PerformClick()))
         PutToday(Before)
         Assert.Equal(Before, Eeprom)
+        ' The screen is loaded again from the programmed settings, and programs the same bytes.
+        Assert.True(Main.chkPTTProgEn.Checked)
+        Main.ProgramIDToolStripMenuItem.PerformClick()
+        Main.Cancel_Button.PerformClick()
+        Assert.True(Main.chkPTTProgEn.Checked)
+        Assert.Empty(Driver.Answer(Sub() Main.ProgramRadioToolStripMenuItem.PerformClick()))
+        Assert.Equal(Before, Eeprom)
     End Sub
 
     ' Input 1's frequency through the grid editor and a new customer ID reach the radio; every
@@ -157,9 +164,6 @@ Public Class ReadProgramTests
         Finally
             EscalatePlus = WasEscalatePlus
         End Try
-        ' Field programming (bit 1 of 134) is decoded as shown on screen; ComitExpandData, which
-        ' always runs before this encoder, stores it inverted again.
-        Expected(134) = Expected(134) Xor &H2
         Assert.Equal(Expected, outBuf)
     End Sub
 

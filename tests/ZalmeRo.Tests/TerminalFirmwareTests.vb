@@ -41,6 +41,19 @@ Public Class TerminalFirmwareTests
         Main.rbModel.PerformClick()
         Assert.Equal("32.41", Main.rtbFirmVer.Text.Trim())
         Assert.Equal("01", Main.rtbModel.Text)
+        ' A one-digit minor byte is shown as sent, and the version stays as Read_FWVer reads it.
+        SimpleUSB.SimpleUSB.Firmware = "32.4"
+        Main.rbFirmVer.PerformClick()
+        Assert.Equal("32.04", Main.rtbFirmVer.Text.Trim())
+        Assert.Equal(32.4F, fwrev)
+
+        ' Channel select takes the next hex key as the channel; other keys send nothing.
+        Main.rbSetChan.PerformClick()
+        Type(" x")
+        Assert.True(Main.rbSetChan.Checked)
+        Type("5")
+        Assert.False(Main.rbSetChan.Checked)
+        Assert.Equal({&H77, 5}, usboutBuf.Take(2).Select(Function(b) CInt(b)))
 
         Main.TerminalModeToolStripMenuItem.PerformClick()
         Assert.False(Main.gbterminal.Visible)
@@ -80,6 +93,19 @@ Public Class TerminalFirmwareTests
             Assert.Equal({&HAA, &H55, &H1, &H2}, Flash.Skip(&HEBFC - &H8000).Take(4).Select(Function(b) CInt(b)))
             Assert.Equal(&HFF, Flash(16))
             Assert.False(SimpleUSB.SimpleUSB.BootLoader)
+
+            ' A radio that comes up in its boot loader later gets a file asked for again; one of
+            ' the other family is refused, and the menus come back for the next try.
+            SimpleUSB.SimpleUSB.BootLoader = True
+            Dim Connected As Boolean
+            AddHandler Main.USB1.onDeviceConnect, Sub() Connected = True
+            Seen = Driver.Answer(Sub()
+                                     Main.USB1.OpenConnection()
+                                     Driver.Pump(Function() Connected)
+                                 End Sub, S19("RADIOTYPE=RQA151_451"), "OK")
+            Assert.Equal({"Open: ", "Cannot Upgrade Firmware!: Cannot Upgrade Firmware!,wrong radio type or older hardware version"}, Seen)
+            Assert.False(BootInProcess)
+            Assert.True(Main.ReadRadioToolStripMenuItem.Enabled)
         Finally
             SimpleUSB.SimpleUSB.FlashImage = Old
         End Try
