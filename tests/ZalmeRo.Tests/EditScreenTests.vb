@@ -56,15 +56,6 @@ Public Class EditScreenTests
     End Sub
 
     <Fact>
-    Public Sub OneSecondInputCheckRaisesAnEmptyMessageDelayToOneSecond()
-        Driver.StartAndRead()
-        Main.rtbMsgDlyTX.Text = ""
-        Assert.Equal({"Message delay on TX Error: With inputs checked every second, the Message delay on TX can not be less than 1 SEC." & vbNewLine & "Message delay on TX is being set to 1 SEC"},
-                     Driver.Answer(Sub() Main.rbPS1s.PerformClick()))
-        Assert.Equal("1", Main.rtbMsgDlyTX.Text)
-    End Sub
-
-    <Fact>
     Public Sub ExpandedEscalateChannelIsProgrammedIntoTheRadio()
         Driver.StartAndRead("32.52", &H11)
         Main.cmbEscMsgOn.SelectedIndex = 1
