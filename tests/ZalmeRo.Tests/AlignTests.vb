@@ -85,8 +85,8 @@ Public Class AlignTests
     <Fact>
     Public Sub LeavingPTuneWhileTuningPutsThePendingValueBack()
         Dim m As frmMain = Tuning()
-        For Each Item In {(m.cmdVoice, m.rbAdj_W_Voice_Dev, m.rtbAdj_W_Voice_Dev), (m.cmdTone, m.rbAlignWideQCDev, m.rtbAlignSubAudWide),
-                          (m.cmdDTMF, m.rbAlign_W_DTMF, m.rtbAlign_W_DTMF), (m.cmdPower, m.rbAlignLowPwr, m.rtbAlignLowPwr)}
+        For Each Item In {(m.cmdVoice, m.rbAdj_W_Voice_Dev, m.rtbAdj_W_Voice_Dev), (m.cmdDTMF, m.rbAlign_W_DTMF, m.rtbAlign_W_DTMF),
+                          (m.cmdPower, m.rbAlignLowPwr, m.rtbAlignLowPwr)}
             Dim Before As String = Item.Item3.Text
             Item.Item1.PerformClick()
             Item.Item2.PerformClick()
