@@ -128,9 +128,9 @@ Partial Public Class frmMain
 
     Private Function DQCCodeFromIndex(ByVal Index As Integer, ByVal cmbRxScc As ComboBox) As Long
 
-        ' SelectedIndex is read as text and its last three digits are parsed as octal through the
-        ' "&O" prefix; index 23 gives &O23 = 19, so the code is 32768 + 19 = 32787.
-        Dim BitMask As String = "&O" & Trim(Strings.Right(cmbRxScc.SelectedIndex, 3))
+        ' The last three characters of the entry at Index are parsed as octal through the "&O" prefix;
+        ' "DQC 23" gives &O23 = 19, so the code is 32768 + 19 = 32787.
+        Dim BitMask As String = "&O" & Trim(Strings.Right(cmbRxScc.Items(Index), 3))
 
         ' put the DQT bit on to say it is a DCS code
         DQCCodeFromIndex = 32768 + CLng(BitMask)
