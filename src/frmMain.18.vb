@@ -1,5 +1,5 @@
 Option Explicit On
-Imports SimpleUSB.Windows.Forms
+Imports System.Windows.Forms
 
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form

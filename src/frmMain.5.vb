@@ -10,14 +10,14 @@ Partial Public Class frmMain
     Private WithEvents DialogsPrintDocument As PrintDocument
 
     ''' <summary>
-    ''' Any device-change message except wParam 7 drops and reopens the USB connection. The
-    ''' one-second sleep blocks this thread before reopening.
+    ''' Any device-change message except DBT_DEVNODES_CHANGED (wParam 7) drops and reopens the USB
+    ''' connection. The one-second sleep blocks this thread before reopening.
     ''' </summary>
     Protected Overrides Sub WndProc(ByRef m As Message)
         Select Case m.Msg
-            Case WM_DEVICECHANGED
+            Case WM_DEVICECHANGE
                 Select Case m.WParam.ToInt32
-                    Case 7
+                    Case DBT_DEVNODES_CHANGED
                     Case Else
                         USB1.CloseConnection()
                         Thread.Sleep(1000)

@@ -308,6 +308,6 @@ Partial Public Class frmMain
     ''' window procedure (WndProc), not through a .NET event, so the value must match the Windows
     ''' one exactly.
     ''' </summary>
-    Private Const WM_DEVICECHANGED As Integer = 537
-    Private Const DBT_DEVICEARRIVAL As Integer = 7
+    Private Const WM_DEVICECHANGE As Integer = 537
+    Private Const DBT_DEVNODES_CHANGED As Integer = 7
 End Class
