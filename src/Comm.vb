@@ -512,35 +512,35 @@ Bad_IDCODE_Table:
     ''' </summary>
     Public Function GetDate() As Long
         Dim BaseDate As Date
-        Dim start_m_year, start_d_month, start_y_day1 As Short
-        Dim start_m_year_pos, start_d_month_pos, start_y_day1_pos As Short
-        Dim delta_y_day1 As Long
+        Dim month_chars, day_chars, year_chars As Short
+        Dim month_pos, day_pos, year_pos As Short
+        Dim delta_days As Long
 
         Dim TodaysDate As Date
         Dim sys_shortdate As String
         Dim pos As Integer
 
-        start_m_year = 0 : start_d_month = 0 : start_y_day1 = 0
-        start_m_year_pos = 0 : start_d_month_pos = 0 : start_y_day1_pos = 0
+        month_chars = 0 : day_chars = 0 : year_chars = 0
+        month_pos = 0 : day_pos = 0 : year_pos = 0
         ' Each letter's first position and count are recorded here, but the result below depends
         ' only on the exact pattern string.
         sys_shortdate = Threading.Thread.CurrentThread.CurrentCulture.DateTimeFormat.ShortDatePattern
         For pos = 1 To Len(sys_shortdate)       ' format string may contain m or M for month, d or D for day, and y or Y for year
             If UCase(Mid(sys_shortdate, pos, 1)) = "M" Then
-                If start_m_year = 0 Then    ' record position and advance count of month descriptors character
-                    start_m_year_pos = pos
+                If month_chars = 0 Then    ' record position and advance count of month descriptors character
+                    month_pos = pos
                 End If
-                start_m_year = start_m_year + 1
+                month_chars = month_chars + 1
             ElseIf UCase(Mid(sys_shortdate, pos, 1)) = "D" Then
-                If start_d_month = 0 Then   'record position and advance count ofaday descriptor characters
-                    start_d_month_pos = pos
+                If day_chars = 0 Then   'record position and advance count ofaday descriptor characters
+                    day_pos = pos
                 End If
-                start_d_month = start_d_month + 1
+                day_chars = day_chars + 1
             ElseIf UCase(Mid(sys_shortdate, pos, 1)) = "Y" Then
-                If start_y_day1 = 0 Then    ' record position and advance count of year dexcriptor characters
-                    start_y_day1_pos = pos
+                If year_chars = 0 Then    ' record position and advance count of year dexcriptor characters
+                    year_pos = pos
                 End If
-                start_y_day1 = start_y_day1 + 1
+                year_chars = year_chars + 1
             End If
         Next pos
         If sys_shortdate = "M/d/yyyy" Then
@@ -555,8 +555,8 @@ Bad_IDCODE_Table:
         'compute related dates
         TodaysDate = Date.Today
         ' take difference between ordinals to get number of days between the dates
-        delta_y_day1 = TodaysDate.ToOADate() - BaseDate.ToOADate()
-        GetDate = delta_y_day1
+        delta_days = TodaysDate.ToOADate() - BaseDate.ToOADate()
+        GetDate = delta_days
         Return GetDate
 
     End Function
@@ -624,16 +624,16 @@ Bad_IDCODE_Table:
         outBuf(93) = Asc(Mid(RadioData.Hidden.FINGER & "   ", 2, 1))
         outBuf(94) = Asc(Mid(RadioData.Hidden.FINGER & "   ", 3, 1))
 
-        Dim delta_y_day1 As Long, BaseDate, Today As Date
+        Dim delta_days As Long, BaseDate, Today As Date
         Try
             BaseDate = CDate(FrmtBasedate())
             Today = Date.Today
-            delta_y_day1 = Today.ToOADate() - BaseDate.ToOADate()
+            delta_days = Today.ToOADate() - BaseDate.ToOADate()
             ' Days since the base date go into bytes 95 and 96, high byte first. For example, 4660
             ' days gives 0x12 0x34. If the date cannot be parsed, the catch leaves the values
             ' copied from inBuf.
-            outBuf(95) = Fix(delta_y_day1 / 256) And &HFF
-            outBuf(96) = delta_y_day1 And &HFF
+            outBuf(95) = Fix(delta_days / 256) And &HFF
+            outBuf(96) = delta_days And &HFF
         Catch ex As Exception
 
         End Try
@@ -778,13 +778,13 @@ Bad_IDCODE_Table:
         outBuf(93) = Asc(Mid(RadioData.Hidden.FINGER & "   ", 2, 1))
         outBuf(94) = Asc(Mid(RadioData.Hidden.FINGER & "   ", 3, 1))
 
-        Dim delta_y_day1 As Long, BaseDate, Today As Date
+        Dim delta_days As Long, BaseDate, Today As Date
         Try
             BaseDate = CDate(FrmtBasedate())
             Today = Date.Today
-            delta_y_day1 = Today.ToOADate() - BaseDate.ToOADate()
-            outBuf(95) = Fix(delta_y_day1 / 256) And 255
-            outBuf(96) = delta_y_day1 And 255
+            delta_days = Today.ToOADate() - BaseDate.ToOADate()
+            outBuf(95) = Fix(delta_days / 256) And 255
+            outBuf(96) = delta_days And 255
         Catch ex As Exception
 
         End Try
@@ -986,7 +986,7 @@ Bad_IDCODE_Table:
     Public Function ProgramRadio(ByVal crd As Structures.t_Radio, ByVal RType As Byte, ByVal Name As String, ByVal Rev As Single, ByVal mem_map_id As Integer) As Boolean
         ' Program the microprocessor control data to the radio
 
-        Dim temp As Byte
+        Dim retries As Byte
 
         If ExpandedModel Then
             If Not ExpRadioDataToOutbuf(crd, RadioType, ModelName, fwrev, MemMapId) Then
@@ -1013,14 +1013,14 @@ Bad_IDCODE_Table:
                 ' resent up to three more times, 15 ms apart, before the write is abandoned at
                 ' that address.
                 If usbinBuf(0) <> outBuf(outBufCtr) Then
-                    temp = 0
+                    retries = 0
                     Do
                         Threading.Thread.Sleep(15)
                         SendChar2(outBufCtr, formattedHex(outBuf(outBufCtr), 2))
                         Threading.Thread.Sleep(1)
                         frmMain.USB1.ReadBulkEndpoint(4, usbinBuf, 8)
-                        temp += 1
-                    Loop Until (usbinBuf(0) = outBuf(outBufCtr)) Or (temp >= 3)
+                        retries += 1
+                    Loop Until (usbinBuf(0) = outBuf(outBufCtr)) Or (retries >= 3)
                     If usbinBuf(0) <> outBuf(outBufCtr) Then
                         MsgBox("Programming error at " & outBufCtr, , "Programming error")
                         Return False

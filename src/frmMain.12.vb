@@ -11,7 +11,7 @@ Partial Public Class frmMain
     ''' </summary>
     Private Sub cmdSave_Click(sender As Object, e As EventArgs) Handles cmdSave.Click
         Dim tempString As String
-        Dim tempValue As Integer
+        Dim tempAddress As Integer
         hsAlign.Visible = True
         gbAlignSelect.Enabled = True
         ' Tune picks which adjustment is pending, as the branches show: 1 frequency, 2 balance, 3
@@ -30,12 +30,12 @@ Partial Public Class frmMain
             ' Byte 0 is set to 2 before every SendChar call in this handler. SendChar receives
             ' only the address and the value string.
             usboutBuf(0) = 2
-            tempValue = &HA0
+            tempAddress = &HA0
             ' Frequency is the only field sent inverted, as the distance from 255. For example,
             ' "200" becomes 55. Input from 0 to 510 fits a byte. CByte throws OverflowException
             ' outside that range, and CDbl throws on text that is not a number.
             tempString = formattedHex(CByte(Math.Abs(CDbl(rtbAlignFreq.Text) - 255)), 2)
-            SendChar(tempValue, tempString)
+            SendChar(tempAddress, tempString)
             DoUSBRead()
         ElseIf Tune = 2 Then
             Disable_PTT()
@@ -46,11 +46,11 @@ Partial Public Class frmMain
             DoUSBRead()
             txtPotDmp.Text = formattedHex(usbinBuf(0), 2)
             usboutBuf(0) = 2
-            tempValue = &HA6
+            tempAddress = &HA6
             ' CByte rounds to the nearest whole number and throws for text outside 0..255, so the
             ' field must hold a byte value before Save.
             tempString = formattedHex(CByte(rtbAlignBal.Text), 2)
-            SendChar(tempValue, tempString)
+            SendChar(tempAddress, tempString)
             DoUSBRead()
         ElseIf Tune = 3 Then
             rbAdj_W_Voice_Dev.Enabled = True
@@ -67,9 +67,9 @@ Partial Public Class frmMain
                 DoUSBRead()
                 txtPotDmp.Text = formattedHex(usbinBuf(0), 2)
                 usboutBuf(0) = 2
-                tempValue = &HA2
+                tempAddress = &HA2
                 tempString = formattedHex(CByte(rtbAdj_N_Voice_Dev.Text), 2)
-                SendChar(tempValue, tempString)
+                SendChar(tempAddress, tempString)
                 DoUSBRead()
             ElseIf rbNVQCDEV.Checked = True Then
                 Disable_PTT()
@@ -80,9 +80,9 @@ Partial Public Class frmMain
                 DoUSBRead()
                 txtPotDmp.Text = formattedHex(usbinBuf(0), 2)
                 usboutBuf(0) = 2
-                tempValue = &HA3
+                tempAddress = &HA3
                 tempString = formattedHex(CByte(rtbNVQCDEV.Text), 2)
-                SendChar(tempValue, tempString)
+                SendChar(tempAddress, tempString)
                 DoUSBRead()
             ElseIf rbAdj_W_Voice_Dev.Checked = True Then
                 Disable_PTT()
@@ -93,9 +93,9 @@ Partial Public Class frmMain
                 DoUSBRead()
                 txtPotDmp.Text = formattedHex(usbinBuf(0), 2)
                 usboutBuf(0) = 2
-                tempValue = &HA1
+                tempAddress = &HA1
                 tempString = formattedHex(CByte(rtbAdj_W_Voice_Dev.Text), 2)
-                SendChar(tempValue, tempString)
+                SendChar(tempAddress, tempString)
                 DoUSBRead()
             End If
         ElseIf Tune = 4 Then
@@ -111,9 +111,9 @@ Partial Public Class frmMain
                 DoUSBRead()
                 txtPotDmp.Text = formattedHex(usbinBuf(0), 2)
                 usboutBuf(0) = 2
-                tempValue = &HA4
+                tempAddress = &HA4
                 tempString = formattedHex(CByte(rtbAlignSubAudWide.Text), 2)
-                SendChar(tempValue, tempString)
+                SendChar(tempAddress, tempString)
                 DoUSBRead()
             ElseIf rbAlignNarQCDev.Checked = True Then
                 rbAlignWideQCDev.Enabled = True
@@ -125,9 +125,9 @@ Partial Public Class frmMain
                 DoUSBRead()
                 txtPotDmp.Text = formattedHex(usbinBuf(0), 2)
                 usboutBuf(0) = 2
-                tempValue = &HA5
+                tempAddress = &HA5
                 tempString = formattedHex(CByte(rtbAlignSubAudNar.Text), 2)
-                SendChar(tempValue, tempString)
+                SendChar(tempAddress, tempString)
                 DoUSBRead()
             End If
         ElseIf Tune = 5 Then
@@ -160,9 +160,9 @@ Partial Public Class frmMain
                 DoUSBRead()
                 Disable_PTT()
                 usboutBuf(0) = 2
-                tempValue = &HB1
+                tempAddress = &HB1
                 tempString = formattedHex(CByte(rtbAlign_W_DTMF.Text), 2)
-                SendChar(tempValue, tempString)
+                SendChar(tempAddress, tempString)
                 DoUSBRead()
             ElseIf rbAlign_N_DTMF.Checked = True Then
                 rtbAlign_N_DTMF.Enabled = False
@@ -180,9 +180,9 @@ Partial Public Class frmMain
                 DoUSBRead()
                 Disable_PTT()
                 usboutBuf(0) = 2
-                tempValue = &HB2
+                tempAddress = &HB2
                 tempString = formattedHex(CByte(rtbAlign_N_DTMF.Text), 2)
-                SendChar(tempValue, tempString)
+                SendChar(tempAddress, tempString)
                 DoUSBRead()
             ElseIf rbDtmfDel.Checked = True Then
                 ' The entered timing is stored as value / 1000 * 32 in one byte. For example, 500
@@ -197,9 +197,9 @@ Partial Public Class frmMain
                 End If
                 ' Timing values go straight to SendChar with no &HEA selector step before them.
                 usboutBuf(0) = 2
-                tempValue = &HE0
+                tempAddress = &HE0
                 tempString = formattedHexInt(RadioData.DTMFCodeTable.DtmfDel, 2)
-                SendChar(tempValue, tempString)
+                SendChar(tempAddress, tempString)
                 DoUSBRead()
                 rtbDtmfDel.Enabled = False
                 ' Alignment is set again after disabling, since the text may have just been
@@ -213,9 +213,9 @@ Partial Public Class frmMain
                     RadioData.DTMFCodeTable.DtmfOn = CByte(Val(rtbDtmfOn.Text) / 1000 * 32)
                 End If
                 usboutBuf(0) = 2
-                tempValue = &HE1
+                tempAddress = &HE1
                 tempString = formattedHex(RadioData.DTMFCodeTable.DtmfOn, 2)
-                SendChar(tempValue, tempString)
+                SendChar(tempAddress, tempString)
                 DoUSBRead()
                 rtbDtmfOn.Enabled = False
                 rtbDtmfOn.SelectionAlignment = HorizontalAlignment.Center
@@ -227,9 +227,9 @@ Partial Public Class frmMain
                     RadioData.DTMFCodeTable.DtmfOff = CByte(Val(rtbDtmfOff.Text) / 1000 * 32)
                 End If
                 usboutBuf(0) = 2
-                tempValue = &HE2
+                tempAddress = &HE2
                 tempString = formattedHex(RadioData.DTMFCodeTable.DtmfOff, 2)
-                SendChar(tempValue, tempString)
+                SendChar(tempAddress, tempString)
                 DoUSBRead()
                 rtbDtmfOff.Enabled = False
                 rtbDtmfOff.SelectionAlignment = HorizontalAlignment.Center
@@ -247,9 +247,9 @@ Partial Public Class frmMain
                 DoUSBRead()
                 txtPotDmp.Text = formattedHex(usbinBuf(0), 2)
                 usboutBuf(0) = 2
-                tempValue = &HAA
+                tempAddress = &HAA
                 tempString = formattedHex(CByte(rtbAlignLowPwr.Text), 2)
-                SendChar(tempValue, tempString)
+                SendChar(tempAddress, tempString)
                 DoUSBRead()
             ElseIf rbAlignHiPwr.Checked = True Then
                 Disable_PTT()
@@ -259,9 +259,9 @@ Partial Public Class frmMain
                 DoUSBRead()
                 txtPotDmp.Text = formattedHex(usbinBuf(0), 2)
                 usboutBuf(0) = 2
-                tempValue = &HA7
+                tempAddress = &HA7
                 tempString = formattedHex(CByte(rtbAlignHiPwr.Text), 2)
-                SendChar(tempValue, tempString)
+                SendChar(tempAddress, tempString)
                 DoUSBRead()
             End If
         End If

@@ -257,7 +257,7 @@ Partial Public Class frmMain
 			gbInput1Type.Visible = False
 			gbAnalogSet1.Visible = False
 			gbInOP1.Visible = False
-			cmbAppPwrBattMsg.Text = "Append battery message"
+			chkAppPwrBattMsg.Text = "Append battery message"
 		Else ' POS or STD
 			gbMsgCfg.Visible = True
 			gbPowerStrobe.Visible = True
@@ -313,7 +313,7 @@ Partial Public Class frmMain
 		End If
 		rtbMsgDlyTX.SelectionAlignment = HorizontalAlignment.Center
 
-		cmbAppPwrBattMsg.Checked = RadioData.UserPrefs.AppPwrBattMsg
+		chkAppPwrBattMsg.Checked = RadioData.UserPrefs.AppPwrBattMsg
 
 		chkEnLocMsg.Checked = RadioData.UserPrefs.EnLocationMsg
 
@@ -323,10 +323,10 @@ Partial Public Class frmMain
 		' The battery message option only makes sense when one of the two failure alarms is on. If
 		' neither is on, the saved value is overridden and cleared.
 		If chkLBFAFB.Checked = True Or chkEPFAFB.Checked = True Then
-			cmbAppPwrBattMsg.Enabled = True
+			chkAppPwrBattMsg.Enabled = True
 		Else
-			cmbAppPwrBattMsg.Enabled = False
-			cmbAppPwrBattMsg.Checked = False
+			chkAppPwrBattMsg.Enabled = False
+			chkAppPwrBattMsg.Checked = False
 		End If
 		' This runs last because it reads the group radios set above to decide which panels stay
 		' enabled.

@@ -17,7 +17,7 @@ Partial Public Class frmMain
     Public Sub EnterFreqCR(ByVal CurText As RichTextBox)
         'Enters current text in RichTextBox CurText as frequency, pads end with zeros.
         Dim Freq As Double, k As Integer, kchr As String, nValue As String, LookFreq As Double, LookFreqa As Double
-        Dim z1 As Long, z2 As Long, JFreq As Double, m3 As Long, m4 As Long
+        Dim z1 As Long, ChanNum As Long, JFreq As Double, m3 As Long, OffsetHz As Long
         nValue = ""
         For k = 1 To Len(CurText.Text)
             kchr = Mid$(CurText.Text, k, 1)
@@ -35,14 +35,14 @@ Partial Public Class frmMain
                 z1 = System.Math.Round(Freq + 1562.5) \ 3125
                 ' Adding half a step before integer division rounds to the nearest channel:
                 ' 146522500 + 1250 = 146523750, and \ 2500 gives 58609.
-                z2 = System.Math.Round(Freq + 1250) \ 2500
+                ChanNum = System.Math.Round(Freq + 1250) \ 2500
                 m3 = System.Math.Round(Math.Abs(Freq - z1 * 3125))
                 ' Distance in hertz from the nearest 2500 Hz channel: 146522500 - 58609 * 2500 =
                 ' 0.
-                m4 = System.Math.Round(Math.Abs(Freq - z2 * 2500))
+                OffsetHz = System.Math.Round(Math.Abs(Freq - ChanNum * 2500))
                 ' Only an exact hit is accepted; Round absorbs floating-point error from the
                 ' MHz-to-Hz multiply.
-                If m4 = 0 Then
+                If OffsetHz = 0 Then
                     ' this is a valid channel frequency.  Pad end with fractional zeros.
                     CurText.Text = Format$(Val(CurText.Text), "###.000000")
                 Else
@@ -55,10 +55,10 @@ Partial Public Class frmMain
                 z1 = System.Math.Round(Freq + 1562.5) \ 3125
                 ' Same rounding with a 6250 Hz step: 462.5625 MHz is 462562500, which divides to
                 ' 74010 with no remainder.
-                z2 = System.Math.Round(Freq + 3125) \ 6250
+                ChanNum = System.Math.Round(Freq + 3125) \ 6250
                 m3 = System.Math.Round(Math.Abs(Freq - z1 * 3125))
-                m4 = System.Math.Round(Math.Abs(Freq - z2 * 6250))
-                If m4 = 0 Then
+                OffsetHz = System.Math.Round(Math.Abs(Freq - ChanNum * 6250))
+                If OffsetHz = 0 Then
                     ' this is a valid channel frequency.  Pad end with fractional zeros.
                     CurText.Text = Format$(Val(CurText.Text), "###.000000")
                 Else

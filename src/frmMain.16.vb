@@ -130,10 +130,10 @@ Partial Public Class frmMain
 
         ' The last three characters of the entry at Index are parsed as octal through the "&O" prefix;
         ' "DQC 23" gives &O23 = 19, so the code is 32768 + 19 = 32787.
-        Dim BitMask As String = "&O" & Trim(Strings.Right(cmbRxScc.Items(Index), 3))
+        Dim OctalCode As String = "&O" & Trim(Strings.Right(cmbRxScc.Items(Index), 3))
 
         ' put the DQT bit on to say it is a DCS code
-        DQCCodeFromIndex = 32768 + CLng(BitMask)
+        DQCCodeFromIndex = 32768 + CLng(OctalCode)
 
     End Function
 

@@ -9,7 +9,7 @@ Partial Public Class frmMain
    ''' stay written.
    ''' </summary>
    Public Function ComitInputData() As Boolean
-        Dim tempvar1 As Long
+        Dim TxScc As Long
         Dim ChIndex As Byte
 
         ' ChanIndex counts from 1, and the tables are indexed from 0.
@@ -34,21 +34,21 @@ Partial Public Class frmMain
             Structures.RadioData.ChanStruct(ChIndex, 1) = strToFreq(rtbTxFreq1.Text) And &HFF
         End If
         Structures.RadioData.ChanStruct(ChIndex, 2) = 0 'Clear byte before setting bits as required
-        tempvar1 = cmbTxScc1.SelectedIndex
+        TxScc = cmbTxScc1.SelectedIndex
         '**************************** Tx Channel Subaudible Carrier Code & Mode ******************************
-        If tempvar1 > 51 Then
-            Dim tempvar4 As String
+        If TxScc > 51 Then
+            Dim DqcCode As String
             ' The last three characters of the selected item are read as a base-8 number, and
             ' &H8000 marks this form. For example, "023" is 19, giving &H8013: byte 2 = &H80, byte
             ' 3 = &H13. The flag bits ORed in below sit alongside that &H80.
-            tempvar4 = Convert.ToInt32(Trim(Microsoft.VisualBasic.Right(cmbTxScc1.SelectedItem, 3)), 8)
-            tempvar1 = CInt(&H8000 + CLng(tempvar4))
-            Structures.RadioData.ChanStruct(ChIndex, 2) = Fix(tempvar1 / 256) And &HFF
-            Structures.RadioData.ChanStruct(ChIndex, 3) = tempvar1 And &HFF
+            DqcCode = Convert.ToInt32(Trim(Microsoft.VisualBasic.Right(cmbTxScc1.SelectedItem, 3)), 8)
+            TxScc = CInt(&H8000 + CLng(DqcCode))
+            Structures.RadioData.ChanStruct(ChIndex, 2) = Fix(TxScc / 256) And &HFF
+            Structures.RadioData.ChanStruct(ChIndex, 3) = TxScc And &HFF
         Else
             Structures.RadioData.ChanStruct(ChIndex, 2) = 0
             ' Indices 0 to 51 go through BinToBcd with byte 2 left at 0.
-            Structures.RadioData.ChanStruct(ChIndex, 3) = BinToBcd(tempvar1)
+            Structures.RadioData.ChanStruct(ChIndex, 3) = BinToBcd(TxScc)
         End If
         ' These flags are ORed in after byte 2 has been assigned by either branch above. Moving
         ' them earlier would lose them.
@@ -292,7 +292,7 @@ Partial Public Class frmMain
     ''' ComitInputData, leaving earlier writes in place.
     ''' </summary>
     Public Function ComitPowerData() As Boolean
-        Dim tempvar1 As Long
+        Dim TxScc As Long
 
         '************************ Radio Channel Power Data *****************************************
         '******************* Input Channel Frequency **********************************************
@@ -308,17 +308,17 @@ Partial Public Class frmMain
             Structures.RadioData.ChanStruct(4, 1) = strToFreq(rtbTxFreqPwr.Text) And &HFF
         End If
         Structures.RadioData.ChanStruct(4, 2) = 0 'Clear byte before setting bits as required
-        tempvar1 = cmbTxSccPwr.SelectedIndex
+        TxScc = cmbTxSccPwr.SelectedIndex
         '**************************** Tx Channel Subaudible Carrier Code & Mode ******************************
-        If tempvar1 > 51 Then
+        If TxScc > 51 Then
             Dim tempStr As String
             tempStr = Convert.ToInt32(Trim(Microsoft.VisualBasic.Right(cmbTxSccPwr.SelectedItem, 3)), 8)
-            tempvar1 = CInt(&H8000 + CLng(tempStr))
-            Structures.RadioData.ChanStruct(4, 2) = Fix(tempvar1 / 256) And &HFF
-            Structures.RadioData.ChanStruct(4, 3) = tempvar1 And &HFF
+            TxScc = CInt(&H8000 + CLng(tempStr))
+            Structures.RadioData.ChanStruct(4, 2) = Fix(TxScc / 256) And &HFF
+            Structures.RadioData.ChanStruct(4, 3) = TxScc And &HFF
         Else
             Structures.RadioData.ChanStruct(4, 2) = 0
-            Structures.RadioData.ChanStruct(4, 3) = BinToBcd(tempvar1)
+            Structures.RadioData.ChanStruct(4, 3) = BinToBcd(TxScc)
         End If
         If chkCompandPwr.Checked Then Structures.RadioData.ChanStruct(4, 2) = (Structures.RadioData.ChanStruct(4, 2) Or &H10)
         If chkTXAlertTonePwr.Checked Then Structures.RadioData.ChanStruct(4, 2) = (Structures.RadioData.ChanStruct(4, 2) Or &H20)

@@ -36,7 +36,7 @@ Partial Public Class frmMain
 
         RadioData.UserPrefs.SupressMsg = IIf(chkSupressMsg.Checked = True, 1, 0)
         RadioData.UserPrefs.PS_Time = IIf(rbPS1s.Checked = True, 1, 0)
-        RadioData.UserPrefs.AppPwrBattMsg = IIf(cmbAppPwrBattMsg.Checked = True, 1, 0)
+        RadioData.UserPrefs.AppPwrBattMsg = IIf(chkAppPwrBattMsg.Checked = True, 1, 0)
         RadioData.UserPrefs.EnLocationMsg = IIf(chkEnLocMsg.Checked = True, 1, 0)
         RadioData.UserPrefs.EPFAFB = IIf(chkEPFAFB.Checked = True, 1, 0)
         RadioData.UserPrefs.LBFAFB = IIf(chkLBFAFB.Checked = True, 1, 0)
@@ -67,38 +67,38 @@ SaveErr:
     ''' updated.
     ''' </summary>
     Function ComitExpandData() As Boolean
-        Dim a, C2, x As Integer
+        Dim a, ChIndex, x As Integer
         Dim TxScc As Long
-        Dim H2EWORD As String
+        Dim DqcCode As String
         Dim temp As Boolean
         temp = True
         On Error GoTo SaveErr
 
         ChanIndex = 1 ' Number of Channels in System  
-        C2 = ChanIndex - 1
+        ChIndex = ChanIndex - 1
 
         If cmbTxFrqTable1_2.SelectedIndex <> 0 Then
             ' A nonzero index picks a preset entry: byte 0 is zero and byte 1 holds the index.
-            RadioData.ChanStruct(C2, 0) = 0
-            RadioData.ChanStruct(C2, 1) = cmbTxFrqTable1_2.SelectedIndex
+            RadioData.ChanStruct(ChIndex, 0) = 0
+            RadioData.ChanStruct(ChIndex, 1) = cmbTxFrqTable1_2.SelectedIndex
         Else
             If chkWidebandINPUT_2.Checked = True Then
                 ' Index 0 means a typed frequency. Its strToFreq value is split into a high and a
                 ' low byte, and wideband adds &H80 to the high byte. A value of &H1234 gives &H12
                 ' (&H92 wideband) and &H34. The high byte must stay below &H80 to leave that bit
                 ' for the flag.
-                RadioData.ChanStruct(C2, 0) = (Fix(strToFreq(rtbTxFreq1_2.Text) / 256) And &HFF) + &H80
-                RadioData.ChanStruct(C2, 1) = strToFreq(rtbTxFreq1_2.Text) And &HFF
+                RadioData.ChanStruct(ChIndex, 0) = (Fix(strToFreq(rtbTxFreq1_2.Text) / 256) And &HFF) + &H80
+                RadioData.ChanStruct(ChIndex, 1) = strToFreq(rtbTxFreq1_2.Text) And &HFF
             Else
-                RadioData.ChanStruct(C2, 0) = (Fix(strToFreq(rtbTxFreq1_2.Text) / 256) And &HFF)
-                RadioData.ChanStruct(C2, 1) = strToFreq(rtbTxFreq1_2.Text) And &HFF
+                RadioData.ChanStruct(ChIndex, 0) = (Fix(strToFreq(rtbTxFreq1_2.Text) / 256) And &HFF)
+                RadioData.ChanStruct(ChIndex, 1) = strToFreq(rtbTxFreq1_2.Text) And &HFF
             End If
                 
         End If
 
         ' Cleared first so flags from an earlier save do not remain when their boxes are
         ' unchecked.
-        RadioData.ChanStruct(C2, 2) = 0
+        RadioData.ChanStruct(ChIndex, 2) = 0
         TxScc = cmbTxScc1_2.SelectedIndex
 
         ' Indices above 51 read the last three characters of the item as octal and add &H8000. An
@@ -106,37 +106,37 @@ SaveErr:
         ' octal digits reach at most 511, so byte 2 uses only &H80 and &H01, which leaves &H08 to
         ' &H40 free for the tone flags below.
         If TxScc > 51 Then
-            H2EWORD = Convert.ToInt32(Trim(Microsoft.VisualBasic.Right(cmbTxScc1_2.SelectedItem, 3)), 8)
-            TxScc = 32768 + CLng(H2EWORD)
-            RadioData.ChanStruct(C2, 2) = (Fix(TxScc / 256) And &HFF)
-            RadioData.ChanStruct(C2, 3) = TxScc And &HFF
+            DqcCode = Convert.ToInt32(Trim(Microsoft.VisualBasic.Right(cmbTxScc1_2.SelectedItem, 3)), 8)
+            TxScc = 32768 + CLng(DqcCode)
+            RadioData.ChanStruct(ChIndex, 2) = (Fix(TxScc / 256) And &HFF)
+            RadioData.ChanStruct(ChIndex, 3) = TxScc And &HFF
         Else
             ' Indices 0 to 51 go to byte 3 through BinToBcd, with byte 2 left zero.
-            RadioData.ChanStruct(C2, 2) = 0
-            RadioData.ChanStruct(C2, 3) = BinToBcd(TxScc)
+            RadioData.ChanStruct(ChIndex, 2) = 0
+            RadioData.ChanStruct(ChIndex, 3) = BinToBcd(TxScc)
         End If 'If TxScc > 51 Then
 
         If chkTXAlertTone1_2.Checked = True Then
-            RadioData.ChanStruct(C2, 2) = RadioData.ChanStruct(C2, 2) Or &H20
+            RadioData.ChanStruct(ChIndex, 2) = RadioData.ChanStruct(ChIndex, 2) Or &H20
         End If
 
         If rbAlertToneLow_2.Checked = True Then
-            RadioData.ChanStruct(C2, 2) = RadioData.ChanStruct(C2, 2) Or &H8
+            RadioData.ChanStruct(ChIndex, 2) = RadioData.ChanStruct(ChIndex, 2) Or &H8
         End If
 
         If chkShortAlertTone1_2.Checked = True Then
-            RadioData.ChanStruct(C2, 2) = RadioData.ChanStruct(C2, 2) Or &H10
+            RadioData.ChanStruct(ChIndex, 2) = RadioData.ChanStruct(ChIndex, 2) Or &H10
         End If
 
         If chkQCEncodePol1_2.Checked = True Then
-            RadioData.ChanStruct(C2, 2) = RadioData.ChanStruct(C2, 2) Or &H40
+            RadioData.ChanStruct(ChIndex, 2) = RadioData.ChanStruct(ChIndex, 2) Or &H40
         End If
 
         ' LBFAFB is also set by ComitRadioOpt from chkLBFAFB, and the later call wins.
         RadioData.UserPrefs.LBFAFB = IIf(chkLBFAFB_2.Checked = True, 1, 0)
 
 
-        RadioData.MessageRepeatData.PressNHoldRes(C2, 8) = IIf(chkPressNHoldRes_2.Checked = True, 1, 0)
+        RadioData.MessageRepeatData.PressNHoldRes(ChIndex, 8) = IIf(chkPressNHoldRes_2.Checked = True, 1, 0)
 
         ' Inverted: a checked box stores False.
         RadioData.UserPrefs.PTTProgEn = IIf(chkPTTProgEn.Checked = True, False, True)
@@ -148,29 +148,29 @@ SaveErr:
 
         If rbDTMF1_2.Checked = True Then
             If rtbDTMF_1cl_2.TextLength = 0 Then
-                RadioData.DTMFCodeTable.DTMFLen(C2, 1) = 0
+                RadioData.DTMFCodeTable.DTMFLen(ChIndex, 1) = 0
                 For a = 10 To 18
-                    RadioData.DTMFCodeTable.DTMFData(C2, a) = 0
+                    RadioData.DTMFCodeTable.DTMFData(ChIndex, a) = 0
                 Next
             Else
-                RadioData.DTMFCodeTable.DTMFLen(C2, 1) = rtbDTMF_1cl_2.TextLength
+                RadioData.DTMFCodeTable.DTMFLen(ChIndex, 1) = rtbDTMF_1cl_2.TextLength
                 For a = 1 To rtbDTMF_1cl_2.TextLength
                     ' Each code is its position in "0123456789*#ABCD" less one: '0' is 0, '*' is
                     ' 10 and 'D' is 15. A character not in that list gives -1. Input 1 digits
-                    ' start at slot 11, with the count in DTMFLen(C2, 1).
-                    RadioData.DTMFCodeTable.DTMFData(C2, a + 10) = InStr("0123456789*#ABCD", Mid(rtbDTMF_1cl_2.Text, a, 1)) - 1
+                    ' start at slot 11, with the count in DTMFLen(ChIndex, 1).
+                    RadioData.DTMFCodeTable.DTMFData(ChIndex, a + 10) = InStr("0123456789*#ABCD", Mid(rtbDTMF_1cl_2.Text, a, 1)) - 1
                 Next
             End If
         Else
             ' With DTMF not chosen, both halves of the row are cleared: slots 1 to 9 and slots 10
             ' to 18.
-            RadioData.DTMFCodeTable.DTMFLen(C2, 0) = 0
+            RadioData.DTMFCodeTable.DTMFLen(ChIndex, 0) = 0
             For a = 1 To 9
-                RadioData.DTMFCodeTable.DTMFData(C2, a) = 0
+                RadioData.DTMFCodeTable.DTMFData(ChIndex, a) = 0
             Next
-            RadioData.DTMFCodeTable.DTMFLen(C2, 1) = 0
+            RadioData.DTMFCodeTable.DTMFLen(ChIndex, 1) = 0
             For a = 10 To 18
-                RadioData.DTMFCodeTable.DTMFData(C2, a) = 0
+                RadioData.DTMFCodeTable.DTMFData(ChIndex, a) = 0
             Next
         End If 'If rbDTMF1.Checked = True
 
@@ -182,39 +182,39 @@ SaveErr:
             End If
 
             If rtbSelcall_1cl_2.TextLength = 0 Then
-                RadioData.IDCodeTable.IDCodeLen(C2, 1) = 0
+                RadioData.IDCodeTable.IDCodeLen(ChIndex, 1) = 0
                 For a = 8 To 14
-                    RadioData.IDCodeTable.IDCodeData(C2, a) = 0
+                    RadioData.IDCodeTable.IDCodeData(ChIndex, a) = 0
                 Next
             ElseIf rtbSelcall_1cl_2.TextLength >= 3 Then
-                RadioData.IDCodeTable.IDCodeLen(C2, 1) = rtbSelcall_1cl_2.TextLength
+                RadioData.IDCodeTable.IDCodeLen(ChIndex, 1) = rtbSelcall_1cl_2.TextLength
                 ' CByte throws for a non-digit first character, which goes to SaveErr.
-                RadioData.IDCodeTable.IDCodeData(C2, 8) = CByte(Mid(rtbSelcall_1cl_2.Text, 1, 1))
+                RadioData.IDCodeTable.IDCodeData(ChIndex, 8) = CByte(Mid(rtbSelcall_1cl_2.Text, 1, 1))
 
                 ' Repeats are compared against the original text, and the index skips past the
                 ' digit after each marker. "1123" stores 1, 14, 2, 3 in slots 8 to 11. "111"
                 ' stores 1, 14, 1, because the third 1 is never compared with the second.
                 For a = 2 To rtbSelcall_1cl_2.TextLength
                     If Mid(rtbSelcall_1cl_2.Text, a - 1, 1) = Mid(rtbSelcall_1cl_2.Text, a, 1) Then
-                        RadioData.IDCodeTable.IDCodeData(C2, a + 7) = 14 'RQA140 104 dot default symbol
+                        RadioData.IDCodeTable.IDCodeData(ChIndex, a + 7) = 14 'RQA140 104 dot default symbol
                         a = a + 1
                         If a > rtbSelcall_1cl_2.TextLength Then
                             Exit For
                         End If
-                        RadioData.IDCodeTable.IDCodeData(C2, a + 7) = Mid(rtbSelcall_1cl_2.Text, a, 1)
+                        RadioData.IDCodeTable.IDCodeData(ChIndex, a + 7) = Mid(rtbSelcall_1cl_2.Text, a, 1)
                     Else
-                        RadioData.IDCodeTable.IDCodeData(C2, a + 7) = Mid(rtbSelcall_1cl_2.Text, a, 1)
+                        RadioData.IDCodeTable.IDCodeData(ChIndex, a + 7) = Mid(rtbSelcall_1cl_2.Text, a, 1)
                     End If 'If Mid(rtbSelcall_1.Text, a - 1, 1) = Mid(rtbSelcall_1.Text, a, 1)          
                 Next
             End If
         Else
-            RadioData.IDCodeTable.IDCodeLen(C2, 0) = 0
+            RadioData.IDCodeTable.IDCodeLen(ChIndex, 0) = 0
             For a = 1 To 7
-                RadioData.IDCodeTable.IDCodeData(C2, a) = 0
+                RadioData.IDCodeTable.IDCodeData(ChIndex, a) = 0
             Next
-            RadioData.IDCodeTable.IDCodeLen(C2, 1) = 0
+            RadioData.IDCodeTable.IDCodeLen(ChIndex, 1) = 0
             For a = 8 To 14
-                RadioData.IDCodeTable.IDCodeData(C2, a) = 0
+                RadioData.IDCodeTable.IDCodeData(ChIndex, a) = 0
             Next
 
         End If 'If rbSelcall1.Checked = True
@@ -225,39 +225,39 @@ SaveErr:
         If rbANINone1_2.Checked = True Then
             ' "None" clears both code tables for the row. It must stay after the DTMF and Selcall
             ' blocks because it overrides what they wrote.
-            RadioData.DTMFCodeTable.DTMFLen(C2, 0) = 0
+            RadioData.DTMFCodeTable.DTMFLen(ChIndex, 0) = 0
             For a = 1 To 9
-                RadioData.DTMFCodeTable.DTMFData(C2, a) = 0
+                RadioData.DTMFCodeTable.DTMFData(ChIndex, a) = 0
             Next
-            RadioData.DTMFCodeTable.DTMFLen(C2, 1) = 0
+            RadioData.DTMFCodeTable.DTMFLen(ChIndex, 1) = 0
             For a = 10 To 18
-                RadioData.DTMFCodeTable.DTMFData(C2, a) = 0
+                RadioData.DTMFCodeTable.DTMFData(ChIndex, a) = 0
             Next
-            RadioData.IDCodeTable.IDCodeLen(C2, 0) = 0
+            RadioData.IDCodeTable.IDCodeLen(ChIndex, 0) = 0
             For a = 1 To 7
-                RadioData.IDCodeTable.IDCodeData(C2, a) = 0
+                RadioData.IDCodeTable.IDCodeData(ChIndex, a) = 0
             Next
-            RadioData.IDCodeTable.IDCodeLen(C2, 1) = 0
+            RadioData.IDCodeTable.IDCodeLen(ChIndex, 1) = 0
             For a = 8 To 14
-                RadioData.IDCodeTable.IDCodeData(C2, a) = 0
+                RadioData.IDCodeTable.IDCodeData(ChIndex, a) = 0
             Next
         End If
 
-        RadioData.MessageRepeatData.RepeatMsg(C2, 0) = cmbRepeatMsgCL1_2.SelectedIndex
+        RadioData.MessageRepeatData.RepeatMsg(ChIndex, 0) = cmbRepeatMsgCL1_2.SelectedIndex
         ' Stored one above the list index.
-        RadioData.MessageRepeatData.TimeBetweenMsg(C2, 0) = cmbTimeBetweenMsgCL1_2.SelectedIndex + 1
-        RadioData.MessageRepeatData.RepeatPhrase(C2, 0) = cmbRepeatPhraseCL1_2.SelectedIndex
-        RadioData.MessageRepeatData.RepeatPhrase(C2, 1) = cmbRepeatPhraseOP1_2.SelectedIndex
-        RadioData.MessageRepeatData.EscMsgOn(C2) = cmbEscMsgOn.SelectedIndex
-        If RadioData.MessageRepeatData.EscMsgOn(C2) > 1 Then
+        RadioData.MessageRepeatData.TimeBetweenMsg(ChIndex, 0) = cmbTimeBetweenMsgCL1_2.SelectedIndex + 1
+        RadioData.MessageRepeatData.RepeatPhrase(ChIndex, 0) = cmbRepeatPhraseCL1_2.SelectedIndex
+        RadioData.MessageRepeatData.RepeatPhrase(ChIndex, 1) = cmbRepeatPhraseOP1_2.SelectedIndex
+        RadioData.MessageRepeatData.EscMsgOn(ChIndex) = cmbEscMsgOn.SelectedIndex
+        If RadioData.MessageRepeatData.EscMsgOn(ChIndex) > 1 Then
             ' The RepeatMsg index plus one is the number of transmissions. With index 2 (3
             ' transmissions), an escalation setting of 4 is refused. The repeat values are already
             ' stored when this returns False.
-            If RadioData.MessageRepeatData.RepeatMsg(C2, 0) + 1 < RadioData.MessageRepeatData.EscMsgOn(C2) Then
+            If RadioData.MessageRepeatData.RepeatMsg(ChIndex, 0) + 1 < RadioData.MessageRepeatData.EscMsgOn(ChIndex) Then
                 MsgBox("The Esclate message cannot be greater than the Number of message transmissions.", MsgBoxStyle.OkCancel, "Form System Error")
                 Return False
-            End If 'If RadioData.MessageRepeatData.RepeatMsg(C2) + 1 < RadioData.MessageRepeatData.EscMsgOn(C2) Then
-        End If 'If RadioData.MessageRepeatData.EscMsgOn(C2) > 1 Then
+            End If 'If RadioData.MessageRepeatData.RepeatMsg(ChIndex) + 1 < RadioData.MessageRepeatData.EscMsgOn(ChIndex) Then
+        End If 'If RadioData.MessageRepeatData.EscMsgOn(ChIndex) > 1 Then
         '------------------------------------------------------
         '---------------- End Input 1 -------------------------
         '------------------------------------------------------
@@ -277,38 +277,38 @@ SaveErr:
             End If 'If chkEscalateEn.Checked = true Then
 
             ChanIndex = 2 ' Number of Channels in System   
-            C2 = ChanIndex - 1
+            ChIndex = ChanIndex - 1
 
             ' With nothing selected (-1), bytes 0 and 1 of row 1 keep their previous contents.
             If cmbTxFrqTable1_3.SelectedIndex >= 0 Then
                 If cmbTxFrqTable1_3.SelectedIndex <> 0 Then
-                    RadioData.ChanStruct(C2, 0) = 0
-                    RadioData.ChanStruct(C2, 1) = cmbTxFrqTable1_3.SelectedIndex
+                    RadioData.ChanStruct(ChIndex, 0) = 0
+                    RadioData.ChanStruct(ChIndex, 1) = cmbTxFrqTable1_3.SelectedIndex
                 Else
                     If chkWidebandINPUT_3.Checked = True Then
-                        RadioData.ChanStruct(C2, 0) = (Fix(strToFreq(rtbTxFreq1_3.Text) / 256) And &HFF) + &H80
-                        RadioData.ChanStruct(C2, 1) = strToFreq(rtbTxFreq1_3.Text) And &HFF
+                        RadioData.ChanStruct(ChIndex, 0) = (Fix(strToFreq(rtbTxFreq1_3.Text) / 256) And &HFF) + &H80
+                        RadioData.ChanStruct(ChIndex, 1) = strToFreq(rtbTxFreq1_3.Text) And &HFF
                     Else
-                        RadioData.ChanStruct(C2, 0) = (Fix(strToFreq(rtbTxFreq1_3.Text) / 256) And &HFF)
-                        RadioData.ChanStruct(C2, 1) = strToFreq(rtbTxFreq1_3.Text) And &HFF
+                        RadioData.ChanStruct(ChIndex, 0) = (Fix(strToFreq(rtbTxFreq1_3.Text) / 256) And &HFF)
+                        RadioData.ChanStruct(ChIndex, 1) = strToFreq(rtbTxFreq1_3.Text) And &HFF
                     End If
                 End If
             End If 'If cmbTxFrqTable1_3.SelectedIndex >= 0 Then
 
-            RadioData.ChanStruct(C2, 2) = 0
+            RadioData.ChanStruct(ChIndex, 2) = 0
             TxScc = cmbTxScc1_3.SelectedIndex
 
             ' With nothing selected, byte 3 keeps its old value while byte 2 has just been
             ' cleared.
             If TxScc >= 0 Then
                 If TxScc > 51 Then
-                    H2EWORD = Convert.ToInt32(Trim(Microsoft.VisualBasic.Right(cmbTxScc1_3.SelectedItem, 3)), 8)
-                    TxScc = 32768 + CLng(H2EWORD)
-                    RadioData.ChanStruct(C2, 2) = (Fix(TxScc / 256) And &HFF)
-                    RadioData.ChanStruct(C2, 3) = TxScc And &HFF
+                    DqcCode = Convert.ToInt32(Trim(Microsoft.VisualBasic.Right(cmbTxScc1_3.SelectedItem, 3)), 8)
+                    TxScc = 32768 + CLng(DqcCode)
+                    RadioData.ChanStruct(ChIndex, 2) = (Fix(TxScc / 256) And &HFF)
+                    RadioData.ChanStruct(ChIndex, 3) = TxScc And &HFF
                 Else
-                    RadioData.ChanStruct(C2, 2) = 0
-                    RadioData.ChanStruct(C2, 3) = BinToBcd(TxScc)
+                    RadioData.ChanStruct(ChIndex, 2) = 0
+                    RadioData.ChanStruct(ChIndex, 3) = BinToBcd(TxScc)
                 End If 'If TxScc > 51 Then
             End If 'If TxScc >=  0 Then
 
@@ -316,9 +316,9 @@ SaveErr:
             ' Index 0 stays 0 and the other indices are stored one higher, so a stored value of 1
             ' never occurs.
             If cmbTimeBetweenMsgESC.SelectedIndex = 0 Then
-                RadioData.MessageRepeatData.TimeBetweenMsg(C2, 0) = cmbTimeBetweenMsgESC.SelectedIndex
+                RadioData.MessageRepeatData.TimeBetweenMsg(ChIndex, 0) = cmbTimeBetweenMsgESC.SelectedIndex
             Else
-                RadioData.MessageRepeatData.TimeBetweenMsg(C2, 0) = cmbTimeBetweenMsgESC.SelectedIndex + 1
+                RadioData.MessageRepeatData.TimeBetweenMsg(ChIndex, 0) = cmbTimeBetweenMsgESC.SelectedIndex + 1
             End If
 
 
@@ -326,26 +326,26 @@ SaveErr:
 
             If rbDTMF_ESC.Checked = True Then
                 If rtbDTMF_ESC.TextLength = 0 Then
-                    RadioData.DTMFCodeTable.DTMFLen(C2, 0) = 0
+                    RadioData.DTMFCodeTable.DTMFLen(ChIndex, 0) = 0
                     For x = 1 To 9
-                        RadioData.DTMFCodeTable.DTMFData(C2, x) = 0
+                        RadioData.DTMFCodeTable.DTMFData(ChIndex, x) = 0
                     Next
                 Else
-                    ' Escalate digits use slots 1 onward, with the count in DTMFLen(C2, 0), coded
+                    ' Escalate digits use slots 1 onward, with the count in DTMFLen(ChIndex, 0), coded
                     ' as for input 1.
-                    RadioData.DTMFCodeTable.DTMFLen(C2, 0) = rtbDTMF_ESC.TextLength
+                    RadioData.DTMFCodeTable.DTMFLen(ChIndex, 0) = rtbDTMF_ESC.TextLength
                     For x = 1 To rtbDTMF_ESC.TextLength
-                        RadioData.DTMFCodeTable.DTMFData(C2, x) = InStr("0123456789*#ABCD", Mid(rtbDTMF_ESC.Text, x, 1)) - 1
+                        RadioData.DTMFCodeTable.DTMFData(ChIndex, x) = InStr("0123456789*#ABCD", Mid(rtbDTMF_ESC.Text, x, 1)) - 1
                     Next '  For x = 1 To rtbDTMF_ESC.TextLength
                 End If '   If rtbDTMF_ESC.TextLength = 0 Then
             Else
-                RadioData.DTMFCodeTable.DTMFLen(C2, 0) = 0
+                RadioData.DTMFCodeTable.DTMFLen(ChIndex, 0) = 0
                 For x = 1 To 9
-                    RadioData.DTMFCodeTable.DTMFData(C2, x) = 0 'B0
+                    RadioData.DTMFCodeTable.DTMFData(ChIndex, x) = 0 'B0
                 Next
-                RadioData.DTMFCodeTable.DTMFLen(C2, 1) = 0
+                RadioData.DTMFCodeTable.DTMFLen(ChIndex, 1) = 0
                 For x = 10 To 18
-                    RadioData.DTMFCodeTable.DTMFData(C2, x) = 0
+                    RadioData.DTMFCodeTable.DTMFData(ChIndex, x) = 0
                 Next
             End If 'If rbDTMF_ESC.Checked = True
 
@@ -356,39 +356,39 @@ SaveErr:
                 End If
 
                 If rtbSelcall_ESC.TextLength = 0 Then
-                    RadioData.IDCodeTable.IDCodeLen(C2, 0) = 0
+                    RadioData.IDCodeTable.IDCodeLen(ChIndex, 0) = 0
                     For x = 1 To 7
-                        RadioData.IDCodeTable.IDCodeData(C2, x) = 0
+                        RadioData.IDCodeTable.IDCodeData(ChIndex, x) = 0
                     Next
                 ElseIf rtbSelcall_ESC.TextLength >= 3 Then
-                    ' Escalate ID codes use slots 1 to 7, with the count in IDCodeLen(C2, 0), and
+                    ' Escalate ID codes use slots 1 to 7, with the count in IDCodeLen(ChIndex, 0), and
                     ' follow the same repeat-marker rule as input 1.
-                    RadioData.IDCodeTable.IDCodeLen(C2, 0) = rtbSelcall_ESC.TextLength
-                    RadioData.IDCodeTable.IDCodeData(C2, 1) = CByte(Mid(rtbSelcall_ESC.Text, 1, 1))
+                    RadioData.IDCodeTable.IDCodeLen(ChIndex, 0) = rtbSelcall_ESC.TextLength
+                    RadioData.IDCodeTable.IDCodeData(ChIndex, 1) = CByte(Mid(rtbSelcall_ESC.Text, 1, 1))
 
                     For x = 2 To rtbSelcall_ESC.TextLength
                         If Mid(rtbSelcall_ESC.Text, x - 1, 1) = Mid(rtbSelcall_ESC.Text, x, 1) Then
 
-                            RadioData.IDCodeTable.IDCodeData(C2, x) = 14 'RQA140 104 dot default symbol
+                            RadioData.IDCodeTable.IDCodeData(ChIndex, x) = 14 'RQA140 104 dot default symbol
 
                             x = x + 1
                             If x > rtbSelcall_ESC.TextLength Then
                                 Exit For
                             End If
-                            RadioData.IDCodeTable.IDCodeData(C2, x) = Mid(rtbSelcall_ESC.Text, x, 1) '2B
+                            RadioData.IDCodeTable.IDCodeData(ChIndex, x) = Mid(rtbSelcall_ESC.Text, x, 1) '2B
                         Else
-                            RadioData.IDCodeTable.IDCodeData(C2, x) = Mid(rtbSelcall_ESC.Text, x, 1) '2B
+                            RadioData.IDCodeTable.IDCodeData(ChIndex, x) = Mid(rtbSelcall_ESC.Text, x, 1) '2B
                         End If 'If Mid(rtbSelcall_ESC.Text, x - 1, 1) = Mid(rtbSelcall_ESC.Text, x, 1)          
                     Next
                 End If
             Else
-                RadioData.IDCodeTable.IDCodeLen(C2, 0) = 0
+                RadioData.IDCodeTable.IDCodeLen(ChIndex, 0) = 0
                 For x = 1 To 7
-                    RadioData.IDCodeTable.IDCodeData(C2, x) = 0
+                    RadioData.IDCodeTable.IDCodeData(ChIndex, x) = 0
                 Next
-                RadioData.IDCodeTable.IDCodeLen(C2, 1) = 0
+                RadioData.IDCodeTable.IDCodeLen(ChIndex, 1) = 0
                 For x = 8 To 14
-                    RadioData.IDCodeTable.IDCodeData(C2, x) = 0
+                    RadioData.IDCodeTable.IDCodeData(ChIndex, x) = 0
                 Next
 
             End If 'If rbSelcall_ESC.Checked = True
@@ -396,21 +396,21 @@ SaveErr:
             ' Same clearing as for input 1, and it must likewise follow the DTMF and Selcall
             ' blocks.
             If rbANINoneESC.Checked = True Then
-                RadioData.DTMFCodeTable.DTMFLen(C2, 0) = 0
+                RadioData.DTMFCodeTable.DTMFLen(ChIndex, 0) = 0
                 For x = 1 To 9
-                    RadioData.DTMFCodeTable.DTMFData(C2, x) = 0
+                    RadioData.DTMFCodeTable.DTMFData(ChIndex, x) = 0
                 Next
-                RadioData.DTMFCodeTable.DTMFLen(C2, 1) = 0
+                RadioData.DTMFCodeTable.DTMFLen(ChIndex, 1) = 0
                 For x = 10 To 18
-                    RadioData.DTMFCodeTable.DTMFData(C2, x) = 0
+                    RadioData.DTMFCodeTable.DTMFData(ChIndex, x) = 0
                 Next
-                RadioData.IDCodeTable.IDCodeLen(C2, 0) = 0
+                RadioData.IDCodeTable.IDCodeLen(ChIndex, 0) = 0
                 For x = 1 To 7
-                    RadioData.IDCodeTable.IDCodeData(C2, x) = 0
+                    RadioData.IDCodeTable.IDCodeData(ChIndex, x) = 0
                 Next
-                RadioData.IDCodeTable.IDCodeLen(C2, 1) = 0
+                RadioData.IDCodeTable.IDCodeLen(ChIndex, 1) = 0
                 For x = 8 To 14
-                    RadioData.IDCodeTable.IDCodeData(C2, x) = 0
+                    RadioData.IDCodeTable.IDCodeData(ChIndex, x) = 0
                 Next
             End If ' If rbANINoneESC.Checked = True
         End If 'If EscalatePlus = True
@@ -433,14 +433,14 @@ SaveErr:
     ''' set, the 2nd escalate channel from row 1. RadioData itself is not changed.
     ''' </summary>
     Sub Load_Expanded_Data()
-        Dim C2, Index As Integer
+        Dim ChIndex, Index As Integer
 
         ' Set while the combos change, so the frequency combo handlers leave the frequency text and
         ' the wideband box as they are loaded here.
         Loading = True
 
-        C2 = 0
-        Index = FreqTableIndex(cmbTxFrqTable1_2, C2)
+        ChIndex = 0
+        Index = FreqTableIndex(cmbTxFrqTable1_2, ChIndex)
         cmbTxFrqTable1_2.SelectedIndex = Index
         If Index <> 0 Then
             ' A table entry: the text and the wideband box as the combo's own handler sets them.
@@ -449,15 +449,15 @@ SaveErr:
             chkWidebandINPUT_2.Enabled = False
         Else
             ' The frequency word is bytes 0 and 1 without the wideband bit &H80 of byte 0.
-            rtbTxFreq1_2.Text = freqToStr((RadioData.ChanStruct(C2, 0) And &H7F) * 256 + RadioData.ChanStruct(C2, 1))
-            chkWidebandINPUT_2.Checked = (RadioData.ChanStruct(C2, 0) And &H80) <> 0
+            rtbTxFreq1_2.Text = freqToStr((RadioData.ChanStruct(ChIndex, 0) And &H7F) * 256 + RadioData.ChanStruct(ChIndex, 1))
+            chkWidebandINPUT_2.Checked = (RadioData.ChanStruct(ChIndex, 0) And &H80) <> 0
         End If
         rtbTxFreq1_2.SelectionAlignment = HorizontalAlignment.Center
 
-        cmbTxScc1_2.SelectedIndex = SccIndex(cmbTxScc1_2, C2)
-        chkQCEncodePol1_2.Checked = (RadioData.ChanStruct(C2, 2) And &H40) <> 0
-        chkTXAlertTone1_2.Checked = (RadioData.ChanStruct(C2, 2) And &H20) <> 0
-        If (RadioData.ChanStruct(C2, 2) And &H8) <> 0 Then
+        cmbTxScc1_2.SelectedIndex = SccIndex(cmbTxScc1_2, ChIndex)
+        chkQCEncodePol1_2.Checked = (RadioData.ChanStruct(ChIndex, 2) And &H40) <> 0
+        chkTXAlertTone1_2.Checked = (RadioData.ChanStruct(ChIndex, 2) And &H20) <> 0
+        If (RadioData.ChanStruct(ChIndex, 2) And &H8) <> 0 Then
             rbAlertToneLow_2.Checked = True
         Else
             rbAlertToneHigh_2.Checked = True
@@ -466,10 +466,10 @@ SaveErr:
         ' The handler can clear the short alert tone, so that box is loaded after it.
         chkTXAlertTone1_2_Click(chkTXAlertTone1_2, EventArgs.Empty)
         ' On this model bit &H10 is the short alert tone.
-        chkShortAlertTone1_2.Checked = (RadioData.ChanStruct(C2, 2) And &H10) <> 0
+        chkShortAlertTone1_2.Checked = (RadioData.ChanStruct(ChIndex, 2) And &H10) <> 0
 
         chkLBFAFB_2.Checked = RadioData.UserPrefs.LBFAFB <> 0
-        chkPressNHoldRes_2.Checked = RadioData.MessageRepeatData.PressNHoldRes(C2, 8) <> 0
+        chkPressNHoldRes_2.Checked = RadioData.MessageRepeatData.PressNHoldRes(ChIndex, 8) <> 0
         ' PTTProgEn holds bit &H2 of byte 134, which ComitExpandData sets for an unchecked box.
         chkPTTProgEn.Checked = RadioData.UserPrefs.PTTProgEn = 0
         ' This screen always counts the delay in quarter seconds.
@@ -477,17 +477,17 @@ SaveErr:
         rtbMsgDlyTX_2.SelectionAlignment = HorizontalAlignment.Center
 
         ' Input 1 has only its closed (assist) code: DTMF from slot 11, Selcall from slot 8.
-        rtbDTMF_1cl_2.Text = DTMFCodeText(C2, 11, RadioData.DTMFCodeTable.DTMFLen(C2, 1))
+        rtbDTMF_1cl_2.Text = DTMFCodeText(ChIndex, 11, RadioData.DTMFCodeTable.DTMFLen(ChIndex, 1))
         rtbDTMF_1cl_2.SelectionAlignment = HorizontalAlignment.Center
-        rtbSelcall_1cl_2.Text = SelcallCodeText(C2, 8, RadioData.IDCodeTable.IDCodeLen(C2, 1))
+        rtbSelcall_1cl_2.Text = SelcallCodeText(ChIndex, 8, RadioData.IDCodeTable.IDCodeLen(ChIndex, 1))
         rtbSelcall_1cl_2.SelectionAlignment = HorizontalAlignment.Center
         ' The DTMF and Selcall option handlers also move the focus, so the panels are switched here
         ' the way they switch them.
-        If RadioData.DTMFCodeTable.DTMFLen(C2, 1) > 0 Then
+        If RadioData.DTMFCodeTable.DTMFLen(ChIndex, 1) > 0 Then
             rbDTMF1_2.Checked = True
             pnlANINone1_2.Visible = False : pnllSelcall_1cl_2.Visible = False
             pnlDTMF_1cl_2.Visible = True
-        ElseIf RadioData.IDCodeTable.IDCodeLen(C2, 1) > 0 Then
+        ElseIf RadioData.IDCodeTable.IDCodeLen(ChIndex, 1) > 0 Then
             rbSelcall1_2.Checked = True
             pnlANINone1_2.Visible = False : pnllSelcall_1cl_2.Visible = True
             pnlDTMF_1cl_2.Visible = False
@@ -496,51 +496,51 @@ SaveErr:
             rbANINone1_2_Click(rbANINone1_2, EventArgs.Empty)
         End If
 
-        cmbRepeatMsgCL1_2.SelectedIndex = RadioData.MessageRepeatData.RepeatMsg(C2, 0)
+        cmbRepeatMsgCL1_2.SelectedIndex = RadioData.MessageRepeatData.RepeatMsg(ChIndex, 0)
         ' Stored one above the list index, so a stored 0 selects nothing (-1) and is stored back as 0.
-        cmbTimeBetweenMsgCL1_2.SelectedIndex = RadioData.MessageRepeatData.TimeBetweenMsg(C2, 0) - 1
-        cmbRepeatPhraseCL1_2.SelectedIndex = RadioData.MessageRepeatData.RepeatPhrase(C2, 0)
-        cmbRepeatPhraseOP1_2.SelectedIndex = RadioData.MessageRepeatData.RepeatPhrase(C2, 1)
+        cmbTimeBetweenMsgCL1_2.SelectedIndex = RadioData.MessageRepeatData.TimeBetweenMsg(ChIndex, 0) - 1
+        cmbRepeatPhraseCL1_2.SelectedIndex = RadioData.MessageRepeatData.RepeatPhrase(ChIndex, 0)
+        cmbRepeatPhraseOP1_2.SelectedIndex = RadioData.MessageRepeatData.RepeatPhrase(ChIndex, 1)
         ' cmbEscMsgOn_SelectedIndexChanged unchecks chkEscalateEn for index 0, so that box is loaded
         ' after the combo.
-        cmbEscMsgOn.SelectedIndex = RadioData.MessageRepeatData.EscMsgOn(C2)
+        cmbEscMsgOn.SelectedIndex = RadioData.MessageRepeatData.EscMsgOn(ChIndex)
 
         If EscalatePlus = True Then
             chkEscalateEn.Checked = RadioData.UserPrefs.EnEscalateChan <> 0
 
-            C2 = 1
-            Index = FreqTableIndex(cmbTxFrqTable1_3, C2)
+            ChIndex = 1
+            Index = FreqTableIndex(cmbTxFrqTable1_3, ChIndex)
             cmbTxFrqTable1_3.SelectedIndex = Index
             If Index <> 0 Then
                 rtbTxFreq1_3.Text = FormatFreq(RadioData.FreqTable(Index - 1))
                 chkWidebandINPUT_3.Checked = IIf(RadioData.BWTable(Index - 1) = 0, True, False)
                 chkWidebandINPUT_3.Enabled = False
             Else
-                rtbTxFreq1_3.Text = freqToStr((RadioData.ChanStruct(C2, 0) And &H7F) * 256 + RadioData.ChanStruct(C2, 1))
-                chkWidebandINPUT_3.Checked = (RadioData.ChanStruct(C2, 0) And &H80) <> 0
+                rtbTxFreq1_3.Text = freqToStr((RadioData.ChanStruct(ChIndex, 0) And &H7F) * 256 + RadioData.ChanStruct(ChIndex, 1))
+                chkWidebandINPUT_3.Checked = (RadioData.ChanStruct(ChIndex, 0) And &H80) <> 0
             End If
             rtbTxFreq1_3.SelectionAlignment = HorizontalAlignment.Center
 
-            cmbTxScc1_3.SelectedIndex = SccIndex(cmbTxScc1_3, C2)
-            chkQCEncodePol1_3.Checked = (RadioData.ChanStruct(C2, 2) And &H40) <> 0
+            cmbTxScc1_3.SelectedIndex = SccIndex(cmbTxScc1_3, ChIndex)
+            chkQCEncodePol1_3.Checked = (RadioData.ChanStruct(ChIndex, 2) And &H40) <> 0
 
             ' Stored one above the list index, except 0.
-            If RadioData.MessageRepeatData.TimeBetweenMsg(C2, 0) = 0 Then
+            If RadioData.MessageRepeatData.TimeBetweenMsg(ChIndex, 0) = 0 Then
                 cmbTimeBetweenMsgESC.SelectedIndex = 0
             Else
-                cmbTimeBetweenMsgESC.SelectedIndex = RadioData.MessageRepeatData.TimeBetweenMsg(C2, 0) - 1
+                cmbTimeBetweenMsgESC.SelectedIndex = RadioData.MessageRepeatData.TimeBetweenMsg(ChIndex, 0) - 1
             End If
 
             ' The escalate channel has one code each, from slot 1.
-            rtbDTMF_ESC.Text = DTMFCodeText(C2, 1, RadioData.DTMFCodeTable.DTMFLen(C2, 0))
+            rtbDTMF_ESC.Text = DTMFCodeText(ChIndex, 1, RadioData.DTMFCodeTable.DTMFLen(ChIndex, 0))
             rtbDTMF_ESC.SelectionAlignment = HorizontalAlignment.Center
-            rtbSelcall_ESC.Text = SelcallCodeText(C2, 1, RadioData.IDCodeTable.IDCodeLen(C2, 0))
+            rtbSelcall_ESC.Text = SelcallCodeText(ChIndex, 1, RadioData.IDCodeTable.IDCodeLen(ChIndex, 0))
             rtbSelcall_ESC.SelectionAlignment = HorizontalAlignment.Center
-            If RadioData.DTMFCodeTable.DTMFLen(C2, 0) > 0 Then
+            If RadioData.DTMFCodeTable.DTMFLen(ChIndex, 0) > 0 Then
                 rbDTMF_ESC.Checked = True
                 pnlANINoneESC.Visible = False : pnllSelcall_ESC.Visible = False
                 pnlDTMF_ESC.Visible = True
-            ElseIf RadioData.IDCodeTable.IDCodeLen(C2, 0) > 0 Then
+            ElseIf RadioData.IDCodeTable.IDCodeLen(ChIndex, 0) > 0 Then
                 rbSelcall_ESC.Checked = True
                 pnlANINoneESC.Visible = False : pnllSelcall_ESC.Visible = True
                 pnlDTMF_ESC.Visible = False

@@ -275,7 +275,7 @@ Partial Public Class frmMain
         RecMsg.Show()
     End Sub
 
-    Private Sub DTMFSelcallMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SelcallMenuItem.Click
+    Private Sub SelcallMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SelcallMenuItem.Click
         Me.Refresh()
         ' ChanIndex 7 marks the Selcall screen, which is outside the 1 to 4 range the play and
         ' record handlers map.

@@ -783,7 +783,7 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub ToolStripMenuItem6_Click(sender As System.Object, e As System.EventArgs) Handles ViewAboutToolStripMenuItem.Click
+    Private Sub ViewAboutToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ViewAboutToolStripMenuItem.Click
 
         AboutBox1.ShowDialog()
 

@@ -8,7 +8,7 @@ Partial Public Class frmMain
         ' Any runtime error jumps to Errorhandler, which shows a message box and returns False.
         ' This includes a negative count passed to Space when a label is 37 characters or longer.
         On Error GoTo Errorhandler
-        Dim FILE_NAME9 As String, RecordCount As String
+        Dim FILE_NAME9 As String, RecordLine As String
 
         Dim FileNum As Integer
         ' FreeFile returns a file number not already in use by this program.
@@ -20,7 +20,7 @@ Partial Public Class frmMain
         FileOpen(FileNum, AppPath & "\print.txt", OpenMode.Output)
 
 
-        RecordCount = Space(62 - lblModel.Text.Length)
+        RecordLine = Space(62 - lblModel.Text.Length)
         'Note This order must match what MFM does
         Print_Header(FileNum)
         ' Label, colon and padding fill exactly 36 characters, so every value starts in column 37.
@@ -37,67 +37,67 @@ Partial Public Class frmMain
         ' band.
         If cmbTxFrqTable1_2.Text = "None" Then
             If CAN Or BC Then
-                RecordCount = UCase("Frequency MHz:") & Space(36 - Len("Frequency MHz:")) & rtbTxFreq1_2.Text & IIf(chkWidebandINPUT_2.Checked = True, " WIDEBAND", " NARROW BAND")
+                RecordLine = UCase("Frequency MHz:") & Space(36 - Len("Frequency MHz:")) & rtbTxFreq1_2.Text & IIf(chkWidebandINPUT_2.Checked = True, " WIDEBAND", " NARROW BAND")
             Else
-                RecordCount = UCase("Frequency MHz:") & Space(36 - Len("Frequency MHz:")) & rtbTxFreq1_2.Text & " NARROW BAND"
+                RecordLine = UCase("Frequency MHz:") & Space(36 - Len("Frequency MHz:")) & rtbTxFreq1_2.Text & " NARROW BAND"
             End If
         Else
-            RecordCount = UCase("Frequency:") & Space(36 - Len("Frequency:")) & cmbTxFrqTable1_2.Text
+            RecordLine = UCase("Frequency:") & Space(36 - Len("Frequency:")) & cmbTxFrqTable1_2.Text
         End If
-        PrintLine(FileNum, RecordCount)
+        PrintLine(FileNum, RecordLine)
 
-        RecordCount = "QC/DQC:" & Space(36 - Len("QC/DQC:")) & cmbTxScc1_2.Text
-        PrintLine(FileNum, RecordCount)
+        RecordLine = "QC/DQC:" & Space(36 - Len("QC/DQC:")) & cmbTxScc1_2.Text
+        PrintLine(FileNum, RecordLine)
 
-        RecordCount = "DQC INVERT:" & Space(36 - Len("DQC INVERT:")) & IIf(chkQCEncodePol1_2.Checked, "Yes", "No")
-        PrintLine(FileNum, RecordCount)
+        RecordLine = "DQC INVERT:" & Space(36 - Len("DQC INVERT:")) & IIf(chkQCEncodePol1_2.Checked, "Yes", "No")
+        PrintLine(FileNum, RecordLine)
 
         ' Only None and DTMF are tested. Any other state, including neither button checked, prints
         ' the selcall ID.
         If rbANINone1_2.Checked Then
-            RecordCount = UCase("ANI:") & Space(36 - Len("ANI:")) & "None"
+            RecordLine = UCase("ANI:") & Space(36 - Len("ANI:")) & "None"
         ElseIf rbDTMF1_2.Checked Then
-            RecordCount = UCase("ANI DTMF:") & Space(36 - Len("ANI DTMF:")) & rtbDTMF_1cl_2.Text
+            RecordLine = UCase("ANI DTMF:") & Space(36 - Len("ANI DTMF:")) & rtbDTMF_1cl_2.Text
         Else
-            RecordCount = UCase("ANI SELCALL:") & Space(36 - Len("ANI SELCALL:")) & rtbSelcall_1cl_2.Text
+            RecordLine = UCase("ANI SELCALL:") & Space(36 - Len("ANI SELCALL:")) & rtbSelcall_1cl_2.Text
         End If
-        PrintLine(FileNum, RecordCount)
+        PrintLine(FileNum, RecordLine)
 
         'TX Alert tone
         If chkTXAlertTone1_2.Checked Then
             If rbAlertToneHigh_2.Checked Then
-                RecordCount = UCase("TX Alert Tone:") & Space(36 - Len("TX Alert Tone:")) & "High"
+                RecordLine = UCase("TX Alert Tone:") & Space(36 - Len("TX Alert Tone:")) & "High"
             Else
-                RecordCount = UCase("TX Alert Tone:") & Space(36 - Len("TX Alert Tone:")) & "Low"
+                RecordLine = UCase("TX Alert Tone:") & Space(36 - Len("TX Alert Tone:")) & "Low"
             End If
         Else
-            RecordCount = UCase("TX Alert Tone:") & Space(36 - Len("TX Alert Tone:")) & "None"
+            RecordLine = UCase("TX Alert Tone:") & Space(36 - Len("TX Alert Tone:")) & "None"
         End If
-        PrintLine(FileNum, RecordCount)
+        PrintLine(FileNum, RecordLine)
 
         'Press and hold on reset button
-        RecordCount = UCase("Press and Hold Reset:") & Space(36 - Len("Press and Hold Reset:")) & IIf(chkPressNHoldRes_2.Checked, "Yes", "No")
-        PrintLine(FileNum, RecordCount)
+        RecordLine = UCase("Press and Hold Reset:") & Space(36 - Len("Press and Hold Reset:")) & IIf(chkPressNHoldRes_2.Checked, "Yes", "No")
+        PrintLine(FileNum, RecordLine)
 
 
         ' These labels have no colon. The padding still puts the value in column 37.
-        RecordCount = UCase("Number of Assist transmissions") & Space(36 - Len("Number of Assist transmissions")) & cmbRepeatMsgCL1_2.Text & " Times"
-        PrintLine(FileNum, RecordCount)
+        RecordLine = UCase("Number of Assist transmissions") & Space(36 - Len("Number of Assist transmissions")) & cmbRepeatMsgCL1_2.Text & " Times"
+        PrintLine(FileNum, RecordLine)
 
-        RecordCount = UCase("Assist Time between transmissions") & Space(36 - Len("Assist Time between transmissions")) & cmbTimeBetweenMsgCL1_2.Text
-        PrintLine(FileNum, RecordCount)
+        RecordLine = UCase("Assist Time between transmissions") & Space(36 - Len("Assist Time between transmissions")) & cmbTimeBetweenMsgCL1_2.Text
+        PrintLine(FileNum, RecordLine)
 
-        RecordCount = UCase("Play Message On Each Assist Message") & Space(36 - Len("Play Message On Each Assist Message")) & cmbRepeatPhraseCL1_2.Text & " Times"
-        PrintLine(FileNum, RecordCount)
+        RecordLine = UCase("Play Message On Each Assist Message") & Space(36 - Len("Play Message On Each Assist Message")) & cmbRepeatPhraseCL1_2.Text & " Times"
+        PrintLine(FileNum, RecordLine)
 
-        RecordCount = UCase("Play Message On Each Reset Message") & Space(36 - Len("Play Message On Each Reset Message")) & cmbRepeatPhraseOP1_2.Text & " Times"
-        PrintLine(FileNum, RecordCount)
+        RecordLine = UCase("Play Message On Each Reset Message") & Space(36 - Len("Play Message On Each Reset Message")) & cmbRepeatPhraseOP1_2.Text & " Times"
+        PrintLine(FileNum, RecordLine)
 
-        RecordCount = UCase("Field Programming Enable") & Space(36 - Len("Field Programming Enable")) & IIf(chkPTTProgEn.Checked, "Yes", "No")
-        PrintLine(FileNum, RecordCount)
+        RecordLine = UCase("Field Programming Enable") & Space(36 - Len("Field Programming Enable")) & IIf(chkPTTProgEn.Checked, "Yes", "No")
+        PrintLine(FileNum, RecordLine)
 
-        RecordCount = UCase("Escalate message") & Space(36 - Len("Escalate message")) & cmbEscMsgOn.Text
-        PrintLine(FileNum, RecordCount)
+        RecordLine = UCase("Escalate message") & Space(36 - Len("Escalate message")) & cmbEscMsgOn.Text
+        PrintLine(FileNum, RecordLine)
 
         ' Writing a line break through PrintLine produces blank lines between sections.
         PrintLine(FileNum, vbCrLf)
@@ -110,35 +110,35 @@ Partial Public Class frmMain
 
             If cmbTxFrqTable1_3.Text = "None" Then
                 If CAN Or BC Then
-                    RecordCount = UCase("Frequency MHz:") & Space(36 - Len("Frequency MHz:")) & rtbTxFreq1_3.Text & IIf(chkWidebandINPUT_3.Checked = True, " WIDEBAND", " NARROW BAND")
+                    RecordLine = UCase("Frequency MHz:") & Space(36 - Len("Frequency MHz:")) & rtbTxFreq1_3.Text & IIf(chkWidebandINPUT_3.Checked = True, " WIDEBAND", " NARROW BAND")
                 Else
-                    RecordCount = UCase("Frequency MHz:") & Space(36 - Len("Frequency MHz:")) & rtbTxFreq1_3.Text & " NARROW BAND"
+                    RecordLine = UCase("Frequency MHz:") & Space(36 - Len("Frequency MHz:")) & rtbTxFreq1_3.Text & " NARROW BAND"
                 End If
             Else
-                RecordCount = UCase("Frequency:") & Space(36 - Len("Frequency:")) & cmbTxFrqTable1_3.Text
+                RecordLine = UCase("Frequency:") & Space(36 - Len("Frequency:")) & cmbTxFrqTable1_3.Text
             End If
-            PrintLine(FileNum, RecordCount)
+            PrintLine(FileNum, RecordLine)
 
-            RecordCount = "QC/DQC:" & Space(36 - Len("QC/DQC:")) & cmbTxScc1_3.Text
-            PrintLine(FileNum, RecordCount)
+            RecordLine = "QC/DQC:" & Space(36 - Len("QC/DQC:")) & cmbTxScc1_3.Text
+            PrintLine(FileNum, RecordLine)
 
-            RecordCount = "DQC INVERT:" & Space(36 - Len("DQC INVERT:")) & IIf(chkQCEncodePol1_3.Checked, "Yes", "No")
-            PrintLine(FileNum, RecordCount)
+            RecordLine = "DQC INVERT:" & Space(36 - Len("DQC INVERT:")) & IIf(chkQCEncodePol1_3.Checked, "Yes", "No")
+            PrintLine(FileNum, RecordLine)
 
             If rbANINoneESC.Checked Then
-                RecordCount = UCase("ANI:") & Space(36 - Len("ANI:")) & "None"
+                RecordLine = UCase("ANI:") & Space(36 - Len("ANI:")) & "None"
             ElseIf rbDTMF_ESC.Checked Then
-                RecordCount = UCase("ANI DTMF:") & Space(36 - Len("ANI DTMF:")) & rtbDTMF_ESC.Text
+                RecordLine = UCase("ANI DTMF:") & Space(36 - Len("ANI DTMF:")) & rtbDTMF_ESC.Text
             Else
-                RecordCount = UCase("ANI SELCALL:") & Space(36 - Len("ANI SELCALL:")) & rtbSelcall_ESC.Text
+                RecordLine = UCase("ANI SELCALL:") & Space(36 - Len("ANI SELCALL:")) & rtbSelcall_ESC.Text
             End If
-            PrintLine(FileNum, RecordCount)
+            PrintLine(FileNum, RecordLine)
 
 
             ' This label is already 36 characters long, so Space(0) adds nothing and the value
             ' follows the colon directly.
-            RecordCount = UCase("Time between Escalate transmissions:") & Space(36 - Len("Time between Escalate transmissions:")) & cmbTimeBetweenMsgESC.Text
-            PrintLine(FileNum, RecordCount)
+            RecordLine = UCase("Time between Escalate transmissions:") & Space(36 - Len("Time between Escalate transmissions:")) & cmbTimeBetweenMsgESC.Text
+            PrintLine(FileNum, RecordLine)
             PrintLine(FileNum, vbCrLf)
         End If
 
@@ -176,7 +176,7 @@ Errorhandler:
         ' fail alarm and the message suppression (LoadRadioOpt, DisplayLbls).
         Print_Item(FileNum, chkLBFAFB.Text, IIf(chkLBFAFB.Checked, "Yes", "No"))
         Print_Item(FileNum, lblMsgDlyTX.Text, rtbMsgDlyTX.Text & " SEC")
-        Print_Item(FileNum, cmbAppPwrBattMsg.Text, IIf(cmbAppPwrBattMsg.Checked, "Yes", "No"))
+        Print_Item(FileNum, chkAppPwrBattMsg.Text, IIf(chkAppPwrBattMsg.Checked, "Yes", "No"))
         Print_Item(FileNum, chkEnLocMsg.Text, IIf(chkEnLocMsg.Checked, "Yes", "No"))
         PrintLine(FileNum, vbCrLf)
 
@@ -229,7 +229,7 @@ Errorhandler:
         Print_Item(FileNum, gbPowerStrobe.Text, IIf(rbPS1s.Checked, rbPS1s.Text, rbPS250ms.Text))
         Print_Item(FileNum, lblMsgDlyTX.Text, rtbMsgDlyTX.Text & " SEC")
         Print_Item(FileNum, chkSupressMsg.Text, IIf(chkSupressMsg.Checked, "Yes", "No"))
-        Print_Item(FileNum, cmbAppPwrBattMsg.Text, IIf(cmbAppPwrBattMsg.Checked, "Yes", "No"))
+        Print_Item(FileNum, chkAppPwrBattMsg.Text, IIf(chkAppPwrBattMsg.Checked, "Yes", "No"))
         Print_Item(FileNum, chkEnLocMsg.Text, IIf(chkEnLocMsg.Checked, "Yes", "No"))
         Print_Item(FileNum, chkEPFAFB.Text, IIf(chkEPFAFB.Checked, "Yes", "No"))
         Print_Item(FileNum, chkLBFAFB.Text, IIf(chkLBFAFB.Checked, "Yes", "No"))
@@ -303,64 +303,64 @@ Errorhandler:
     ''' printout before "END".
     ''' </summary>
     Private Sub Print_Selcall_Table(ByVal FileNum As Integer)
-        Dim RecordCount As String
+        Dim RecordLine As String
 
         ' The tone table pads to 23 columns, narrower than the 36 used above, so its values start
         ' in column 24.
-        RecordCount = "SELCALL ID" & Space(23 - Len("SELCALL ID")) & "FREQUENCY"
-        PrintLine(FileNum, RecordCount)
+        RecordLine = "SELCALL ID" & Space(23 - Len("SELCALL ID")) & "FREQUENCY"
+        PrintLine(FileNum, RecordLine)
 
         PrintLine(FileNum, StrDup(32, "-"))
-        RecordCount = "0:" & Space(23 - Len("0:")) & RadioData.IDCodeTable.IDCODE(0) & " Hz"
-        PrintLine(FileNum, RecordCount)
+        RecordLine = "0:" & Space(23 - Len("0:")) & RadioData.IDCodeTable.IDCODE(0) & " Hz"
+        PrintLine(FileNum, RecordLine)
 
-        RecordCount = "1:" & Space(23 - Len("1:")) & RadioData.IDCodeTable.IDCODE(1) & " Hz"
-        PrintLine(FileNum, RecordCount)
+        RecordLine = "1:" & Space(23 - Len("1:")) & RadioData.IDCodeTable.IDCODE(1) & " Hz"
+        PrintLine(FileNum, RecordLine)
 
-        RecordCount = "2:" & Space(23 - Len("2:")) & RadioData.IDCodeTable.IDCODE(2) & " Hz"
-        PrintLine(FileNum, RecordCount)
+        RecordLine = "2:" & Space(23 - Len("2:")) & RadioData.IDCodeTable.IDCODE(2) & " Hz"
+        PrintLine(FileNum, RecordLine)
 
-        RecordCount = "3:" & Space(23 - Len("3:")) & RadioData.IDCodeTable.IDCODE(3) & " Hz"
-        PrintLine(FileNum, RecordCount)
+        RecordLine = "3:" & Space(23 - Len("3:")) & RadioData.IDCodeTable.IDCODE(3) & " Hz"
+        PrintLine(FileNum, RecordLine)
 
-        RecordCount = "4:" & Space(23 - Len("4:")) & RadioData.IDCodeTable.IDCODE(4) & " Hz"
-        PrintLine(FileNum, RecordCount)
+        RecordLine = "4:" & Space(23 - Len("4:")) & RadioData.IDCodeTable.IDCODE(4) & " Hz"
+        PrintLine(FileNum, RecordLine)
 
-        RecordCount = "5:" & Space(23 - Len("5:")) & RadioData.IDCodeTable.IDCODE(5) & " Hz"
-        PrintLine(FileNum, RecordCount)
+        RecordLine = "5:" & Space(23 - Len("5:")) & RadioData.IDCodeTable.IDCODE(5) & " Hz"
+        PrintLine(FileNum, RecordLine)
 
-        RecordCount = "6:" & Space(23 - Len("6:")) & RadioData.IDCodeTable.IDCODE(6) & " Hz"
-        PrintLine(FileNum, RecordCount)
+        RecordLine = "6:" & Space(23 - Len("6:")) & RadioData.IDCodeTable.IDCODE(6) & " Hz"
+        PrintLine(FileNum, RecordLine)
 
-        RecordCount = "7:" & Space(23 - Len("7:")) & RadioData.IDCodeTable.IDCODE(7) & " Hz"
-        PrintLine(FileNum, RecordCount)
+        RecordLine = "7:" & Space(23 - Len("7:")) & RadioData.IDCodeTable.IDCODE(7) & " Hz"
+        PrintLine(FileNum, RecordLine)
 
-        RecordCount = "8:" & Space(23 - Len("8:")) & RadioData.IDCodeTable.IDCODE(8) & " Hz"
-        PrintLine(FileNum, RecordCount)
+        RecordLine = "8:" & Space(23 - Len("8:")) & RadioData.IDCodeTable.IDCODE(8) & " Hz"
+        PrintLine(FileNum, RecordLine)
 
-        RecordCount = "9:" & Space(23 - Len("9:")) & RadioData.IDCodeTable.IDCODE(9) & " Hz"
-        PrintLine(FileNum, RecordCount)
+        RecordLine = "9:" & Space(23 - Len("9:")) & RadioData.IDCodeTable.IDCODE(9) & " Hz"
+        PrintLine(FileNum, RecordLine)
 
         'repeat
-        RecordCount = "REPEAT:" & Space(23 - Len("REPEAT:")) & RadioData.IDCodeTable.IDCODE(14) & " Hz"
-        PrintLine(FileNum, RecordCount)
+        RecordLine = "REPEAT:" & Space(23 - Len("REPEAT:")) & RadioData.IDCodeTable.IDCODE(14) & " Hz"
+        PrintLine(FileNum, RecordLine)
 
         If RadioData.IDCodeTable.IDDelay = 255 Then
-            RecordCount = UCase("Selcall start delay:") & Space(23 - Len("Selcall start delay:")) & "8000" & " ms"
+            RecordLine = UCase("Selcall start delay:") & Space(23 - Len("Selcall start delay:")) & "8000" & " ms"
         Else
             ' IDDelay counts 1/32 s steps, truncated to whole ms: 16 gives 500 ms, 254 gives
             ' Int(7937.5) = 7937 ms. The value 255 is printed as 8000 ms, not the 7968 ms the
             ' formula would give.
-            RecordCount = UCase("Selcall start delay:") & Space(23 - Len("Selcall start delay:")) & Int((RadioData.IDCodeTable.IDDelay / 32) * 1000) & " ms"
+            RecordLine = UCase("Selcall start delay:") & Space(23 - Len("Selcall start delay:")) & Int((RadioData.IDCodeTable.IDDelay / 32) * 1000) & " ms"
         End If
-        PrintLine(FileNum, RecordCount)
+        PrintLine(FileNum, RecordLine)
 
         If RadioData.IDCodeTable.IDDuration = 255 Then
-            RecordCount = UCase("Selcall on time:") & Space(23 - Len("Selcall on time:")) & "8000" & " ms"
+            RecordLine = UCase("Selcall on time:") & Space(23 - Len("Selcall on time:")) & "8000" & " ms"
         Else
             ' Same 1/32 s scale as the start delay: 8 gives 250 ms. 255 prints as 8000 ms.
-            RecordCount = UCase("Selcall on time:") & Space(23 - Len("Selcall on time:")) & Int((RadioData.IDCodeTable.IDDuration / 32) * 1000) & " ms"
+            RecordLine = UCase("Selcall on time:") & Space(23 - Len("Selcall on time:")) & Int((RadioData.IDCodeTable.IDDuration / 32) * 1000) & " ms"
         End If
-        PrintLine(FileNum, RecordCount)
+        PrintLine(FileNum, RecordLine)
     End Sub
 End Class

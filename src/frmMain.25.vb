@@ -77,20 +77,20 @@ Partial Class frmMain
 
     Private Sub mfilePrintPreview_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mfilePrintPreview.Click
         'Saves the print file and opens it
-        Dim Customer_found As Boolean
+        Dim OKprint As Boolean
 
         ' ExpandedModel takes precedence over RQAmodel. Any other case uses the RENVERA layout.
         If ExpandedModel = True Then
-            Customer_found = Save_Print_File_ExpModel()
+            OKprint = Save_Print_File_ExpModel()
         ElseIf RQAmodel = True Then
-            Customer_found = Save_Print_File_RQA()
+            OKprint = Save_Print_File_RQA()
         Else
-            Customer_found = Save_Print_File_RENVERA()
+            OKprint = Save_Print_File_RENVERA()
         End If
 
         ' The file is opened only if the save routine returned True. Process.Start opens it in the
         ' program associated with .txt files.
-        If Customer_found = True Then
+        If OKprint = True Then
             Process.Start(AppPath & "\print.txt")
 
         End If
@@ -203,18 +203,18 @@ Partial Class frmMain
     End Sub
 
     ''' <summary>
-    ''' cmbAppPwrBattMsg stays enabled while either chkLBFAFB or chkEPFAFB is checked. It is
+    ''' chkAppPwrBattMsg stays enabled while either chkLBFAFB or chkEPFAFB is checked. It is
     ''' disabled and cleared only when both are off.
     ''' </summary>
     Private Sub chkLBFAFB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkLBFAFB.Click
         'Checks to see if "Low Battery First Activation" checkbox is checked
         If chkLBFAFB.Checked = True Then
-            cmbAppPwrBattMsg.Enabled = True
+            chkAppPwrBattMsg.Enabled = True
         ElseIf chkEPFAFB.Checked = True Then
             ' do nothing here!
         Else
-            cmbAppPwrBattMsg.Enabled = False
-            cmbAppPwrBattMsg.Checked = False
+            chkAppPwrBattMsg.Enabled = False
+            chkAppPwrBattMsg.Checked = False
         End If
     End Sub
 
@@ -223,12 +223,12 @@ Partial Class frmMain
     ''' </summary>
     Private Sub chkEPFAFB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkEPFAFB.Click
         If chkEPFAFB.Checked = True Then
-            cmbAppPwrBattMsg.Enabled = True
+            chkAppPwrBattMsg.Enabled = True
         ElseIf chkLBFAFB.Checked = True Then
             ' do nothing here!
         Else
-            cmbAppPwrBattMsg.Enabled = False
-            cmbAppPwrBattMsg.Checked = False
+            chkAppPwrBattMsg.Enabled = False
+            chkAppPwrBattMsg.Checked = False
         End If
     End Sub
 
@@ -312,7 +312,7 @@ Partial Class frmMain
 
         Dim Response As Integer
         Dim Message, Title, DefaultValue As String
-        Dim MyValue As MsgBoxStyle
+        Dim style As MsgBoxStyle
         Dim ChanCount As Integer
         Dim intResponse As Integer
 
@@ -321,12 +321,12 @@ Partial Class frmMain
         DefaultValue = "1"   ' Set default value.
 
         ' Display message and title.
-        MyValue = vbOKCancel + MsgBoxStyle.Critical
+        style = vbOKCancel + MsgBoxStyle.Critical
         intResponse = 1
         ' After the first accepted allocation change, Datachanged2 stays True and later group
         ' changes apply without asking again.
         If Datachanged2 <> True Then
-            intResponse = MsgBox(Message, MyValue, Title)
+            intResponse = MsgBox(Message, style, Title)
         End If
 
         'If the person presses okay, do the following to make the change reflected in the textboxes and grid.  If they press Cancel, the selection will revert to saved value in check box.
@@ -379,7 +379,7 @@ Partial Class frmMain
 
         Dim Response As Integer
         Dim Message, Title, DefaultValue As String
-        Dim MyValue As MsgBoxStyle
+        Dim style As MsgBoxStyle
         Dim ChanCount As Integer
         Dim intResponse As Integer
 
@@ -388,10 +388,10 @@ Partial Class frmMain
         DefaultValue = "2"   ' Set default value.
 
         ' Display message and title.
-        MyValue = vbOKCancel + MsgBoxStyle.Critical
+        style = vbOKCancel + MsgBoxStyle.Critical
         intResponse = 1
         If Datachanged2 <> True Then
-            intResponse = MsgBox(Message, MyValue, Title)
+            intResponse = MsgBox(Message, style, Title)
         End If
 
         'If the person presses Okay, do the following to make the change reflected in the textbox and grid.  If they press Cancel, the selection will revert to save value in check box.
@@ -432,7 +432,7 @@ Partial Class frmMain
 
         Dim Response As Integer
         Dim Message, Title, DefaultValue As String
-        Dim MyValue As MsgBoxStyle
+        Dim style As MsgBoxStyle
         Dim ChanCount As Integer
         Dim intResponse As Integer
 
@@ -441,10 +441,10 @@ Partial Class frmMain
         DefaultValue = "2"   ' Set default value.
 
         ' Display message and title.
-        MyValue = vbOKCancel + MsgBoxStyle.Critical
+        style = vbOKCancel + MsgBoxStyle.Critical
         intResponse = 1
         If Datachanged2 <> True Then
-            intResponse = MsgBox(Message, MyValue, Title)
+            intResponse = MsgBox(Message, style, Title)
         End If
         'If the person presses Okay, do the following to make the change reflected in the textbox and grid.  If they press Cancel.  Selection will revert to save value in check box.
         If intResponse = 1 Then

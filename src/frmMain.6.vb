@@ -90,7 +90,7 @@ Partial Public Class frmMain
 
         SToolTip = "When selected the Power Fail and Low Battery messages, if enabled, will be appended" & vbCrLf &
         "to the end of any input messages as well as being transmitted at its scheduled time. "
-        ToolTip1.SetToolTip(cmbAppPwrBattMsg, SToolTip)
+        ToolTip1.SetToolTip(chkAppPwrBattMsg, SToolTip)
 
         SToolTip = "When selected the radio will transmit the External Power Fail message when the power" & vbCrLf &
         "voltage drops below the Power Fail limit."

@@ -256,7 +256,7 @@ Partial Public Class frmMain
         Dim i, j, tot_len, BootAddr2 As Integer
 
         Dim FDlg As New OpenFileDialog
-        Dim S19_file As String
+        Dim S19_header As String
 
         Select Case BootState
             Case 0
@@ -270,13 +270,13 @@ Partial Public Class frmMain
                     If FDlg.ShowDialog() = DialogResult.OK Then
                         FileName = FDlg.FileName
                         Using Reader As StreamReader = My.Computer.FileSystem.OpenTextFileReader(FileName)
-                            S19_file = Reader.ReadLine
+                            S19_header = Reader.ReadLine
                         End Using
                         ' The first line must be the RADIOTYPE header that matches ExpandedModel,
                         ' which CheckForBoot sets from the boot reply.
-                        If S19_file = "RADIOTYPE=RENVERA151_451" And ExpandedModel = False Then
+                        If S19_header = "RADIOTYPE=RENVERA151_451" And ExpandedModel = False Then
                             Srec_image = My.Computer.FileSystem.ReadAllBytes(FileName)
-                        ElseIf S19_file = "RADIOTYPE=RQA151_451" And ExpandedModel = True Then
+                        ElseIf S19_header = "RADIOTYPE=RQA151_451" And ExpandedModel = True Then
                             Srec_image = My.Computer.FileSystem.ReadAllBytes(FileName)
                             usboutBuf(0) = 4
                             DoUSBWrite()
@@ -401,7 +401,7 @@ Partial Public Class frmMain
     Private Sub ReadRadio()
         Dim str1 As String
         Dim dVer As Single
-        Dim RadioID_Str As Byte
+        Dim RType As Byte
 
         If Label1.Text <> "Connected" Then
             MsgBox("Radio is not Connected.", vbOKOnly, "Radio Not Connected")
@@ -410,7 +410,7 @@ Partial Public Class frmMain
 
             str1 = ""
             'closes case if radio is >5.8 is never read and renvera never uploaded
-            If ListenForModel(RadioID_Str, str1, dVer, MemMapId) And Not str1 = "Unrecognized" Then
+            If ListenForModel(RType, str1, dVer, MemMapId) And Not str1 = "Unrecognized" Then
                 ModelProperties()
                 Load_Tool_Tips()
                 'need to move this code
@@ -496,7 +496,7 @@ Partial Public Class frmMain
     Private Sub ReadRadioAlign()
         Dim str1 As String
         Dim dVer As Single
-        Dim RadioID_Str As Byte
+        Dim RType As Byte
 
         If Label1.Text <> "Connected" Then
             MsgBox("Radio is not Connected.", vbOKOnly, "Radio Not Connected")
@@ -523,7 +523,7 @@ Partial Public Class frmMain
             GroupBox1.Enabled = True
             str1 = ""
             'closes case if radio is >5.8 is never read and renvera never uploaded
-            If ListenForModel(RadioID_Str, str1, dVer, MemMapId) And Not str1 = "Unrecognized" Then
+            If ListenForModel(RType, str1, dVer, MemMapId) And Not str1 = "Unrecognized" Then
                 ModelProperties()
                 Load_Tool_Tips()
                 'need to move this code

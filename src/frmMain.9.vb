@@ -286,12 +286,12 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub ProgramRadioToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProgramRadioToolStripMenuItem.Click
-        Dim frequency As Single
+        Dim radio_rev As Single
         Dim fw_rev As Single
-        Dim msg_body As String
-        Dim bytesread As Byte
+        Dim radio_name As String
+        Dim radio_type As Byte
         Me.Refresh()
-        Dim custom_id_int As Integer
+        Dim mem_map_id As Integer
 
         ' First, run a check phase on the latest text object in case it has a value on it
         If rtbMsgDlyTX.Focused Then
@@ -336,12 +336,12 @@ Partial Public Class frmMain
                 Exit Sub
             End If
         End If
-        msg_body = ""
-        ' Read the model and frequency of the connected radio...
+        radio_name = ""
+        ' Read the model and firmware revision of the connected radio...
         fw_rev = fwrev
         ' On failure nothing has been written to the radio yet. The menus are restored and the
         ' status box is hidden before returning.
-        If Not Comm.ListenForModel(bytesread, msg_body, frequency, custom_id_int) Then
+        If Not Comm.ListenForModel(radio_type, radio_name, radio_rev, mem_map_id) Then
             ' No radio is connected...
             Beep()
             MsgBox("Radio is not detected!", CType(MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, MsgBoxStyle), "No Radio!")
@@ -353,11 +353,11 @@ Partial Public Class frmMain
         End If
         ' Starts True, and only an exact model-name match keeps it True.
         Dim isCompatableModel As Boolean = True
-        If msg_body = ModelName Then
+        If radio_name = ModelName Then
             If ExpandedModel Then
-                ' Expanded models also require the reported frequency to be at least 32.5; below
-                ' that the radio counts as incompatible.
-                If frequency < 32.5 Then
+                ' Expanded models also require the reported firmware revision to be at least 32.5;
+                ' below that the radio counts as incompatible.
+                If radio_rev < 32.5 Then
                     isCompatableModel = False
                 End If
             End If
@@ -367,8 +367,8 @@ Partial Public Class frmMain
 
         ' The firmware check runs before the model check. A radio reporting version 4 is refused
         ' when RadioType is 5; an equal or higher version passes.
-        If bytesread < RadioType Then
-            MsgBox("Warning! Firmware Version " & RadioType & " cannot be programmed into a radio with version " & bytesread & " Firmware.", CType(MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, MsgBoxStyle), "Radio Programming Error!")
+        If radio_type < RadioType Then
+            MsgBox("Warning! Firmware Version " & RadioType & " cannot be programmed into a radio with version " & radio_type & " Firmware.", CType(MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, MsgBoxStyle), "Radio Programming Error!")
             Me.Show()
             EnableMenus()
             gbStatus.Visible = False
@@ -384,7 +384,7 @@ Partial Public Class frmMain
             Exit Sub
         End If
 
-        msg_body = ""
+        radio_name = ""
         fw_rev = fwrev
 
         ' Write radio data 
@@ -398,7 +398,7 @@ Partial Public Class frmMain
         gbStatus.Visible = True
         gbStatus.Refresh()
         ' Reached only after both the firmware check and the model check have passed.
-        Comm.ProgramRadio(RadioData, bytesread, msg_body, frequency, custom_id_int)
+        Comm.ProgramRadio(RadioData, radio_type, radio_name, radio_rev, mem_map_id)
 
         ' All change flags are cleared so the edited data counts as unchanged after programming.
         DataChanged = False
@@ -433,12 +433,12 @@ Partial Public Class frmMain
         DisableMenus()
         ' If we don't already have the firmware version and model of the attached radio
         'loaded, do it now...
-        Dim frequency As Single
-        Dim bytesread As Byte
+        Dim radio_rev As Single
+        Dim radio_type As Byte
 
         'Check here for Unrecognized Model
-        If Comm.ListenForModel(bytesread, Mod_Name, frequency, MemMapId) And Not (Mod_Name = "Unrecognized") Then
-            ' Now we know the frequency and model, if not already loaded
+        If Comm.ListenForModel(radio_type, Mod_Name, radio_rev, MemMapId) And Not (Mod_Name = "Unrecognized") Then
+            ' Now we know the firmware revision and model, if not already loaded
             ModelProperties()
             fwrev = fwrev
         End If
@@ -452,22 +452,22 @@ Partial Public Class frmMain
             ' Obtain the filename used...
             FileName = Openfiledlg.FileName
             ' We need to read the first line of the text file to make sure we have the right model and hardware version...
-            Dim Myread1 As String
+            Dim S19_header As String
             Using Reader As StreamReader = My.Computer.FileSystem.OpenTextFileReader(FileName)
-                Myread1 = Reader.ReadLine
+                S19_header = Reader.ReadLine
             End Using
 
             ' Both the header line and fwrev must agree. An RENVERA image is accepted only below 32.5,
             ' and an RQA image only at 32.5 or above. For example, fwrev 32.0 with an RQA header
             ' is refused.
-            If Myread1 = "RADIOTYPE=RENVERA151_451" And fwrev < 32.5 Then
+            If S19_header = "RADIOTYPE=RENVERA151_451" And fwrev < 32.5 Then
                 ' The whole file, including its header line, is kept in Srec_image before command
                 ' &H4 is sent.
                 Srec_image = My.Computer.FileSystem.ReadAllBytes(FileName)
                 ' Firmware Updates ARE handled by the PCPS in the PIC.
                 usboutBuf(0) = &H4
                 Call DoUSBWrite()
-            ElseIf Myread1 = "RADIOTYPE=RQA151_451" And fwrev >= 32.5 Then
+            ElseIf S19_header = "RADIOTYPE=RQA151_451" And fwrev >= 32.5 Then
                 Srec_image = My.Computer.FileSystem.ReadAllBytes(FileName)
                 ' Firmware Updates ARE handled by the PCPS in the PIC.
                 usboutBuf(0) = &H4

@@ -94,7 +94,7 @@ Partial Class frmMain
         Me.txtMsgDlyTX = New System.Windows.Forms.TextBox()
         Me.lblsec = New System.Windows.Forms.Label()
         Me.chkSupressMsg = New System.Windows.Forms.CheckBox()
-        Me.cmbAppPwrBattMsg = New System.Windows.Forms.CheckBox()
+        Me.chkAppPwrBattMsg = New System.Windows.Forms.CheckBox()
         Me.chkEPFAFB = New System.Windows.Forms.CheckBox()
         Me.chkLBFAFB = New System.Windows.Forms.CheckBox()
         Me.chkEnLocMsg = New System.Windows.Forms.CheckBox()
@@ -769,7 +769,7 @@ Partial Class frmMain
         Me.gbMain.Controls.Add(Me.txtMsgDlyTX)
         Me.gbMain.Controls.Add(Me.lblsec)
         Me.gbMain.Controls.Add(Me.chkSupressMsg)
-        Me.gbMain.Controls.Add(Me.cmbAppPwrBattMsg)
+        Me.gbMain.Controls.Add(Me.chkAppPwrBattMsg)
         Me.gbMain.Controls.Add(Me.chkEPFAFB)
         Me.gbMain.Controls.Add(Me.chkLBFAFB)
         Me.gbMain.Controls.Add(Me.chkEnLocMsg)
@@ -964,11 +964,11 @@ Partial Class frmMain
         Me.chkSupressMsg.Name = "chkSupressMsg"
         Me.chkSupressMsg.Size = New System.Drawing.Size(222, 17)
         Me.chkSupressMsg.Text = "Transmit input status on power up"
-        Me.cmbAppPwrBattMsg.AutoSize = True
-        Me.cmbAppPwrBattMsg.Location = New System.Drawing.Point(724, 302)
-        Me.cmbAppPwrBattMsg.Name = "cmbAppPwrBattMsg"
-        Me.cmbAppPwrBattMsg.Size = New System.Drawing.Size(234, 17)
-        Me.cmbAppPwrBattMsg.Text = "Append power fail / battery message"
+        Me.chkAppPwrBattMsg.AutoSize = True
+        Me.chkAppPwrBattMsg.Location = New System.Drawing.Point(724, 302)
+        Me.chkAppPwrBattMsg.Name = "chkAppPwrBattMsg"
+        Me.chkAppPwrBattMsg.Size = New System.Drawing.Size(234, 17)
+        Me.chkAppPwrBattMsg.Text = "Append power fail / battery message"
         Me.chkEPFAFB.AutoSize = True
         Me.chkEPFAFB.Location = New System.Drawing.Point(724, 328)
         Me.chkEPFAFB.Name = "chkEPFAFB"
@@ -4043,7 +4043,7 @@ Partial Class frmMain
     Friend WithEvents cmbNumInp As System.Windows.Forms.ComboBox
     Friend WithEvents chkLBFAFB As System.Windows.Forms.CheckBox
     Friend WithEvents chkEPFAFB As System.Windows.Forms.CheckBox
-    Friend WithEvents cmbAppPwrBattMsg As System.Windows.Forms.CheckBox
+    Friend WithEvents chkAppPwrBattMsg As System.Windows.Forms.CheckBox
     Friend WithEvents chkSupressMsg As System.Windows.Forms.CheckBox
     Friend WithEvents gbMsgCfg As System.Windows.Forms.GroupBox
     Friend WithEvents gbPlaySingMsg As System.Windows.Forms.GroupBox
