@@ -514,7 +514,6 @@ Bad_IDCODE_Table:
         Dim BaseDate As Date
         Dim month_chars, day_chars, year_chars As Short
         Dim month_pos, day_pos, year_pos As Short
-        Dim delta_days As Long
 
         Dim TodaysDate As Date
         Dim sys_shortdate As String
@@ -555,8 +554,7 @@ Bad_IDCODE_Table:
         'compute related dates
         TodaysDate = Date.Today
         ' take difference between ordinals to get number of days between the dates
-        delta_days = TodaysDate.ToOADate() - BaseDate.ToOADate()
-        GetDate = delta_days
+        GetDate = TodaysDate.ToOADate() - BaseDate.ToOADate()
         Return GetDate
 
     End Function
@@ -869,7 +867,7 @@ Bad_IDCODE_Table:
     ''' 15, 8.
     ''' </summary>
     Public Function ListenForAllData() As Boolean
-        Dim i, k, rxQty As Integer
+        Dim k, rxQty As Integer
         Dim s As String
         usboutBuf(0) = Asc("G") 'send a request for the eeprom
         address = 0
@@ -891,7 +889,6 @@ Bad_IDCODE_Table:
             ' ProgressBar1's Maximum must be at least the number of requests, or setting Value
             ' throws.
             frmMain.ProgressBar1.Value = rxQty : frmMain.ProgressBar1.Refresh()
-            i += 1
             address = address + 8
         Next rxQty
         Return True
@@ -901,7 +898,7 @@ Bad_IDCODE_Table:
     ''' This is the same protocol as ListenForAllData, but it fills AlignBuf instead of inBuf.
     ''' </summary>
     Public Function ListenForAlignData() As Boolean
-        Dim i, k, rxQty As Integer
+        Dim k, rxQty As Integer
         Dim s As String
         usboutBuf(0) = Asc("G") 'send a request for the eeprom
         address = 0
@@ -919,7 +916,6 @@ Bad_IDCODE_Table:
                 AlignBuf(address + k) = usbinBuf(k) 'add one line to process next 8 bytes
             Next
             frmMain.ProgressBar1.Value = rxQty : frmMain.ProgressBar1.Refresh()
-            i += 1
             address = address + 8
         Next rxQty
         Return True

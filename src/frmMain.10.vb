@@ -164,7 +164,7 @@ Partial Public Class frmMain
         ElseIf e.KeyChar = " "c Then        'in case space bar is pressed
             ' Setting KeyChar to Chr(0) keeps the key out of the text box.
             e.KeyChar = Chr(0)
-        ElseIf e.KeyChar = Chr(27) Then     'reset entry
+        ElseIf e.KeyChar = Chr(Keys.Escape) Then     'reset entry
             EEString = ""
         ElseIf (e.KeyChar >= "A"c And e.KeyChar <= "F"c) Or (e.KeyChar >= "0"c And e.KeyChar <= "9"c) Then
             EEString &= e.KeyChar
@@ -340,20 +340,20 @@ Partial Public Class frmMain
     Sub Enable_PTT()
         usboutBuf(0) = &H91
         ' Byte 1 is 1 here and 0 in Disable_PTT.
-        usboutBuf(1) = CByte(Convert.ToInt32("1", 16))
+        usboutBuf(1) = 1
         DoUSBWrite()
         DoUSBRead()
     End Sub
 
     Sub Disable_PTT()
         usboutBuf(0) = &H91
-        usboutBuf(1) = CByte(Convert.ToInt32("0", 16))
+        usboutBuf(1) = 0
         DoUSBWrite()
         DoUSBRead()
         ' Disabling sends two commands in order, 0x91 with 0 and then 0x62 with 0, each followed
         ' by a read of the reply.
         usboutBuf(0) = &H62
-        usboutBuf(1) = CByte(Convert.ToInt32("0", 16))
+        usboutBuf(1) = 0
         DoUSBWrite()
         DoUSBRead()
     End Sub

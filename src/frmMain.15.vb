@@ -16,8 +16,8 @@ Partial Public Class frmMain
     ''' </summary>
     Public Sub EnterFreqCR(ByVal CurText As RichTextBox)
         'Enters current text in RichTextBox CurText as frequency, pads end with zeros.
-        Dim Freq As Double, k As Integer, kchr As String, nValue As String, LookFreq As Double, LookFreqa As Double
-        Dim z1 As Long, ChanNum As Long, JFreq As Double, m3 As Long, OffsetHz As Long
+        Dim Freq As Double, k As Integer, kchr As String, nValue As String
+        Dim z1 As Long, ChanNum As Long, m3 As Long, OffsetHz As Long
         nValue = ""
         For k = 1 To Len(CurText.Text)
             kchr = Mid$(CurText.Text, k, 1)
@@ -35,11 +35,11 @@ Partial Public Class frmMain
                 z1 = System.Math.Round(Freq + 1562.5) \ 3125
                 ' Adding half a step before integer division rounds to the nearest channel:
                 ' 146522500 + 1250 = 146523750, and \ 2500 gives 58609.
-                ChanNum = System.Math.Round(Freq + 1250) \ 2500
+                ChanNum = System.Math.Round(Freq + 1250) \ VHF_STEP_HZ
                 m3 = System.Math.Round(Math.Abs(Freq - z1 * 3125))
                 ' Distance in hertz from the nearest 2500 Hz channel: 146522500 - 58609 * 2500 =
                 ' 0.
-                OffsetHz = System.Math.Round(Math.Abs(Freq - ChanNum * 2500))
+                OffsetHz = System.Math.Round(Math.Abs(Freq - ChanNum * VHF_STEP_HZ))
                 ' Only an exact hit is accepted; Round absorbs floating-point error from the
                 ' MHz-to-Hz multiply.
                 If OffsetHz = 0 Then
@@ -55,9 +55,9 @@ Partial Public Class frmMain
                 z1 = System.Math.Round(Freq + 1562.5) \ 3125
                 ' Same rounding with a 6250 Hz step: 462.5625 MHz is 462562500, which divides to
                 ' 74010 with no remainder.
-                ChanNum = System.Math.Round(Freq + 3125) \ 6250
+                ChanNum = System.Math.Round(Freq + 3125) \ UHF_STEP_HZ
                 m3 = System.Math.Round(Math.Abs(Freq - z1 * 3125))
-                OffsetHz = System.Math.Round(Math.Abs(Freq - ChanNum * 6250))
+                OffsetHz = System.Math.Round(Math.Abs(Freq - ChanNum * UHF_STEP_HZ))
                 If OffsetHz = 0 Then
                     ' this is a valid channel frequency.  Pad end with fractional zeros.
                     CurText.Text = Format$(Val(CurText.Text), "###.000000")
@@ -106,17 +106,17 @@ Partial Public Class frmMain
 
         ' Spaces are dropped before any other test. Replacing KeyChar with a null character keeps
         ' the key out of the box.
-        If e.KeyChar = Chr(32) Then
+        If e.KeyChar = Chr(Keys.Space) Then
             'do not allow spaces in text box
             e.KeyChar = Nothing
             Exit Sub
         End If
-        If e.KeyChar = Chr(27) Then
+        If e.KeyChar = Chr(Keys.Escape) Then
             ' Check for Escape key and if so Restore Old value and leave.
             rtbTxFreq1.Text = OldValue
             rtbTxFreq1.Select(0, rtbTxFreq1.Text.Length)
             Exit Sub
-        End If 'Chr(27)
+        End If 'Chr(Keys.Escape)
         ' Backspace must exit here, ahead of the digit filter below, which would otherwise reject
         ' it.
         If e.KeyChar = vbBack Then
@@ -189,17 +189,17 @@ Partial Public Class frmMain
         ' if MURS exit sub
         If MURS Or LiteProg Or CAN_GMRS Then : Exit Sub : End If
 
-        If e.KeyChar = Chr(32) Then
+        If e.KeyChar = Chr(Keys.Space) Then
             'do not allow spaces in text box
             e.KeyChar = Nothing
             Exit Sub
         End If
-        If e.KeyChar = Chr(27) Then
+        If e.KeyChar = Chr(Keys.Escape) Then
             ' Check for Escape key and if so Restore Old value and leave.
             sender.Text = OldValue
             sender.Select(0, sender.Text.Length)
             Exit Sub
-        End If 'Chr(27)
+        End If 'Chr(Keys.Escape)
         If e.KeyChar = vbBack Then
             'allow the backspace key
             Exit Sub

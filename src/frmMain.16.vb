@@ -16,11 +16,11 @@ Partial Public Class frmMain
         End If
 
         ' you can do this but the escape key is not recognized by the esc_Click event
-        If e.KeyChar = Chr(27) Then 'Escape
+        If e.KeyChar = Chr(Keys.Escape) Then 'Escape
             sender.Text = OldValue
             sender.Select(0, sender.Text.Length)
-        ElseIf e.KeyChar = Chr(8) Then 'Backspace
-        ElseIf e.KeyChar = Chr(13) Then 'Enter
+        ElseIf e.KeyChar = Chr(Keys.Back) Then 'Backspace
+        ElseIf e.KeyChar = Chr(Keys.Enter) Then 'Enter
             cmbTxFrqTable1_3.SelectedIndex = 0
             EnterFreq(e, sender)
 
@@ -86,11 +86,11 @@ Partial Public Class frmMain
         End If
 
         ' you can do this but the escape key is not recognized by the esc_Click event
-        If e.KeyChar = Chr(27) Then 'Escape
+        If e.KeyChar = Chr(Keys.Escape) Then 'Escape
             rtbTxFreqPwr.Text = OldValue
             rtbTxFreqPwr.Select(0, rtbTxFreqPwr.Text.Length)
-        ElseIf e.KeyChar = Chr(8) Then 'Backspace
-        ElseIf e.KeyChar = Chr(13) Then 'Enter
+        ElseIf e.KeyChar = Chr(Keys.Back) Then 'Backspace
+        ElseIf e.KeyChar = Chr(Keys.Enter) Then 'Enter
             cmbTxFrqTablePwr.SelectedIndex = 0
             EnterFreq(e, sender)
 

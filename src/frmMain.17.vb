@@ -42,7 +42,7 @@ Partial Public Class frmMain
             ' &H8000 marks this form. For example, "023" is 19, giving &H8013: byte 2 = &H80, byte
             ' 3 = &H13. The flag bits ORed in below sit alongside that &H80.
             DqcCode = Convert.ToInt32(Trim(Microsoft.VisualBasic.Right(cmbTxScc1.SelectedItem, 3)), 8)
-            TxScc = CInt(&H8000 + CLng(DqcCode))
+            TxScc = &H8000 + CLng(DqcCode)
             Structures.RadioData.ChanStruct(ChIndex, 2) = Fix(TxScc / 256) And &HFF
             Structures.RadioData.ChanStruct(ChIndex, 3) = TxScc And &HFF
         Else
@@ -313,7 +313,7 @@ Partial Public Class frmMain
         If TxScc > 51 Then
             Dim tempStr As String
             tempStr = Convert.ToInt32(Trim(Microsoft.VisualBasic.Right(cmbTxSccPwr.SelectedItem, 3)), 8)
-            TxScc = CInt(&H8000 + CLng(tempStr))
+            TxScc = &H8000 + CLng(tempStr)
             Structures.RadioData.ChanStruct(4, 2) = Fix(TxScc / 256) And &HFF
             Structures.RadioData.ChanStruct(4, 3) = TxScc And &HFF
         Else

@@ -54,10 +54,8 @@ Partial Public Class frmMain
         ComitRadioOpt = True
         Exit Function
 SaveErr:
-        Dim temp As Boolean
-        temp = False
         MsgBox("Error saving form data....Radio Options", MsgBoxStyle.OkOnly, "Form System Error")
-        ComitRadioOpt = temp
+        ComitRadioOpt = False
         Exit Function
     End Function '------End Function ComitRadioOpt()
 
@@ -70,8 +68,6 @@ SaveErr:
         Dim a, ChIndex, x As Integer
         Dim TxScc As Long
         Dim DqcCode As String
-        Dim temp As Boolean
-        temp = True
         On Error GoTo SaveErr
 
         ChanIndex = 1 ' Number of Channels in System  
@@ -421,7 +417,7 @@ SaveErr:
         '--------------- End Input 2 ------------------------- 
         '------------------------------------------------------
 
-        ComitExpandData = temp
+        ComitExpandData = True
         Exit Function
 SaveErr:
         MsgBox("Error saving form data....Input Data", MsgBoxStyle.OkOnly, "Form System Error")
@@ -562,14 +558,13 @@ SaveErr:
         If chkPTT.Checked = True Then
             chkPTT.Text = "Un-Key"
             usboutBuf(0) = &H91
-            ' Convert.ToInt32("1", 16) is simply 1.
-            usboutBuf(1) = Convert.ToInt32("1", 16)
+            usboutBuf(1) = 1
             DoUSBWrite()
 
         Else 'If chkPTT.Checked = True Then
             chkPTT.Text = "Key Up"
             usboutBuf(0) = &H91
-            usboutBuf(1) = Convert.ToInt32("0", 16)
+            usboutBuf(1) = 0
             DoUSBWrite()
         End If
         DoUSBRead()
@@ -584,14 +579,14 @@ SaveErr:
         If chkFeedThrough.Checked = True Then
             chkFeedThrough.Text = "Feed Through On"
             usboutBuf(0) = &H62
-            usboutBuf(1) = Convert.ToInt32("1", 16)
+            usboutBuf(1) = 1
             DoUSBWrite()
             DoUSBRead()
 
         Else 'If chkFeedThrough.Checked = True Then
             chkFeedThrough.Text = "Feed Through Off"
             usboutBuf(0) = &H62
-            usboutBuf(1) = Convert.ToInt32("0", 16)
+            usboutBuf(1) = 0
             DoUSBWrite()
             DoUSBRead()
         End If
@@ -604,14 +599,14 @@ SaveErr:
         If chkFeedThrough2.Checked = True Then
             chkFeedThrough2.Text = "Feed Through On"
             usboutBuf(0) = &H62
-            usboutBuf(1) = Convert.ToInt32("1", 16)
+            usboutBuf(1) = 1
             DoUSBWrite()
             DoUSBRead()
 
         Else 'If chkFeedThrough.Checked = True Then
             chkFeedThrough2.Text = "Feed Through Off"
             usboutBuf(0) = &H62
-            usboutBuf(1) = Convert.ToInt32("0", 16)
+            usboutBuf(1) = 0
             DoUSBWrite()
             DoUSBRead()
         End If
@@ -633,13 +628,13 @@ SaveErr:
         If chkPTT2.Checked = True Then
             chkPTT2.Text = "Un-Key"
             usboutBuf(0) = &H91
-            usboutBuf(1) = Convert.ToInt32("1", 16)
+            usboutBuf(1) = 1
             DoUSBWrite()
 
         Else 'If chkPTT.Checked = True Then
             chkPTT2.Text = "Key Up"
             usboutBuf(0) = &H91
-            usboutBuf(1) = Convert.ToInt32("0", 16)
+            usboutBuf(1) = 0
             DoUSBWrite()
         End If
         DoUSBRead()
@@ -658,7 +653,7 @@ SaveErr:
         ' The filter checks single characters only. The value as a whole is judged by
         ' CompareMinMax on Enter and on Leave.
         Select Case e.KeyChar
-            Case Is = Chr(32)
+            Case Is = Chr(Keys.Space)
                 e.KeyChar = vbNullChar
             Case Is = Chr(Keys.Escape)
                 e.KeyChar = vbNullChar

@@ -18,7 +18,7 @@ Partial Public Class frmMain
             rtbLoAnaSetPt1.SelectionAlignment = HorizontalAlignment.Center
         ElseIf e.KeyChar = Chr(Keys.Back) Then 'Process backspace like you'd expect
 
-        ElseIf e.KeyChar = Chr(13) Then 'User pressed enter
+        ElseIf e.KeyChar = Chr(Keys.Enter) Then 'User pressed enter
             ' When Enter gives an out-of-range value, OldValue is restored in place of the typed
             ' text.
             If Not Range.CompareMinMax(rtbLoAnaSetPt1) Then 'Restore old value if values is not in range
@@ -407,11 +407,6 @@ Partial Public Class frmMain
 
     End Sub
     Private Sub OK_Button_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles OK_Button.Click
-        Dim Input_Col As Byte
-
-        ' Retrieve which Input Panel and its associated Column in Grid to update
-        Input_Col = ChanIndex - 1
-
         'Make all User Inputs disabled again and reset some default enable/disable settings on the GUI using EnableMenus
         EnableMenus()
         ' EnableMenus has already run above, whichever branch follows.

@@ -90,9 +90,9 @@ Partial Public Class frmMain
         Dim response As Integer
         Dim style As MsgBoxStyle
         style = vbCritical + vbOKCancel
-        ' response starts at 1, the value of MsgBoxResult.Ok, so once Datachanged1 is set the
-        ' warning is skipped and the change goes ahead as if OK had been pressed.
-        response = 1
+        ' response starts at MsgBoxResult.Ok, so once Datachanged1 is set the warning is skipped
+        ' and the change goes ahead as if OK had been pressed.
+        response = MsgBoxResult.Ok
         If Not Datachanged1 Then response = MsgBox("Selecting this will change the message allocation for Input 1. Any programmed messages" & vbNewLine & _
             "for Input 1 will have to be reprogrammed. Click ""OK"" to accept changes or ""Cancel"".", style, "Message Allocation Changed")
         If response = MsgBoxResult.Ok Then
@@ -143,7 +143,7 @@ Partial Public Class frmMain
         Dim style As MsgBoxStyle
 
         style = vbCritical + vbOKCancel
-        response = 1
+        response = MsgBoxResult.Ok
         If Not Datachanged2 Then response = MsgBox("Selecting this will change the message allocation for Input 2. Any programmed messages" & vbNewLine & _
                "for Input 2 will have to be reprogrammed. Click ""OK"" to accept changes or ""Cancel"".", style, "Message Allocation Changed")
         If response = MsgBoxResult.Ok Then
@@ -188,7 +188,7 @@ Partial Public Class frmMain
         Dim style As MsgBoxStyle
 
         style = vbCritical + vbOKCancel
-        response = 1
+        response = MsgBoxResult.Ok
         If Not Datachanged3 Then response = MsgBox("Selecting this will change the message allocation for Input 3. Any programmed messages" & vbNewLine & _
          "for Input 3 will have to be reprogrammed. Click ""OK"" to accept changes or ""Cancel"".", style, "Message Allocation Changed")
         If response = MsgBoxResult.Ok Then
@@ -230,7 +230,7 @@ Partial Public Class frmMain
         Dim style As MsgBoxStyle
 
         style = vbCritical + vbOKCancel
-        response = 1
+        response = MsgBoxResult.Ok
         If Not Datachanged4 Then response = MsgBox("Selecting this will change the message allocation for Input 4. Any programmed messages" & vbNewLine & _
              "for Input 4 will have to be reprogrammed. Click ""OK"" to accept changes or ""Cancel"".", style, "Message Allocation Changed")
         If response = MsgBoxResult.Ok Then

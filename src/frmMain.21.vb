@@ -10,16 +10,16 @@ Partial Public Class frmMain
     Private Sub cmbNumInp_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbNumInp.SelectionChangeCommitted
         Dim iMsg As Integer 'OK - Cancel MsgBox variable
         Dim Msg_Flags As MsgBoxStyle = MsgBoxStyle.OkCancel Or MsgBoxStyle.Critical 'Type of message to be displayed in Msgbox presented to "USER"
-        ' Starts as 1, which MsgBox returns for OK. When DataChanged is already True no prompt is
-        ' shown and the change is applied as if OK was clicked.
-        iMsg = 1
+        ' Starts as MsgBoxResult.Ok. When DataChanged is already True no prompt is shown and the
+        ' change is applied as if OK was clicked.
+        iMsg = MsgBoxResult.Ok
         If POSmodel Then 'is it the POS model?
             'Message to be displayed in Msgbox presented to "USER"
             If DataChanged = False Then
                 iMsg = MsgBox("Selecting this will change the message allocation. Any programmed Group Message" _
-                        & Chr(13) & Chr(10) & "will have to be re-recorded. Click ""OK"" to accept changes or ""Cancel"".", Msg_Flags, "Message Allocation Changed")
+                        & vbCrLf & "will have to be re-recorded. Click ""OK"" to accept changes or ""Cancel"".", Msg_Flags, "Message Allocation Changed")
             End If
-            If iMsg = 1 Then 'User selected to change message allocation                   
+            If iMsg = MsgBoxResult.Ok Then 'User selected to change message allocation                   
                 DataChanged = True
                 ' Any accepted change to the input count clears Msg_Recorded, because the stored
                 ' messages no longer match the allocation.
@@ -57,9 +57,9 @@ Partial Public Class frmMain
             'Message to be displayed in Msgbox presented to "USER"
             If DataChanged = False Then
                 iMsg = MsgBox("Selecting this will change the message allocation. Any programmed Input message" _
-                        & Chr(13) & Chr(10) & "will have to be re-recorded. Click ""OK"" to accept changes or ""Cancel"".", Msg_Flags, "Message Allocation Changed")
+                        & vbCrLf & "will have to be re-recorded. Click ""OK"" to accept changes or ""Cancel"".", Msg_Flags, "Message Allocation Changed")
             End If
-            If iMsg = 1 Then 'User selected to change message allocation
+            If iMsg = MsgBoxResult.Ok Then 'User selected to change message allocation
                 DataChanged = True
                 RadioData.UserPrefs.Msg_Recorded = 0
                 rtbMsgInp_1_Op_Rec.Text = "No" : rtbMsgInp_1_Cl_Rec.Text = "No"
@@ -165,16 +165,16 @@ Partial Public Class frmMain
         End If
         'Messasge number sent = 0 (OPEN Group Monitor Message)
         If ChanIndex = 1 Then
-            usboutBuf(2) = CInt("&H0")
+            usboutBuf(2) = &H0
         ElseIf ChanIndex = 2 Then
-            usboutBuf(2) = CInt("&H2")
+            usboutBuf(2) = &H2
         ElseIf ChanIndex = 3 Then
-            usboutBuf(2) = CInt("&H4")
+            usboutBuf(2) = &H4
         ElseIf ChanIndex = 4 Then
-            usboutBuf(2) = CInt("&H6")
+            usboutBuf(2) = &H6
         End If
         ' Byte 0 is set after the message number, and the write is done before the read.
-        usboutBuf(0) = CInt("&H61")
+        usboutBuf(0) = &H61
         DoUSBWrite()
         DoUSBRead()
     End Sub
@@ -188,15 +188,15 @@ Partial Public Class frmMain
         End If
         'Messasge number sent = 1 (CLOSED Group Monitor Message)
         If ChanIndex = 1 Then
-            usboutBuf(2) = CInt("&H1")
+            usboutBuf(2) = &H1
         ElseIf ChanIndex = 2 Then
-            usboutBuf(2) = CInt("&H3")
+            usboutBuf(2) = &H3
         ElseIf ChanIndex = 3 Then
-            usboutBuf(2) = CInt("&H5")
+            usboutBuf(2) = &H5
         ElseIf ChanIndex = 4 Then
-            usboutBuf(2) = CInt("&H7")
+            usboutBuf(2) = &H7
         End If
-        usboutBuf(0) = CInt("&H61")
+        usboutBuf(0) = &H61
         DoUSBWrite()
         DoUSBRead()
     End Sub
@@ -206,16 +206,16 @@ Partial Public Class frmMain
     ''' </summary>
     Private Sub cmdPlayOpen1_2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdPlayOpen1_2.Click
         'Messasge number sent = 0 (OPEN Group Monitor Message)
-        usboutBuf(2) = CInt("&H0")
-        usboutBuf(0) = CInt("&H61")
+        usboutBuf(2) = &H0
+        usboutBuf(0) = &H61
         DoUSBWrite()
         DoUSBRead()
     End Sub
 
     Private Sub cmdPlayClosed1_2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdPlayClosed1_2.Click
         'Messasge number sent = 1 (CLOSED Group Monitor Message)
-        usboutBuf(2) = CInt("&H1")
-        usboutBuf(0) = CInt("&H61")
+        usboutBuf(2) = &H1
+        usboutBuf(0) = &H61
         DoUSBWrite()
         DoUSBRead()
     End Sub
@@ -229,13 +229,13 @@ Partial Public Class frmMain
         End If
         'Messasge number = 0 (OPEN Group Monitor Message)
         If ChanIndex = 1 Then
-            usboutBuf(2) = CInt("&H0")
+            usboutBuf(2) = &H0
         ElseIf ChanIndex = 2 Then
-            usboutBuf(2) = CInt("&H2")
+            usboutBuf(2) = &H2
         ElseIf ChanIndex = 3 Then
-            usboutBuf(2) = CInt("&H4")
+            usboutBuf(2) = &H4
         ElseIf ChanIndex = 4 Then
-            usboutBuf(2) = CInt("&H6")
+            usboutBuf(2) = &H6
         End If
         RecMsg.Show()
     End Sub
@@ -249,13 +249,13 @@ Partial Public Class frmMain
         End If
         'Messasge number = 1 (CLOSED Group Monitor Message)
         If ChanIndex = 1 Then
-            usboutBuf(2) = CInt("&H1")
+            usboutBuf(2) = &H1
         ElseIf ChanIndex = 2 Then
-            usboutBuf(2) = CInt("&H3")
+            usboutBuf(2) = &H3
         ElseIf ChanIndex = 3 Then
-            usboutBuf(2) = CInt("&H5")
+            usboutBuf(2) = &H5
         ElseIf ChanIndex = 4 Then
-            usboutBuf(2) = CInt("&H7")
+            usboutBuf(2) = &H7
         End If
         RecMsg.Show()
     End Sub
@@ -265,13 +265,13 @@ Partial Public Class frmMain
     ''' </summary>
     Private Sub cmdRecordOpen1_2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdRecordOpen1_2.Click
         'Messasge number = 0 (OPEN Group Monitor Message)
-        usboutBuf(2) = CInt("&H0")
+        usboutBuf(2) = &H0
         RecMsg.Show()
     End Sub
 
     Private Sub cmdRecordClosed1_2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdRecordClosed1_2.Click
         'Messasge number = 1 (CLOSED Group Monitor Message)
-        usboutBuf(2) = CInt("&H1")
+        usboutBuf(2) = &H1
         RecMsg.Show()
     End Sub
 
@@ -306,7 +306,7 @@ Partial Public Class frmMain
         ' it to Chr(0).
         If InStr("0123456789.", e.KeyChar) > 0 Then
         ElseIf e.KeyChar = vbBack Then
-        ElseIf e.KeyChar = Chr(27) Then
+        ElseIf e.KeyChar = Chr(Keys.Escape) Then
             ' Esc is swallowed and the text is put back to its value at focus time.
             e.KeyChar = Chr(0)
             rtbMsgDlyTX.Text = OldValue
@@ -356,7 +356,7 @@ Partial Public Class frmMain
     Private Sub rtbMsgDlyTX_2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles rtbMsgDlyTX_2.KeyPress
         If InStr("0123456789.", e.KeyChar) > 0 Then
         ElseIf e.KeyChar = vbBack Then
-        ElseIf e.KeyChar = Chr(27) Then
+        ElseIf e.KeyChar = Chr(Keys.Escape) Then
             e.KeyChar = Chr(0)
             rtbMsgDlyTX_2.Text = OldValue
             rtbMsgDlyTX_2.SelectionAlignment = HorizontalAlignment.Center
@@ -401,7 +401,7 @@ Partial Public Class frmMain
         If ((e.KeyChar >= Chr(97)) And (e.KeyChar <= Chr(122))) Then
             e.KeyChar = UCase(e.KeyChar)
         ElseIf e.KeyChar = vbBack Then
-        ElseIf e.KeyChar = Chr(27) Then
+        ElseIf e.KeyChar = Chr(Keys.Escape) Then
             e.KeyChar = Chr(0)
             rtbFinger.Text = OldValueFinger
             rtbFinger.SelectionAlignment = HorizontalAlignment.Center
@@ -422,27 +422,27 @@ Partial Public Class frmMain
     Private Sub Load_Selcall_Data()
         ' Boxes 0 to 9 use table entries 0 to 9. rtbIDCodeE uses entry 14, and entries 10 to 13
         ' are not shown.
-        rtbIDCode0.Text = CStr(RadioData.IDCodeTable.IDCODE(CInt(0)))
+        rtbIDCode0.Text = CStr(RadioData.IDCodeTable.IDCODE(0))
         rtbIDCode0.SelectionAlignment = HorizontalAlignment.Center
-        rtbIDCode1.Text = CStr(RadioData.IDCodeTable.IDCODE(CInt(1)))
+        rtbIDCode1.Text = CStr(RadioData.IDCodeTable.IDCODE(1))
         rtbIDCode1.SelectionAlignment = HorizontalAlignment.Center
-        rtbIDCode2.Text = CStr(RadioData.IDCodeTable.IDCODE(CInt(2)))
+        rtbIDCode2.Text = CStr(RadioData.IDCodeTable.IDCODE(2))
         rtbIDCode2.SelectionAlignment = HorizontalAlignment.Center
-        rtbIDCode3.Text = CStr(RadioData.IDCodeTable.IDCODE(CInt(3)))
+        rtbIDCode3.Text = CStr(RadioData.IDCodeTable.IDCODE(3))
         rtbIDCode3.SelectionAlignment = HorizontalAlignment.Center
-        rtbIDCode4.Text = CStr(RadioData.IDCodeTable.IDCODE(CInt(4)))
+        rtbIDCode4.Text = CStr(RadioData.IDCodeTable.IDCODE(4))
         rtbIDCode4.SelectionAlignment = HorizontalAlignment.Center
-        rtbIDCode5.Text = CStr(RadioData.IDCodeTable.IDCODE(CInt(5)))
+        rtbIDCode5.Text = CStr(RadioData.IDCodeTable.IDCODE(5))
         rtbIDCode5.SelectionAlignment = HorizontalAlignment.Center
-        rtbIDCode6.Text = CStr(RadioData.IDCodeTable.IDCODE(CInt(6)))
+        rtbIDCode6.Text = CStr(RadioData.IDCodeTable.IDCODE(6))
         rtbIDCode6.SelectionAlignment = HorizontalAlignment.Center
-        rtbIDCode7.Text = CStr(RadioData.IDCodeTable.IDCODE(CInt(7)))
+        rtbIDCode7.Text = CStr(RadioData.IDCodeTable.IDCODE(7))
         rtbIDCode7.SelectionAlignment = HorizontalAlignment.Center
-        rtbIDCode8.Text = CStr(RadioData.IDCodeTable.IDCODE(CInt(8)))
+        rtbIDCode8.Text = CStr(RadioData.IDCodeTable.IDCODE(8))
         rtbIDCode8.SelectionAlignment = HorizontalAlignment.Center
-        rtbIDCode9.Text = CStr(RadioData.IDCodeTable.IDCODE(CInt(9)))
+        rtbIDCode9.Text = CStr(RadioData.IDCodeTable.IDCODE(9))
         rtbIDCode9.SelectionAlignment = HorizontalAlignment.Center
-        rtbIDCodeE.Text = CStr(RadioData.IDCodeTable.IDCODE(CInt(14)))
+        rtbIDCodeE.Text = CStr(RadioData.IDCodeTable.IDCODE(14))
         rtbIDCodeE.SelectionAlignment = HorizontalAlignment.Center
         ' The raw value 255 is special-cased to 8000. The formula would give 7968.
         If RadioData.IDCodeTable.IDDelay = 255 Then
@@ -453,7 +453,7 @@ Partial Public Class frmMain
             ' raised to 1, so the box never shows less than 1.
             rtbIDDelay.Text = CStr(Int(RadioData.IDCodeTable.IDDelay / 32 * 1000))
             If (CDbl((rtbIDDelay.Text)) <= 0) Then
-                rtbIDDelay.Text = CInt(1)
+                rtbIDDelay.Text = 1
             End If
         End If
         rtbIDDelay.SelectionAlignment = HorizontalAlignment.Center
@@ -464,7 +464,7 @@ Partial Public Class frmMain
             ' shown as 1.
             rtbIDDuration.Text = CStr(Int(RadioData.IDCodeTable.IDDuration / 32 * 1000))
             If (CDbl((rtbIDDuration.Text)) <= 0) Then
-                rtbIDDuration.Text = CInt(1)
+                rtbIDDuration.Text = 1
             End If
         End If
         rtbIDDuration.SelectionAlignment = HorizontalAlignment.Center
@@ -475,27 +475,27 @@ Partial Public Class frmMain
     ''' Puts the default codes into the boxes only. RadioData.IDCodeTable is not changed here.
     ''' </summary>
     Private Sub cmdReset_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdReset.Click
-        rtbIDCode0.Text = CStr(RadioData.IDCodeTableDef.IDCODE(CInt(0)))
+        rtbIDCode0.Text = CStr(RadioData.IDCodeTableDef.IDCODE(0))
         rtbIDCode0.SelectionAlignment = HorizontalAlignment.Center
-        rtbIDCode1.Text = CStr(RadioData.IDCodeTableDef.IDCODE(CInt(1)))
+        rtbIDCode1.Text = CStr(RadioData.IDCodeTableDef.IDCODE(1))
         rtbIDCode1.SelectionAlignment = HorizontalAlignment.Center
-        rtbIDCode2.Text = CStr(RadioData.IDCodeTableDef.IDCODE(CInt(2)))
+        rtbIDCode2.Text = CStr(RadioData.IDCodeTableDef.IDCODE(2))
         rtbIDCode2.SelectionAlignment = HorizontalAlignment.Center
-        rtbIDCode3.Text = CStr(RadioData.IDCodeTableDef.IDCODE(CInt(3)))
+        rtbIDCode3.Text = CStr(RadioData.IDCodeTableDef.IDCODE(3))
         rtbIDCode3.SelectionAlignment = HorizontalAlignment.Center
-        rtbIDCode4.Text = CStr(RadioData.IDCodeTableDef.IDCODE(CInt(4)))
+        rtbIDCode4.Text = CStr(RadioData.IDCodeTableDef.IDCODE(4))
         rtbIDCode4.SelectionAlignment = HorizontalAlignment.Center
-        rtbIDCode5.Text = CStr(RadioData.IDCodeTableDef.IDCODE(CInt(5)))
+        rtbIDCode5.Text = CStr(RadioData.IDCodeTableDef.IDCODE(5))
         rtbIDCode5.SelectionAlignment = HorizontalAlignment.Center
-        rtbIDCode6.Text = CStr(RadioData.IDCodeTableDef.IDCODE(CInt(6)))
+        rtbIDCode6.Text = CStr(RadioData.IDCodeTableDef.IDCODE(6))
         rtbIDCode6.SelectionAlignment = HorizontalAlignment.Center
-        rtbIDCode7.Text = CStr(RadioData.IDCodeTableDef.IDCODE(CInt(7)))
+        rtbIDCode7.Text = CStr(RadioData.IDCodeTableDef.IDCODE(7))
         rtbIDCode7.SelectionAlignment = HorizontalAlignment.Center
-        rtbIDCode8.Text = CStr(RadioData.IDCodeTableDef.IDCODE(CInt(8)))
+        rtbIDCode8.Text = CStr(RadioData.IDCodeTableDef.IDCODE(8))
         rtbIDCode8.SelectionAlignment = HorizontalAlignment.Center
-        rtbIDCode9.Text = CStr(RadioData.IDCodeTableDef.IDCODE(CInt(9)))
+        rtbIDCode9.Text = CStr(RadioData.IDCodeTableDef.IDCODE(9))
         rtbIDCode9.SelectionAlignment = HorizontalAlignment.Center
-        rtbIDCodeE.Text = CStr(RadioData.IDCodeTableDef.IDCODE(CInt(14)))
+        rtbIDCodeE.Text = CStr(RadioData.IDCodeTableDef.IDCODE(14))
         rtbIDCodeE.SelectionAlignment = HorizontalAlignment.Center
         ' Delay and duration reset to the fixed 300 and 100 and are not read from IDCodeTableDef.
         rtbIDDelay.Text = CStr(300)
@@ -518,7 +518,7 @@ Partial Public Class frmMain
             e.KeyChar = UCase(e.KeyChar)
         ElseIf e.KeyChar = vbBack Then
             'Backspace allowed
-        ElseIf e.KeyChar = Chr(27) Then
+        ElseIf e.KeyChar = Chr(Keys.Escape) Then
             e.KeyChar = Chr(0)
             rtbDTMF_1op.Text = OldValue
             rtbDTMF_1op.SelectionAlignment = HorizontalAlignment.Center

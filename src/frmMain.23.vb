@@ -151,8 +151,8 @@ Partial Public Class frmMain
 
         If chkLBFAFB.Checked = False Then MsgBox("The ""Low battery fail alarm enable"" must be checked on the main form to enable the message.", MsgBoxStyle.OkOnly, "Warning")
         Refresh()       'refresh the screen
-        ' ToInt32("8", 16) is 8, the low battery message number. The power fail handlers send 9.
-        usboutBuf(2) = [Convert].ToInt32("8", 16)
+        ' 8 is the low battery message number. The power fail handlers send 9.
+        usboutBuf(2) = 8
         usboutBuf(0) = 97
         DoUSBWrite()
         DoUSBRead()
@@ -164,7 +164,7 @@ Partial Public Class frmMain
 
         If chkEPFAFB.Checked = False Then MsgBox("The ""External power fail alarm enable"" must be checked on the main form to enable the message.", MsgBoxStyle.OkOnly, "Warning")
         Refresh()       'refresh the screen
-        usboutBuf(2) = [Convert].ToInt32("9", 16)
+        usboutBuf(2) = 9
         usboutBuf(0) = 97
         DoUSBWrite()
         DoUSBRead()
@@ -179,7 +179,7 @@ Partial Public Class frmMain
         'play the low battery message
 
         Refresh()               'refresh the screen
-        usboutBuf(2) = [Convert].ToInt32("8", 16)
+        usboutBuf(2) = 8
         usboutBuf(0) = 97
         DoUSBWrite()
         DoUSBRead()
@@ -190,7 +190,7 @@ Partial Public Class frmMain
         'play the power fail message
 
         Refresh()       'refresh the screen
-        usboutBuf(2) = [Convert].ToInt32("9", 16)
+        usboutBuf(2) = 9
         usboutBuf(0) = 97
         DoUSBWrite()
         DoUSBRead()
@@ -204,7 +204,7 @@ Partial Public Class frmMain
         usboutBuf(0) = 96            'first on the USB read register
         ' Advisory only; the record dialog still opens when the box is unchecked.
         If chkLBFAFB.Checked = False Then MsgBox("The ""Low battery fail alarm enable"" must be checked on the main form to enable the message.", MsgBoxStyle.OkOnly, "Warning")
-        usboutBuf(2) = [Convert].ToInt32("8", 16)     'message to check (0x08)
+        usboutBuf(2) = 8     'message to check (0x08)
         RecMsg.ShowDialog()
         RecMsg.Dispose()
 
@@ -217,7 +217,7 @@ Partial Public Class frmMain
         'select msg 9 for the message number
         usboutBuf(0) = 96            'first on the USB read register
         If chkEPFAFB.Checked = False Then MsgBox("The ""External power fail alarm enable"" must be checked on the main form to enable the message.", MsgBoxStyle.OkOnly, "Warning")
-        usboutBuf(2) = [Convert].ToInt32("9", 16)     'message to check (0x09)
+        usboutBuf(2) = 9     'message to check (0x09)
         RecMsg.ShowDialog()
         RecMsg.Dispose()
 
@@ -228,7 +228,7 @@ Partial Public Class frmMain
 
         'select msg 8 for the message number
         usboutBuf(0) = 96            'first on the USB read register
-        usboutBuf(2) = [Convert].ToInt32("8", 16)     'message to check (0x08)
+        usboutBuf(2) = 8     'message to check (0x08)
         RecMsg.ShowDialog()
         RecMsg.Dispose()
 
@@ -238,7 +238,7 @@ Partial Public Class frmMain
 
         'select msg 9 for the message number
         usboutBuf(0) = 96            'first on the USB read register
-        usboutBuf(2) = [Convert].ToInt32("9", 16)     'message to check (0x09)
+        usboutBuf(2) = 9     'message to check (0x09)
         RecMsg.ShowDialog()
         RecMsg.Dispose()
 

@@ -8,7 +8,7 @@ Partial Public Class frmMain
         ' Any runtime error jumps to Errorhandler, which shows a message box and returns False.
         ' This includes a negative count passed to Space when a label is 37 characters or longer.
         On Error GoTo Errorhandler
-        Dim FILE_NAME9 As String, RecordLine As String
+        Dim RecordLine As String
 
         Dim FileNum As Integer
         ' FreeFile returns a file number not already in use by this program.

@@ -10,16 +10,8 @@ Partial Class frmMain
 #End Region
 
     Private Sub Print_RadioData()
-        Dim payloadstr As String
         Dim MyFreeFileNum As Integer
-        Dim strPrintOut As String
-        Dim e As String = ""
         Dim DialogResult As DialogResult
-        Dim Quantity As Integer
-        Dim Temp_Payload As String
-
-        Quantity = 1
-        Temp_Payload = ""
 
         'Sets the Print Document object to the print dialog box's printdocument property.
         DialogsPrintDocument = New System.Drawing.Printing.PrintDocument
@@ -310,19 +302,17 @@ Partial Class frmMain
 
     Private Sub rbGroupA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbGroupA.Click
 
-        Dim Response As Integer
-        Dim Message, Title, DefaultValue As String
+        Dim Message, Title As String
         Dim style As MsgBoxStyle
         Dim ChanCount As Integer
         Dim intResponse As Integer
 
         Message = "Selecting this will change the message allocation for Group A. Any programmed messages" & vbNewLine & "for Group A will have to be reprogrammed. Click ""OK"" to accept changes or ""Cancel""."   ' Set prompt.
         Title = "Message Allocation Changed"   ' Set title.
-        DefaultValue = "1"   ' Set default value.
 
         ' Display message and title.
         style = vbOKCancel + MsgBoxStyle.Critical
-        intResponse = 1
+        intResponse = MsgBoxResult.Ok
         ' After the first accepted allocation change, Datachanged2 stays True and later group
         ' changes apply without asking again.
         If Datachanged2 <> True Then
@@ -330,8 +320,8 @@ Partial Class frmMain
         End If
 
         'If the person presses okay, do the following to make the change reflected in the textboxes and grid.  If they press Cancel, the selection will revert to saved value in check box.
-        If intResponse = 1 Then
-            Datachanged2 = 1
+        If intResponse = MsgBoxResult.Ok Then
+            Datachanged2 = True
             Call Load_Input_Data() 'Reload data when it was changed!
 
             rtbMsgInp_1_Cl_Rec.Text = "No"
@@ -377,26 +367,24 @@ Partial Class frmMain
 
     Private Sub rbGroupB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbGroupB.Click
 
-        Dim Response As Integer
-        Dim Message, Title, DefaultValue As String
+        Dim Message, Title As String
         Dim style As MsgBoxStyle
         Dim ChanCount As Integer
         Dim intResponse As Integer
 
         Message = "Selecting this will change the message allocation for Group B. Any programmed messages" & vbNewLine & "for Group B will have to be reprogrammed. Click ""OK"" to accept changes or ""Cancel""."   ' Set prompt.
         Title = "Message Allocation Changed"   ' Set title.
-        DefaultValue = "2"   ' Set default value.
 
         ' Display message and title.
         style = vbOKCancel + MsgBoxStyle.Critical
-        intResponse = 1
+        intResponse = MsgBoxResult.Ok
         If Datachanged2 <> True Then
             intResponse = MsgBox(Message, style, Title)
         End If
 
         'If the person presses Okay, do the following to make the change reflected in the textbox and grid.  If they press Cancel, the selection will revert to save value in check box.
-        If intResponse = 1 Then
-            Datachanged2 = 1
+        If intResponse = MsgBoxResult.Ok Then
+            Datachanged2 = True
             Call Load_Input_Data() 'Reload data when it was changed!
 
             rtbMsgInp_1_Cl_Rec.Text = "No"
@@ -430,25 +418,23 @@ Partial Class frmMain
 
     Private Sub rbGroupAB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbGroupAB.Click
 
-        Dim Response As Integer
-        Dim Message, Title, DefaultValue As String
+        Dim Message, Title As String
         Dim style As MsgBoxStyle
         Dim ChanCount As Integer
         Dim intResponse As Integer
 
         Message = "Selecting this will change the message allocation for Group A and B. Any programmed messages" & vbNewLine & "for Group A and B will have to be reprogrammed. Click ""OK"" to accept changes or ""Cancel""."   ' Set prompt.
         Title = "Message Allocation Changed"   ' Set title.
-        DefaultValue = "2"   ' Set default value.
 
         ' Display message and title.
         style = vbOKCancel + MsgBoxStyle.Critical
-        intResponse = 1
+        intResponse = MsgBoxResult.Ok
         If Datachanged2 <> True Then
             intResponse = MsgBox(Message, style, Title)
         End If
         'If the person presses Okay, do the following to make the change reflected in the textbox and grid.  If they press Cancel.  Selection will revert to save value in check box.
-        If intResponse = 1 Then
-            Datachanged2 = 1   ' Set when Message Group changed.
+        If intResponse = MsgBoxResult.Ok Then
+            Datachanged2 = True   ' Set when Message Group changed.
             Call Load_Input_Data() 'Reload data when it was changed!
 
             rtbMsgInp_1_Cl_Rec.Text = "No"

@@ -12,10 +12,6 @@ Partial Public Class frmMain
     Public Sub OpenHelpFile()
         ' LiteProg picks the Basic or the full manual. Expanded models prefer the RQA manual and
         ' fall back to the RENVERA one when it is not found.
-        Dim ProcessStart As New ProcessStartInfo()
-        ProcessStart.Verb = "Open"
-        ProcessStart.WindowStyle = ProcessWindowStyle.Normal
-        ProcessStart.UseShellExecute = True
         If LiteProg = True Then
             If ExpandedModel = True Then
                 If My.Computer.FileSystem.FileExists(Application.StartupPath & "\RQA_Basic_Programmer.pdf") Then
@@ -144,14 +140,13 @@ Partial Public Class frmMain
 
     Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim revision As String
-        Dim DirInfo As DirectoryInfo
         ' Any unhandled exception in the app domain is shown in a message box.
         AddHandler AppDomain.CurrentDomain.UnhandledException, AddressOf CatchUnhandledExceptions
 
 
         Try
             If Not Directory.Exists(AppPath) Then
-                DirInfo = Directory.CreateDirectory(AppPath)
+                Directory.CreateDirectory(AppPath)
             End If
         Finally
 
@@ -374,11 +369,9 @@ Partial Public Class frmMain
             DoUSBRead()
             If (usbinBuf(0) = &H0 And usbinBuf(1) = &H42 And usbinBuf(2) = &H4F And usbinBuf(3) = &H4F And usbinBuf(4) = &H54 And usbinBuf(5) = &H4C And usbinBuf(6) = &H44 And usbinBuf(7) = &H52) Then
                 ExpandedModel = False
-                usbinBuf(1) = usbinBuf(1)
                 BootInProcess = True
                 LoadProgram()
             ElseIf (usbinBuf(0) = &H0 And usbinBuf(1) = &H62 And usbinBuf(2) = &H6F And usbinBuf(3) = &H6F And usbinBuf(4) = &H74 And usbinBuf(5) = &H6C And usbinBuf(6) = &H64 And usbinBuf(7) = &H72) Then
-                usbinBuf(1) = usbinBuf(1)
                 ExpandedModel = True
                 BootInProcess = True
                 LoadProgram()
@@ -565,7 +558,6 @@ Partial Public Class frmMain
         DoUSBWrite()
         Array.Clear(usbinBuf, 0, 8)
         DoUSBRead()
-        formattedHex(usbinBuf(0), 2)
         str1 = formattedHex(usbinBuf(0), 2)
         str1 = str1 + formattedHex(usbinBuf(1), 2)
         Array.Clear(usboutBuf, 0, 8)

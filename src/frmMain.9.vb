@@ -287,7 +287,6 @@ Partial Public Class frmMain
 
     Private Sub ProgramRadioToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProgramRadioToolStripMenuItem.Click
         Dim radio_rev As Single
-        Dim fw_rev As Single
         Dim radio_name As String
         Dim radio_type As Byte
         Me.Refresh()
@@ -338,7 +337,6 @@ Partial Public Class frmMain
         End If
         radio_name = ""
         ' Read the model and firmware revision of the connected radio...
-        fw_rev = fwrev
         ' On failure nothing has been written to the radio yet. The menus are restored and the
         ' status box is hidden before returning.
         If Not Comm.ListenForModel(radio_type, radio_name, radio_rev, mem_map_id) Then
@@ -385,7 +383,6 @@ Partial Public Class frmMain
         End If
 
         radio_name = ""
-        fw_rev = fwrev
 
         ' Write radio data 
         DisableMenus()
@@ -440,7 +437,6 @@ Partial Public Class frmMain
         If Comm.ListenForModel(radio_type, Mod_Name, radio_rev, MemMapId) And Not (Mod_Name = "Unrecognized") Then
             ' Now we know the firmware revision and model, if not already loaded
             ModelProperties()
-            fwrev = fwrev
         End If
 
         Openfiledlg.Filter = "Radio Data Files (*.s19)|*.s19"
