@@ -260,6 +260,8 @@ Partial Public Class frmMain
     ''' run later one by one.
     ''' </summary>
     Friend WithEvents Timer_Flash As System.Windows.Forms.Timer
+
+#Region "VARIABLE DECLARATION"
     ''' <summary>
     ''' A Font holds a GDI handle and implements IDisposable. This field stays Nothing until a font
     ''' is assigned to it.
@@ -302,6 +304,8 @@ Partial Public Class frmMain
     ''' </summary>
     Public ChanIndex As Byte
     Public Loading As Boolean
+#End Region
+
     ''' <summary>
     ''' 537 is 0x219, the Windows WM_DEVICECHANGE message, which Windows sends to top-level windows
     ''' when hardware such as a USB device is added or removed. It reaches form code through the
