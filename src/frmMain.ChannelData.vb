@@ -311,9 +311,9 @@ Partial Public Class frmMain
         TxScc = cmbTxSccPwr.SelectedIndex
         '**************************** Tx Channel Subaudible Carrier Code & Mode ******************************
         If TxScc > 51 Then
-            Dim tempStr As String
-            tempStr = Convert.ToInt32(Trim(Microsoft.VisualBasic.Right(cmbTxSccPwr.SelectedItem, 3)), 8)
-            TxScc = &H8000 + CLng(tempStr)
+            Dim DqcCode As String
+            DqcCode = Convert.ToInt32(Trim(Microsoft.VisualBasic.Right(cmbTxSccPwr.SelectedItem, 3)), 8)
+            TxScc = &H8000 + CLng(DqcCode)
             Structures.RadioData.ChanStruct(4, 2) = Fix(TxScc / 256) And &HFF
             Structures.RadioData.ChanStruct(4, 3) = TxScc And &HFF
         Else
